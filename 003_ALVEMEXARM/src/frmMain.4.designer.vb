@@ -1,0 +1,62 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents C1CommandLink39 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command81 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink41 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command82 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink82 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command84 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink81 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command83 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink83 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command85 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink84 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command86 As C1.Win.C1Command.C1Command
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents C1CommandLink88 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command90 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink87 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command89 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink85 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command87 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink86 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command88 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink89 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command91 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink90 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents cmdMonikartanValinta As C1.Win.C1Command.C1Command
+    Friend WithEvents Comm1 As Comm64.Comm
+    Friend WithEvents lblFileName As System.Windows.Forms.Label
+    Friend WithEvents lbldate As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents C1CommandLink91 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command93 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink93 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents cmdAnturiMoottorilampoJanniteOtsikot As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink94 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents cmdAnturiImuilmalampoJanniteOtsikot As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink92 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command94 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink95 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents cmdAnturi3Janniteotsikot As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink96 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents cmdAnturi3LampotilaSkaala As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink98 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents cmdAhtopTavoite2 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink99 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents cmdAhtopTavoite3 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink100 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents cmdAhtopTavoite4 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink101 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents cmdAhtopAsetus2 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink102 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents cmdAhtopAsetus3 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink103 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents cmdAhtopAsetus4 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink97 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents c1V As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink104 As C1.Win.C1Command.C1CommandLink
+
+End Class

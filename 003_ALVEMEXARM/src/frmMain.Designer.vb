@@ -1,0 +1,67 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents BackgroundWorker2 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents Timer3 As System.Windows.Forms.Timer
+    Friend WithEvents Timer4 As System.Windows.Forms.Timer
+    Friend WithEvents C1MainMenu1 As C1.Win.C1Command.C1MainMenu
+    Friend WithEvents C1CommandHolder1 As C1.Win.C1Command.C1CommandHolder
+    Friend WithEvents c1Command1 As C1.Win.C1Command.C1Command
+    Friend WithEvents c1Command2 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1Command3 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink6 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command5 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink7 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1CommandLink4 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command4 As C1.Win.C1Command.C1ContextMenu
+    Friend WithEvents C1CommandLink8 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command6 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink5 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1CommandLink3 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command7 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink10 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command8 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink15 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command13 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink14 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command12 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink12 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command11 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink2 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command10 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1Command9 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink1 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1CommandLink16 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command14 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink9 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command17 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink17 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command15 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink18 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1CommandLink19 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command16 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink20 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1CommandLink13 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command18 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink22 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command20 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink21 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command19 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1Command21 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink23 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command22 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1Command23 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink25 As C1.Win.C1Command.C1CommandLink
+
+End Class

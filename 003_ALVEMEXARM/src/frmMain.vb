@@ -1,0 +1,154 @@
+Imports ALVEMEX.ARM.Common.Utilities
+Imports ALVEMEX.ARM.ProcessNamespace
+Imports C1.Win.C1FlexGrid
+Imports ALVEMEX.ARM.FileNamespace
+Imports System.IO.Ports
+Imports ALVEMEX.ARM.Drivers
+Imports System.ComponentModel
+Imports System.Threading
+Imports System.Runtime.InteropServices
+Imports System.Net
+Imports System.Data.SqlClient
+
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents C1Command133 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink157 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command134 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandMenu9 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink159 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1CommandLink158 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1CommandLink160 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command135 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink161 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command136 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink162 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command138 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1Command139 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1Command140 As C1.Win.C1Command.C1CommandControl
+    Friend WithEvents C1Command137 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink164 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1CmdKnockThreshold As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink163 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1CmdKnockBasic As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink165 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command141 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1Command142 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink169 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command145 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1Command144 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1Command147 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink167 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command143 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1Command146 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink173 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command149 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink174 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command150 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1Command148 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink175 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command151 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink176 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command152 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink166 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command153 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandMenu10 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink171 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command155 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink177 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command157 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink178 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command158 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink170 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command154 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink172 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command156 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink168 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command159 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink180 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command161 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1Command160 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink181 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command162 As C1.Win.C1Command.C1CommandMenu
+    Friend WithEvents C1CommandLink179 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command163 As C1.Win.C1Command.C1Command
+    Friend WithEvents C1CommandLink182 As C1.Win.C1Command.C1CommandLink
+    Friend WithEvents C1Command164 As C1.Win.C1Command.C1Command
+
+    Private sallipoltaFlash As Boolean
+    Dim i As Long
+    ''' <summary>
+    ''' A single As Boolean types every name in the list, so all five are Boolean and start False.
+    ''' Being Public, any code can change them without this form being told.
+    ''' </summary>
+    Public avaaPortti, tiedonsiirto_luku, tiedonkeruu_luku, tiedonsiirto_lahetys, naytaValikko As Boolean
+    Public analogiaKysely As Boolean
+    ''' <summary>
+    ''' A String field starts as Nothing. The = operator treats Nothing as equal to "", but calling
+    ''' .Length or any other member on it throws NullReferenceException until it is assigned.
+    ''' </summary>
+    Public workerTila As String
+    ''' <summary>
+    ''' WebClient runs one asynchronous operation at a time and throws NotSupportedException if a
+    ''' second one starts. Without WithEvents, its completion events need AddHandler.
+    ''' </summary>
+    Dim instance As WebClient
+    'asetetaan komentovalikon teksti
+    Public tilaTeksti As String
+    ''' <summary>
+    ''' Color is a structure, so this field starts as Color.Empty rather than Nothing or Black.
+    ''' Assigning Color.Empty to a control's BackColor or ForeColor makes the control fall back to
+    ''' its parent's or its default color.
+    ''' </summary>
+    Dim tilaVari As System.Drawing.Color
+
+    ''' <summary>
+    ''' Both names are Integer and start at 0. With Visual Basic's default overflow checking,
+    ''' incrementing past Integer.MaxValue (2,147,483,647) throws OverflowException instead of
+    ''' wrapping around.
+    ''' </summary>
+    Public laskuri, laskuri_cs As Integer
+    Public tiedonsiirtoVirhe As Boolean
+
+    ''' <summary>
+    ''' Dim at class level declares a Private field, shared by every method of this form instance
+    ''' rather than local to one call. These Boolean flags are separate from
+    ''' BackgroundWorker.IsBusy, and nothing in the type keeps them in step with it.
+    ''' </summary>
+    Dim background_worker_busy As Boolean
+    Dim background_worker2_busy As Boolean
+    Dim luettuversio_ok As Integer
+    Public msgClosing As String
+
+    ''' <summary>
+    ''' An array field is Nothing until assigned; indexing it or reading .Length before then throws
+    ''' NullReferenceException.
+    ''' </summary>
+    Public nimetTaul() As String
+    Dim timer12_laskuri As Integer
+    Private j As frmAnalog
+    ''' <summary>
+    ''' This array is Nothing until assigned, and Nothing behaves differently from an empty array.
+    ''' For Each over Nothing throws, while For Each over a zero-length array simply does nothing.
+    ''' </summary>
+    Public ports As String()
+    Public kielitiedot As ProcessNamespace.AppProcess
+    Public analogFileLoad As AnalogProcess
+    Private luettuData As String
+    ''' <summary>
+    ''' Shared makes this one port for the whole application domain, not one per form: every frmMain
+    ''' instance sees the same object, and it stays referenced after the form closes. Because it is
+    ''' not WithEvents, its DataReceived handler can't use a Handles clause and must be attached
+    ''' with AddHandler. SerialPort raises that event on a secondary thread, so the handler has to
+    ''' marshal back to the UI thread before it touches any control. Open throws
+    ''' InvalidOperationException when the port is already open, and UnauthorizedAccessException
+    ''' when another process holds it.
+    ''' </summary>
+    Private Shared _serialPort As SerialPort
+End Class
