@@ -8,7 +8,7 @@ Module AnalogDisplayCalculation
   Const MAX As Integer = 65535
 
   ' Kuormituksen laskenta
-  Private kuorma As Double = 0
+  Public kuorma As Double = 0
 
   ''' <summary>
   ''' The result is also kept in the module field kuorma. Example: 32768 gives 2.5.

@@ -1,8 +1,42 @@
 Option Explicit On
 Imports C1.Win.C1FlexGrid
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class asetusForm
     Inherits System.Windows.Forms.Form
+
+    ' kartat.naytaAsetusLomake täyttää rivit 1..taulukonKoko
+    Public taulukonKoko As Integer
+    Public asetusLomakkeenIndeksi As Integer
+    Public asetusTaulukko(40) As String
+    Public osoiteTaulukko(40) As Long
+    Public RAMosoiteTaulukko(40) As Long
+    Public datanTyyppi(40) As Integer
+    Public yksikkotaulukko(40) As String
+    Dim lataus As Boolean
+
+    ''' <summary>
+    ''' Turns a typed display value back into the stored value of the cursor row: the stored value
+    ''' (0..65535, or 0..255 for an 8-bit setting) whose naytaAsetuksenSelite text is nearest to it.
+    ''' </summary>
+    Public Function arvonSyotto(ByVal arvo As Double, ByVal tapa As Integer) As Double
+        Dim rivi As Integer = C1FlexGrid1.Row
+        Dim yksikko As String = C1FlexGrid1.GetData(rivi, 2)
+        Dim ylaRaja As Long = 65535
+        If rivi >= 1 And rivi <= 40 Then
+            If datanTyyppi(rivi) = 1 Then ylaRaja = 255
+        End If
+        Dim paras As Long = 0
+        Dim ero As Double = Double.MaxValue
+        For raaka As Long = 0 To ylaRaja
+            Dim d As Double = Math.Abs(Val(naytaAsetuksenSelite(yksikko, raaka)) - arvo)
+            If d < ero Then
+                ero = d
+                paras = raaka
+            End If
+        Next
+        Return paras
+    End Function
 
     ''' <summary>
     ''' Turns a stored setting value into display text for the unit given in yksikko. The unit

@@ -10,8 +10,6 @@ Partial Public Class frmAnalog
     ''' Every bar bitmap is COLWIDTH by COLHEIGHT pixels, and the value scaling divides by COLWIDTH
     ''' as full scale.
     ''' </summary>
-    Private Const COLHEIGHT As Integer = 15
-    Private Const COLWIDTH As Integer = 100
 
 
     ''' <summary>

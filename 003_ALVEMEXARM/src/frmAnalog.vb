@@ -1,7 +1,10 @@
 Imports C1.Win.C1FlexGrid
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmAnalog
     Inherits System.Windows.Forms.Form
+
+    Private components As System.ComponentModel.IContainer
 
     Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
     Friend WithEvents Label23 As System.Windows.Forms.Label
@@ -9,6 +12,21 @@ Partial Public Class frmAnalog
     Friend WithEvents lbl_ign As System.Windows.Forms.Label
 
     Dim laskuri As Int32
+
+    ' analogiakehyksen purku (frmAnalog.2.vb)
+    Dim analogiaTulot As String
+    Dim edellinenAnalogiaPituus As Integer
+    Dim cs1, cs2 As Integer
+    Dim x1, y1 As Integer
+    Dim x_ilampo26, x_mlampo26, x_jannite26 As Integer
+    Dim KAPEAKAISTA, LAAJAKAISTA As Double
+    Dim kartanValintaKytkimenAsento As Double
+    Dim lippuTaulukko(9) As Boolean
+    Dim merkkausTaulukko(256, 256) As Boolean
+    Dim merkkausTaulukko_lambda(256, 256) As Double
+    Dim merkkausTaulukko_ilampo26(255) As Boolean
+    Dim merkkausTaulukko_mlampo26(255) As Boolean
+    Dim merkkausTaulukko_jannite(255) As Boolean
 
     ''' <summary>
     ''' This is indexed 1 to 255 by shade step, one grid style per step.

@@ -2916,7 +2916,7 @@ Partial Public Class frmMain
         Me.Comm1.DTREnable = True
         Me.Comm1.EOFChar = CType(26, Byte)
         Me.Comm1.EOFEnable = False
-        Me.Comm1.Handshaking = Comm64.FLOWTYPES.HandshakeNone
+        Me.Comm1.Handshaking = Comm64.FLOWTYPES.comNone
         Me.Comm1.InBufferSize = 4096
         Me.Comm1.InputLen = 4096
         Me.Comm1.NullDisgard = False

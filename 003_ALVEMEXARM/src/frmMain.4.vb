@@ -63,7 +63,7 @@ Partial Public Class frmMain
             If cs.bluetooth = 0 Then Comm1.PortOpen = False
 
             Comm1.Settings = "115200,n,8,1"
-            Comm1.Handshaking = Comm64.FLOWTYPES.NONE
+            Comm1.Handshaking = Comm64.FLOWTYPES.comNone
             Comm1.OutBufferSize = 1024
             Comm1.sThreshold = 1
             Comm1.InBufferSize = 4096

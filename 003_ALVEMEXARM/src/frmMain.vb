@@ -151,4 +151,94 @@ Partial Public Class frmMain
     ''' when another process holds it.
     ''' </summary>
     Private Shared _serialPort As SerialPort
+    ''' <summary>
+    ''' Sends data and waits at most a second for vastauksenPituus bytes. Returns what came, "" when
+    ''' nothing came; with vastauksenPituus 0 it returns "" at once.
+    ''' </summary>
+    Public Function lahetaData(ByVal vastauksenPituus As Integer, ByVal data As String) As String
+        Dim vastaus As String = ""
+        lahetaData64(vastauksenPituus, data)
+        If vastauksenPituus = 0 Then Return ""
+        Dim alku As Date = Now
+        Do While Comm1.InBufferCount < vastauksenPituus And (Now - alku).TotalMilliseconds < 1000
+            Thread.Sleep(10)
+        Loop
+        For Each tavu As Byte In Comm1.readBytes(vastauksenPituus)
+            vastaus = vastaus & Chr(tavu)
+        Next
+        Return vastaus
+    End Function
+
+    ''' <summary>
+    ''' Sends data, each character as the byte Asc gives, without waiting: the reply is handled in
+    ''' Comm1_OnComm.
+    ''' </summary>
+    Public Sub lahetaData64(ByVal vastauksenPituus As Integer, ByVal data As String)
+        Dim tavut(Len(data) - 1) As Byte
+        For k = 1 To Len(data)
+            tavut(k - 1) = Asc(Mid(data, k, 1)) And 255
+        Next
+        Comm1.writeBytes(tavut)
+    End Sub
+
+    ''' <summary>
+    ''' Reads the ECU version into the hidden trace list.
+    ''' </summary>
+    Sub lueVersio()
+        ListBox1.Items.Add(lahetaData(23, "v"))
+    End Sub
+
+    ''' <summary>
+    ''' After a full read: the bytes that Comm1_OnComm wrote into temp.txt at 1000 + ECU address go
+    ''' to the same addresses of the memory image.
+    ''' </summary>
+    Sub kopioiTempTiedostoMuistiin()
+        Dim tavut() As Byte = IO.File.ReadAllBytes(Application.StartupPath & "\temp.txt")
+        For k As Integer = 999 To Math.Min(tavut.Length, cs.muistiStream.Length) - 1
+            cs.muistiStream.Position = k
+            cs.muistiStream.WriteByte(tavut(k))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Opens a tuning file (the memory image as it is) into cs.muistiStream.
+    ''' </summary>
+    Public Sub avaaTiedosto()
+        OpenFileDialog1.Filter = "Alvatra (*.alv)|*.alv"
+        OpenFileDialog1.FileName = ""
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim uusi As IO.MemoryStream = memory.StreamToMemory(OpenFileDialog1.FileName)
+        If uusi Is Nothing Then Exit Sub
+        If uusi.Length < cs.muistiStream.Length Then uusi.SetLength(cs.muistiStream.Length)
+        cs.muistiStream = uusi
+        cs.tiedostoAvattu = True
+        cs.tiedostonnimiLyhyt = IO.Path.GetFileName(OpenFileDialog1.FileName)
+        lblFileName.Text = cs.tiedostonnimiLyhyt
+        lbldate.Text = IO.File.GetLastWriteTime(OpenFileDialog1.FileName).ToString
+        ' the connect code keeps the version bytes at image offsets 100 and 101
+        MyCal.EcuVersioByte1 = readInt8MemoryStream(101)
+        MyCal.EcuVersioByte2 = readInt8MemoryStream(102)
+        If MyCal.EcuVersioByte2 > 100 Then
+            MyCal.EcuVersioDouble = MyCal.EcuVersioByte1 + MyCal.EcuVersioByte2 * 0.001
+        Else
+            MyCal.EcuVersioDouble = MyCal.EcuVersioByte1 + MyCal.EcuVersioByte2 * 0.01
+        End If
+        lue_cs()
+        cs.paivitaKartat = True
+        Timer2.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Open editors store what they hold into the image, then the image is written as it is.
+    ''' </summary>
+    Public Sub tallennaTiedosto()
+        cs.tallennaKartat = True
+        Timer2.Enabled = True
+        Application.DoEvents()
+        SaveFileDialog1.Filter = "Alvatra (*.alv)|*.alv"
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        IO.File.WriteAllBytes(SaveFileDialog1.FileName, cs.muistiStream.ToArray())
+        cs.tiedostonnimiLyhyt = IO.Path.GetFileName(SaveFileDialog1.FileName)
+        lblFileName.Text = cs.tiedostonnimiLyhyt
+    End Sub
 End Class
