@@ -11,13 +11,8 @@ Public Class frmMain
     Public ports As String()
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim nimet As New List(Of String)
-        For Each nimi As String In System.IO.Ports.SerialPort.GetPortNames()
-            ' /dev/ttySn (Mono) is listed as COMn, the form the settings dialog reads
-            If nimi.StartsWith("/dev/ttyS") Then nimi = "COM" & Mid(nimi, 10)
-            nimet.Add(nimi)
-        Next
-        ports = nimet.ToArray()
+        ' /dev/ttySn (Mono) is listed as COMn, the form the settings dialog reads
+        ports = System.IO.Ports.SerialPort.GetPortNames().Select(Function(p) p.Replace("/dev/ttyS", "COM")).ToArray()
         Comm1.Settings = "115200,n,8,1"
         Comm1.rThreshold = 0
     End Sub

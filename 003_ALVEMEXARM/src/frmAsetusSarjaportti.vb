@@ -298,7 +298,7 @@ Public Class frmAsetusSarjaportti
             Me.CheckBox1.Checked = True
         End If
 
-        frmMain.ports = System.IO.Ports.SerialPort.GetPortNames()
+        frmMain.ports = System.IO.Ports.SerialPort.GetPortNames().Select(Function(p) p.Replace("/dev/ttyS", "COM")).ToArray()  ' /dev/ttySn (Mono) listed as COMn
         Try
             Me.CheckedListBox1.Items.Clear()
 
