@@ -7,12 +7,6 @@ Partial Public Class frmAnalog
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Every bar bitmap is COLWIDTH by COLHEIGHT pixels, and the value scaling divides by COLWIDTH
-    ''' as full scale.
-    ''' </summary>
-
-
-    ''' <summary>
     ''' Caption indices 0 to 13 must exist in the language array. If the array is shorter, the
     ''' exception is shown in a message box, and the captions after the failing index keep their
     ''' earlier text. The method always returns 0.

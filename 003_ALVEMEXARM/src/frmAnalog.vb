@@ -36,6 +36,8 @@ Partial Public Class frmAnalog
     ''' <summary>
     ''' Besides the cell height in pixels, this value 15 is used as a text index for row 0 and as
     ''' row 15 of C1FlexGrid1, so changing it moves those too.
+    ''' Every bar bitmap is COLWIDTH by COLHEIGHT pixels, and the value scaling divides by COLWIDTH
+    ''' as full scale.
     ''' </summary>
     Const COLHEIGHT As Int32 = 15  'ruudukon solun korkeus
     Const COLWIDTH As Int32 = 100  'ruudukon solun leveys

@@ -17,9 +17,8 @@ namespace C1.Win.C1Command
 
 	public class ClickEventArgs : EventArgs
 	{
-		public ClickEventArgs(C1Command command) { CallerLink = null; Command = command; }
+		public ClickEventArgs(C1Command command) { Command = command; }
 		public C1Command Command { get; private set; }
-		public C1CommandLink CallerLink { get; internal set; }
 	}
 
 	public delegate void ClickEventHandler(object sender, ClickEventArgs e);
