@@ -9,7 +9,7 @@ Module cs
     Public tiedostoAvattu As Boolean
     Public tiedostonnimiLyhyt As String
     Public tiedostonNimiMap As String
-    Public kieliValinta As String = "1"
+    Public kieliValinta As String = "0"
 
     ' sarjaportti
     Public sarjaPortti As String = "1"

@@ -211,7 +211,7 @@ Partial Public Class frmAnalog
 
     End Sub
 
-    Private Sub C1FlexGridAnalogDisplay_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub C1FlexGridAnalogDisplay_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1FlexGridAnalogDisplay.DoubleClick
         ' Analog display kohtaan kaksi kertaa perakkäin tehty hiiren vasemman näppäimen painallus annetaan
         ' debukkauksesta infoa. laitetaan tähän nyt aluksi vain tallennusarvujen tulostus
 

@@ -31,7 +31,7 @@ Partial Public Class frmAnalog
     ''' <summary>
     ''' This is indexed 1 to 255 by shade step, one grid style per step.
     ''' </summary>
-    Dim an_tausta_taulukko() As CellStyle
+    Dim an_tausta_taulukko(255) As CellStyle
 
     ''' <summary>
     ''' Besides the cell height in pixels, this value 15 is used as a text index for row 0 and as
@@ -50,13 +50,13 @@ Partial Public Class frmAnalog
     ''' <summary>
     ''' These are indexed 0 to ROWNUM - 1, one entry per display row.
     ''' </summary>
-    Dim adRiviTaul() As AnalogDisplay
-    Dim bmpColTaul() As Bitmap
-    Dim grpColTaul() As Graphics
+    Dim adRiviTaul(ROWNUM - 1) As AnalogDisplay
+    Dim bmpColTaul(ROWNUM - 1) As Bitmap
+    Dim grpColTaul(ROWNUM - 1) As Graphics
 
 
     Private Sub frmAnalog_DoubleClick(ByVal sender As Object, _
-            ByVal e As System.EventArgs)
+            ByVal e As System.EventArgs) Handles Me.DoubleClick
         ' Any width above COLWIDTH becomes 220 and any other width becomes 150, so repeated double
         ' clicks keep a wide splitter at 220.
         If frmMain.Splitter1.Width > COLWIDTH Then
@@ -67,7 +67,7 @@ Partial Public Class frmAnalog
     End Sub
 
     Private Sub frmAnalog_Load(ByVal sender As System.Object, _
-            ByVal e As System.EventArgs)
+            ByVal e As System.EventArgs) Handles Me.Load
 
         ' Any failing step below is skipped silently and loading goes on, so a missing text index
         ' or channel name leaves only that row unset and the timer still starts.

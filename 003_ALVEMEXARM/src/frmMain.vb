@@ -241,4 +241,89 @@ Partial Public Class frmMain
         cs.tiedostonnimiLyhyt = IO.Path.GetFileName(SaveFileDialog1.FileName)
         lblFileName.Text = cs.tiedostonnimiLyhyt
     End Sub
+
+    ''' <summary>
+    ''' Start: the language and serial port choices back from the registry, the language texts, the
+    ''' analog channels, a blank memory image and the analog panel inside Splitter1.
+    ''' </summary>
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        cs.kieliValinta = If(Microsoft.Win32.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", Nothing), cs.kieliValinta)
+        C1Command116.Checked = (cs.kieliValinta = "1")
+        C1Command118.Checked = Not C1Command116.Checked
+        cs.sarjaPortti = If(Microsoft.Win32.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\communication", "comPort", Nothing), cs.sarjaPortti)
+        cs.bluetooth = Val(If(Microsoft.Win32.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\communication", "bluetooth", Nothing), cs.bluetooth))
+
+        kielitiedot = New AppProcess
+        kielitiedot.LoadXml()
+        kielitiedot.frmMainLang()
+        ReDim nimetTaul(15)
+        kielitiedot.frmMainCodeLang()
+        kartat.kNimetTaul = kielitiedot.kartatLang
+        kartat.kNimetTaulSettings = kielitiedot.kartatLangSettings
+
+        analogFileLoad = New AnalogProcess
+        analogFileLoad.LoadAnalogXml()
+        kartat.analogChannelNames = analogFileLoad.channelNames
+        kartat.analogChannelUnits = analogFileLoad.channelUnits
+        kartat.analogChannelMin = analogFileLoad.channelMin
+        kartat.analogChannelMax = analogFileLoad.channelMax
+        kartat.analogChannelDes = analogFileLoad.channelDes
+
+        ' tyhjä muistikuva: otsikko 0..998 ja ECU:n osoitteet 0..16895
+        cs.muistiStream = New IO.MemoryStream
+        cs.muistiStream.SetLength(1000 + 16896)
+        cs.installDir = Application.StartupPath
+        cs.paaikkunanKoko = Me.Width
+
+        j = New frmAnalog
+        j.TopLevel = False
+        j.FormBorderStyle = FormBorderStyle.None
+        j.Dock = DockStyle.Fill
+        Splitter1.Controls.Add(j)
+        j.Show()
+        AddHandler Me.Disposed, AddressOf frmMain_Disposed
+    End Sub
+
+    ''' <summary>
+    ''' The status bar: port, connection, file and ECU checksums and the text the transfers leave.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        ToolStripStatusLabel4.Text = "ComPort: " & cs.sarjaPortti
+        If cs.tilaOnline Then
+            ToolStripStatusLabel3.Text = "Connection: OK"
+            ToolStripStatusLabel3.BackColor = Color.LightGreen
+            ToolStripStatusLabel2.Text = "ƒ(" & Hex(cs.checksum16stream) & " / " & Hex(cs.ecuSramCS16) & ")"
+        Else
+            ToolStripStatusLabel3.Text = "Connection: No connection"
+            ToolStripStatusLabel3.BackColor = Color.Red
+            ToolStripStatusLabel2.Text = "ƒ(" & Hex(cs.file_cs) & ")"
+        End If
+        If tilaTeksti <> "" Then
+            ToolStripStatusLabel1.Text = tilaTeksti
+            If tilaVari <> Color.Empty Then ToolStripStatusLabel1.BackColor = tilaVari
+            tilaTeksti = ""
+        End If
+        If avaaPortti Then
+            avaaPortti = False
+            If Not Comm1.PortOpen Then Comm1.CommPort = Val(cs.sarjaPortti)
+        End If
+        If naytaValikko Then
+            naytaValikko = False
+            C1MainMenu1.Refresh()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' One shot after a bulk change of the image: the open editors have seen the flags by now.
+    ''' </summary>
+    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+        Timer2.Enabled = False
+        cs.tallennaKartat = False
+        cs.paivitaKartat = False
+        lue_cs()
+    End Sub
+
+    Private Sub ToolStripStatusLabel1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel1.Click
+        C1Command53_Click(sender, Nothing)
+    End Sub
 End Class

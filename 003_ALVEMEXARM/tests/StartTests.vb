@@ -1,0 +1,37 @@
+Imports Xunit
+Imports ALVEMEX.ARM
+
+' The program keeps its state in modules and in frmMain's default instance, so the tests take turns.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class StartTests
+    ''' <summary>
+    ''' The program reads its data files beside the running exe, which for the tests is the test host.
+    ''' </summary>
+    Public Shared Sub TiedostotOhjelmanViereen()
+        For Each tiedosto In {"lang\lang_fin.xml", "lang\lang_eng.xml", "analog.xml"}
+            Dim kohde As String = IO.Path.Combine(Windows.Forms.Application.StartupPath, tiedosto.Replace("\", "/"))
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(kohde))
+            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, tiedosto.Replace("\", "/")), kohde, True)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub StartReadsTheLanguageChoiceAndLoadsTextsChannelsImageAndPanel()
+        TiedostotOhjelmanViereen()
+        For Each kieli As String In {"1", "0"}
+            Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", kieli)
+            Dim paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
+            paaikkuna.Show()
+            Assert.Equal(If(kieli = "1", "Avaa säätötiedosto", "Open tuning file"), paaikkuna.C1CommandLink37.Text)
+            Assert.Equal(kieli = "1", paaikkuna.C1Command116.Checked)
+            Assert.Equal(If(kieli = "1", "Suljetaanko ohjelma?", "Close the program?"), paaikkuna.msgClosing)
+            Assert.Equal(If(kieli = "1", "Seos: Peruskartta", "Fuel: Basic map"), kartat.kNimetTaul(0))
+            Assert.Equal("Analog 1", kartat.analogChannelNames(0))
+            Assert.True(cs.muistiStream.Length >= 999 + 16896)
+            Assert.IsType(Of frmAnalog)(paaikkuna.Splitter1.Controls(0))
+            paaikkuna.Dispose()
+            Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
+        Next
+    End Sub
+End Class
