@@ -207,14 +207,18 @@ Partial Public Class frmMain
         OpenFileDialog1.Filter = "Alvatra (*.alv)|*.alv"
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Dim uusi As IO.MemoryStream = memory.StreamToMemory(OpenFileDialog1.FileName)
+        lataaTiedosto(OpenFileDialog1.FileName)
+    End Sub
+
+    Public Sub lataaTiedosto(ByVal tiedostonNimi As String)
+        Dim uusi As IO.MemoryStream = memory.StreamToMemory(tiedostonNimi)
         If uusi Is Nothing Then Exit Sub
         If uusi.Length < cs.muistiStream.Length Then uusi.SetLength(cs.muistiStream.Length)
         cs.muistiStream = uusi
         cs.tiedostoAvattu = True
-        cs.tiedostonnimiLyhyt = IO.Path.GetFileName(OpenFileDialog1.FileName)
+        cs.tiedostonnimiLyhyt = IO.Path.GetFileName(tiedostonNimi)
         lblFileName.Text = cs.tiedostonnimiLyhyt
-        lbldate.Text = IO.File.GetLastWriteTime(OpenFileDialog1.FileName).ToString
+        lbldate.Text = IO.File.GetLastWriteTime(tiedostonNimi).ToString
         ' the connect code keeps the version bytes at image offsets 100 and 101
         MyCal.EcuVersioByte1 = readInt8MemoryStream(101)
         MyCal.EcuVersioByte2 = readInt8MemoryStream(102)
@@ -237,8 +241,12 @@ Partial Public Class frmMain
         Application.DoEvents()
         SaveFileDialog1.Filter = "Alvatra (*.alv)|*.alv"
         If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-        IO.File.WriteAllBytes(SaveFileDialog1.FileName, cs.muistiStream.ToArray())
-        cs.tiedostonnimiLyhyt = IO.Path.GetFileName(SaveFileDialog1.FileName)
+        kirjoitaTiedosto(SaveFileDialog1.FileName)
+    End Sub
+
+    Public Sub kirjoitaTiedosto(ByVal tiedostonNimi As String)
+        IO.File.WriteAllBytes(tiedostonNimi, cs.muistiStream.ToArray())
+        cs.tiedostonnimiLyhyt = IO.Path.GetFileName(tiedostonNimi)
         lblFileName.Text = cs.tiedostonnimiLyhyt
     End Sub
 

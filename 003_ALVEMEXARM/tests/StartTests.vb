@@ -21,6 +21,7 @@ Public Class StartTests
         TiedostotOhjelmanViereen()
         For Each kieli As String In {"1", "0"}
             Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", kieli)
+            Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
             Dim paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
             paaikkuna.Show()
             Assert.Equal(If(kieli = "1", "Avaa säätötiedosto", "Open tuning file"), paaikkuna.C1CommandLink37.Text)
@@ -30,8 +31,6 @@ Public Class StartTests
             Assert.Equal("Analog 1", kartat.analogChannelNames(0))
             Assert.True(cs.muistiStream.Length >= 999 + 16896)
             Assert.IsType(Of frmAnalog)(paaikkuna.Splitter1.Controls(0))
-            paaikkuna.Dispose()
-            Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
         Next
     End Sub
 End Class
