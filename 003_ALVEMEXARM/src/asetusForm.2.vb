@@ -6,7 +6,7 @@ Imports System.Object
 Partial Public Class asetusForm
 	Inherits System.Windows.Forms.Form
 
-	Private Sub C1FlexGrid1_AfterEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs)
+	Private Sub C1FlexGrid1_AfterEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles C1FlexGrid1.AfterEdit
 		Dim virhe As Exception ' Declare variable.
 		Dim kurrentti As String
 		' Skip validation while the grid is being filled, so loading does not mark the settings as
@@ -37,7 +37,7 @@ Partial Public Class asetusForm
 		End If
 	End Sub
 
-	Private Sub C1FlexGrid1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub C1FlexGrid1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.Click
 		Dim rivi, sarake As Integer
 		Dim arvo As Double
 		rivi = C1FlexGrid1.RowSel
@@ -48,7 +48,7 @@ Partial Public Class asetusForm
 		TrackBar1.Value = arvo
 	End Sub
 
-	Private Sub TrackBar1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub TrackBar1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar1.ValueChanged
 		' ValueChanged also fires on programmatic sets, so changes are flagged only in
 		' TrackBar1_Scroll.
 		dataTaulukko(C1FlexGrid1.RowSel) = TrackBar1.Value
@@ -59,23 +59,23 @@ Partial Public Class asetusForm
 		GroupBox2.Text = C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 0)
 	End Sub
 
-	Private Sub GroupBox2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub GroupBox2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox2.Enter
 
 	End Sub
 
 
-	Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
 		' Runs once, giving focus back to the grid after a delay.
 		Call C1FlexGrid1.Focus()
 		Timer2.Enabled = False
 	End Sub
 
-	Private Sub C1FlexGrid1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub C1FlexGrid1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.DoubleClick
 		groupInputText.Visible = True
 		MaskedTextBox1.Focus()
 	End Sub
 
-	Private Sub C1FlexGrid1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub C1FlexGrid1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.RowColChange
 		Dim versio2 As Integer
 
 		mahdollisetarvot.Visible = True
@@ -377,7 +377,7 @@ Partial Public Class asetusForm
 
 	End Sub
 
-	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 		' The buttons are shared by all rows, so the stored value is chosen from the label
 		' currently shown.
 		If Button1.Text = "Asetusarvo ulkoinen säätötulo" Then
@@ -394,7 +394,7 @@ Partial Public Class asetusForm
 		muutettu = True
 	End Sub
 
-	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 		muutettu = True
 		dataTaulukko(C1FlexGrid1.RowSel) = 1
 		If Button2.Text = "100 hz" Then
@@ -405,7 +405,7 @@ Partial Public Class asetusForm
 	End Sub
 
 
-	Private Sub C1FlexGrid1_SelChange(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub C1FlexGrid1_SelChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.SelChange
 		If mahdollisetArvot_napit.Visible = False Then
 			' Rows that show preset buttons are read-only in the grid, so their value can only
 			' come from a button.
@@ -416,16 +416,16 @@ Partial Public Class asetusForm
 
 	End Sub
 
-	Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
 		' Only user scrolling marks the settings as changed.
 		muutettu = True
 	End Sub
 
-	Private Sub asetusForm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub asetusForm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
 		' Clears this form's flag at its index in kartat.naytaAsetusTaulukko.
 		kartat.naytaAsetusTaulukko(asetusLomakkeenIndeksi) = False
 	End Sub
-	Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
 		muutettu = True
 		dataTaulukko(C1FlexGrid1.RowSel) = 2
@@ -436,7 +436,7 @@ Partial Public Class asetusForm
 		C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), dataTaulukko(C1FlexGrid1.RowSel)), True)
 	End Sub
 
-	Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 		muutettu = True
 		' For lmode rows the fourth option is stored as 255, not 3.
 		If C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2) = "lmode" Then
@@ -452,7 +452,7 @@ Partial Public Class asetusForm
 
 	End Sub
 
-	Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
 		muutettu = True
 		dataTaulukko(C1FlexGrid1.RowSel) = 4
 		C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), dataTaulukko(C1FlexGrid1.RowSel)), True)

@@ -30,42 +30,42 @@ Partial Public Class asetusForm
     ''' Each preset button stores its fixed code in the selected row's entry. It then shows that
     ''' code's description, looked up by the unit text in column 2.
     ''' </summary>
-    Private Sub Button6_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button6.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 5
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 6
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button8.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 7
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button9.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 8
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button10.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 9
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button12_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_ok.Click
         Try
             Dim uusiarvo As Double
             Dim rivi, sarake As Integer
@@ -203,41 +203,41 @@ Partial Public Class asetusForm
         End Try
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_cancel.Click
         ' Cancel only hides the box, so the row's value and the change flag stay as they were.
         groupInputText.Visible = False
         ' With KeyPreview on, the form receives key presses before the focused control does.
         KeyPreview = True
     End Sub
 
-    Private Sub MaskedTextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MaskedTextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaskedTextBox1.TextChanged
         ' Text that arrives while the box is hidden is discarded. Clearing it raises this event
         ' again, but the text is then already empty, so it stops there.
         If MaskedTextBox1.Visible = False Then MaskedTextBox1.Text = ""
     End Sub
 
-    Private Sub Button11_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 10
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button12_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button12_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 11
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 12
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 13
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
@@ -265,10 +265,10 @@ Partial Public Class asetusForm
         Return 0
     End Function
 
-    Private Sub groupInputText_PaddingChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub groupInputText_PaddingChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles groupInputText.PaddingChanged
     End Sub
 
-    Private Sub groupInputText_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub groupInputText_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles groupInputText.Paint
         ' This runs on every repaint. It removes one leading "e" each time and rebuilds the range
         ' hint from txtMin, txtMax and the current row's unit.
         If Mid(MaskedTextBox1.Text, 1, 1) = "e" Then
@@ -280,110 +280,110 @@ Partial Public Class asetusForm
         lblInputSelite.Text = txtMin.Text + " - " + txtMax.Text + " " + C1FlexGrid1.GetData(C1FlexGrid1.Row, 2)
     End Sub
 
-    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 14
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 15
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 16
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 17
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 18
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 19
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub groupInputText_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub groupInputText_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles groupInputText.Enter
 
     End Sub
 
-    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter
 
     End Sub
 
-    Private Sub mahdollisetArvot_napit_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mahdollisetArvot_napit_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mahdollisetArvot_napit.Enter
 
     End Sub
 
-    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 20
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 21
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 22
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 23
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 24
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 25
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 26
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 27
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _

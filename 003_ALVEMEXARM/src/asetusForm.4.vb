@@ -3,7 +3,7 @@ Imports ALVEMEX.ARM.inifile
 Partial Public Class asetusForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button29.Click
 
         muutettu = True
 
@@ -14,7 +14,7 @@ Partial Public Class asetusForm
 
     End Sub
 
-    Private Sub Button30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button30.Click
 
         muutettu = True
 

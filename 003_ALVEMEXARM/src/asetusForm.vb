@@ -16,19 +16,69 @@ Partial Public Class asetusForm
     Dim lataus As Boolean
 
     ''' <summary>
+    ''' Fills the grid from the image: one row a setting (name, value text, unit), each setting a
+    ''' word at osoiteTaulukko(i), as the pages' addresses two apart and the 65535 full scales show.
+    ''' </summary>
+    Private Sub asetusForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim otsikko As String = Text
+        nimetTaul = frmMain.kielitiedot.asetusFormLang
+        AsetaKielitiedot()
+        ' kartat tunnistaa avoimen sivun otsikon alusta "a:"
+        Text = otsikko
+        lataaAsetukset()
+    End Sub
+
+    Sub lataaAsetukset()
+        lataus = True
+        ReDim dataTaulukko(taulukonKoko)
+        C1FlexGrid1.Rows.Count = taulukonKoko + 1
+        For i As Integer = 1 To taulukonKoko
+            dataTaulukko(i) = readInt16MemoryStream(osoiteTaulukko(i))
+            C1FlexGrid1.SetData(i, 0, asetusTaulukko(i), True)
+            C1FlexGrid1.SetData(i, 2, yksikkotaulukko(i), True)
+        Next
+        For i As Integer = 1 To taulukonKoko
+            ' "0,1,2,3..." sets the units of the two rows below the cursor row
+            C1FlexGrid1.Row = i
+            C1FlexGrid1.SetData(i, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(i, 2), dataTaulukko(i)), True)
+        Next
+        C1FlexGrid1.Row = 1
+        muutettu = False
+        lataus = False
+    End Sub
+
+    ''' <summary>
+    ''' Stores the edited values into the image and, online, queues them for the ECU; follows the
+    ''' flags frmMain sets after a bulk change of the image.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        If cs.closeAllMaps Then
+            Close()
+            Exit Sub
+        End If
+        If muutettu Then
+            For i As Integer = 1 To taulukonKoko
+                If dataTaulukko(i) <> readInt16MemoryStream(osoiteTaulukko(i)) Then
+                    saveInt16MemoryStream(osoiteTaulukko(i), dataTaulukko(i))
+                    cs.lisaaLahetysjonoon(RAMosoiteTaulukko(i), int16string.int16toString(dataTaulukko(i)))
+                End If
+            Next
+            muutettu = False
+        ElseIf cs.paivitaKartat Then
+            lataaAsetukset()
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Turns a typed display value back into the stored value of the cursor row: the stored value
-    ''' (0..65535, or 0..255 for an 8-bit setting) whose naytaAsetuksenSelite text is nearest to it.
+    ''' (a word, 0..65535) whose naytaAsetuksenSelite text is nearest to it.
     ''' </summary>
     Public Function arvonSyotto(ByVal arvo As Double, ByVal tapa As Integer) As Double
         Dim rivi As Integer = C1FlexGrid1.Row
         Dim yksikko As String = C1FlexGrid1.GetData(rivi, 2)
-        Dim ylaRaja As Long = 65535
-        If rivi >= 1 And rivi <= 40 Then
-            If datanTyyppi(rivi) = 1 Then ylaRaja = 255
-        End If
         Dim paras As Long = 0
         Dim ero As Double = Double.MaxValue
-        For raaka As Long = 0 To ylaRaja
+        For raaka As Long = 0 To 65535
             Dim d As Double = Math.Abs(Val(naytaAsetuksenSelite(yksikko, raaka)) - arvo)
             If d < ero Then
                 ero = d

@@ -140,4 +140,15 @@ Module cs
         If valinta < 1 Or valinta > 4 Then Return 0
         Return 1000 + valinta
     End Function
+    ''' <summary>
+    ''' Online, queues words for the ECU address as frmAnalog's tallennaKommentit queues its block: the
+    ''' reply checksum, the word count, then "a" and the packet with its checksum. Timer10 sends it.
+    ''' </summary>
+    Public Sub lisaaLahetysjonoon(ByVal ecuOsoite As Integer, ByVal sanat As String)
+        If tilaOnline = False Then Exit Sub
+        If lahetysCircularBuffer(lahetysKirjoitusOsoitin) <> "" Then Exit Sub
+        Dim maara As String = Chr(Len(sanat) \ 2)
+        lahetysCircularBuffer(lahetysKirjoitusOsoitin) = Chr(laskeCS(sanat)) + maara + "a" + laskePakettiinCS(maara + int16string.int16toString(ecuOsoite) + sanat)
+        lahetysKirjoitusOsoitin = (lahetysKirjoitusOsoitin + 1) Mod 256
+    End Sub
 End Module

@@ -143,7 +143,11 @@ namespace C1.Win.C1FlexGrid
 			}
 		}
 
-		public int Row { get { return CurrentCell == null ? -1 : CurrentCell.RowIndex + 1; } }
+		public int Row
+		{
+			get { return CurrentCell == null ? -1 : CurrentCell.RowIndex + 1; }
+			set { if (value >= 1 && value <= RowCount) CurrentCell = this[Math.Max(Col, 0), value - 1]; }
+		}
 		public int RowSel { get { return Row; } }
 		public int Col { get { return CurrentCell == null ? -1 : CurrentCell.ColumnIndex; } }
 		public int ColSel { get { return Col; } }

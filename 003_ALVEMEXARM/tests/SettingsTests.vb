@@ -1,0 +1,80 @@
+Imports Xunit
+Imports ALVEMEX.ARM
+
+Public Class SettingsTests
+    Private ReadOnly paaikkuna As frmMain
+
+    Public Sub New()
+        StartTests.TiedostotOhjelmanViereen()
+        Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", "0")
+        paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
+        paaikkuna.Show()
+        cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
+        cs.tilaOnline = False
+    End Sub
+
+    Private Function avaaRajoittimet() As asetusForm
+        For Each sivu In paaikkuna.MdiChildren
+            sivu.Close()
+        Next
+        kartat.rajoittimet()
+        Return paaikkuna.MdiChildren.OfType(Of asetusForm).Single()
+    End Function
+
+    Private Sub odotaTallennus(ByVal sivu As asetusForm)
+        Dim alku As Date = Now
+        Do While (Now - alku).TotalMilliseconds < 3500
+            Windows.Forms.Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    <Fact>
+    Public Sub PageShowsTheImageWordsAsTexts()
+        memory.saveInt16MemoryStream(5864, 6300)
+        memory.saveInt16MemoryStream(5882, 1)
+        Dim sivu = avaaRajoittimet()
+        Assert.Equal(12, sivu.C1FlexGrid1.Rows.Count - 1)
+        Assert.Equal("6300", Trim(sivu.C1FlexGrid1.GetData(1, 1)))
+        Assert.Equal("1/min", sivu.C1FlexGrid1.GetData(1, 2))
+        Assert.Equal("Ignition", sivu.C1FlexGrid1.GetData(10, 1))
+        Assert.StartsWith("a:", sivu.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PresetAndTypedValuesAreStoredAndQueuedOnline()
+        memory.saveInt16MemoryStream(5882, 1)
+        Dim sivu = avaaRajoittimet()
+        cs.tilaOnline = True
+        cs.lahetysKirjoitusOsoitin = 0
+        cs.lahetysLukuOsoitin = 0
+        cs.tiedonsiirtoValinta = 1
+        Array.Clear(cs.lahetysCircularBuffer, 0, cs.lahetysCircularBuffer.Length)
+        sivu.C1FlexGrid1.Row = 10
+        sivu.Button1.PerformClick()
+        sivu.C1FlexGrid1.Row = 2
+        sivu.C1FlexGrid1.Focus()
+        sivu.groupInputText.Visible = True
+        sivu.MaskedTextBox1.Text = "5500"
+        sivu.Button_ok.PerformClick()
+        odotaTallennus(sivu)
+        cs.tilaOnline = False
+        Assert.Equal(0, memory.readInt16MemoryStream(5882))
+        Assert.Equal(5500, memory.readInt16MemoryStream(5866))
+        Dim jonossa = cs.lahetysCircularBuffer.Where(Function(s) s <> "").ToArray()
+        Assert.Equal(2, jonossa.Length)
+        Assert.Equal(Chr(1) & "a" & cs.laskePakettiinCS(Chr(1) & int16string.int16toString(4866) & int16string.int16toString(5500)), Mid(jonossa(0), 2))
+    End Sub
+
+    <Fact>
+    Public Sub ValueAboveTheRowsRangeIsRefused()
+        memory.saveInt16MemoryStream(5864, 6300)
+        Dim sivu = avaaRajoittimet()
+        sivu.C1FlexGrid1.Row = 1
+        sivu.C1FlexGrid1.SetData(1, 1, "70000", True)
+        GetType(asetusForm).GetMethod("C1FlexGrid1_AfterEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sivu, {Nothing, Nothing})
+        Assert.Equal("Maximum", sivu.Text)
+        odotaTallennus(sivu)
+        Assert.Equal(6300, memory.readInt16MemoryStream(5864))
+    End Sub
+End Class
