@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The map editor: one window a map or table page, the cells of the page as a grid over the memory
 ''' image. A cell shows otsikkoZmin + raw * (otsikkoZmax - otsikkoZmin) / zKoko, stored as a 16-bit
-''' word when zKoko is above 255, else as a byte, row by row from recordStart.
+''' word when zKoko is above 255, else as a byte, X by X from recordStart.
 ''' </summary>
 Public Class chartForm
     ' kartat.lataaKartasto asettaa nämä ennen Show:ta
@@ -30,8 +30,15 @@ Public Class chartForm
         Return 1
     End Function
 
+    ' X (rpm) is the outer index: the Y cells of one X are side by side, as the .map converter writes them
     Private Function osoite(ByVal x As Integer, ByVal y As Integer) As Long
-        Return recordStart + (y * kokoX + x) * tavuja()
+        Return recordStart + (x * kokoY + y) * tavuja()
+    End Function
+
+    ' the axis record's word, or the step between min and max where the page has no record
+    Private Function otsikko(ByVal i As Integer, ByVal koko As Integer, ByVal min As Double, ByVal max As Double, ByVal des As Integer, ByVal tietue As Long) As String
+        If tietue > 999 Then Return Trim(Str(readInt16MemoryStream(tietue + 2 * i)))
+        Return otsikko(i, koko, min, max, des)
     End Function
 
     Private Function naytettava(ByVal raaka As Double) As Double
@@ -52,12 +59,12 @@ Public Class chartForm
         DataGridView1.ColumnCount = kokoX
         DataGridView1.RowCount = kokoY
         For x = 0 To kokoX - 1
-            DataGridView1.Columns(x).HeaderText = otsikko(x, kokoX, otsikkoXmin, otsikkoXmax, otsikkoXdes)
+            DataGridView1.Columns(x).HeaderText = otsikko(x, kokoX, otsikkoXmin, otsikkoXmax, otsikkoXdes, recordStart_xOtsikot)
             DataGridView1.Columns(x).Width = 48
             DataGridView1.Columns(x).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
         For y = 0 To kokoY - 1
-            DataGridView1.Rows(y).HeaderCell.Value = otsikko(y, kokoY, otsikkoYmin, otsikkoYmax, otsikkoYdes)
+            DataGridView1.Rows(y).HeaderCell.Value = otsikko(y, kokoY, otsikkoYmin, otsikkoYmax, otsikkoYdes, recordStart_yOtsikot)
             For x = 0 To kokoX - 1
                 If tavuja() = 2 Then
                     DataGridView1(x, y).Value = naytettava(readInt16MemoryStream(osoite(x, y)))
@@ -83,11 +90,15 @@ Public Class chartForm
         Dim raaka As Double = Val(Replace(CStr(DataGridView1(e.ColumnIndex, e.RowIndex).Value), ",", "."))
         If otsikkoZmax <> otsikkoZmin Then raaka = (raaka - otsikkoZmin) * zKoko / (otsikkoZmax - otsikkoZmin)
         raaka = Math.Max(0, Math.Min(If(tavuja() = 2, 65535, 255), Math.Round(raaka)))
+        Dim solu As Long = osoite(e.ColumnIndex, e.RowIndex)
         If tavuja() = 2 Then
-            saveInt16MemoryStream(osoite(e.ColumnIndex, e.RowIndex), CInt(raaka))
+            saveInt16MemoryStream(solu, CInt(raaka))
         Else
-            saveInt8MemoryStream(osoite(e.ColumnIndex, e.RowIndex), CInt(raaka))
+            saveInt8MemoryStream(solu, CInt(raaka))
         End If
+        ' online the word holding the cell goes to the ECU at the same offset from muistinOsoite
+        solu = solu - ((solu - recordStart) Mod 2)
+        cs.lisaaLahetysjonoon(muistinOsoite + (solu - recordStart), int16string.int16toString(readInt16MemoryStream(solu)))
         lataus = True
         DataGridView1(e.ColumnIndex, e.RowIndex).Value = naytettava(raaka)
         lataus = False

@@ -1,0 +1,46 @@
+Imports Xunit
+Imports ALVEMEX.ARM
+
+Public Class MapTests
+    Private ReadOnly paaikkuna As frmMain
+
+    Public Sub New()
+        StartTests.TiedostotOhjelmanViereen()
+        paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
+        paaikkuna.Show()
+        For Each sivu In paaikkuna.MdiChildren
+            sivu.Close()
+        Next
+        cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
+    End Sub
+
+    <Fact>
+    Public Sub FuelMapShowsTheWordsScaledAndStoresAnEditOnlineToo()
+        memory.saveInt16MemoryStream(1000 + (26 * 2 + 3) * 2, 2500)   ' rpm-sarake 2, kuorma-rivi 3
+        memory.saveInt16MemoryStream(3756 + 4, 1500)                  ' rpm-otsikko 2
+        kartat.seosPerus()
+        Dim kartta = paaikkuna.MdiChildren.OfType(Of chartForm).Single()
+        Assert.Equal(2.5, CDbl(kartta.DataGridView1(2, 3).Value))
+        Assert.Equal("1500", kartta.DataGridView1.Columns(2).HeaderText)
+
+        cs.tilaOnline = True
+        cs.lahetysKirjoitusOsoitin = 0
+        Array.Clear(cs.lahetysCircularBuffer, 0, cs.lahetysCircularBuffer.Length)
+        kartta.DataGridView1(4, 1).Value = "3.2"
+        GetType(chartForm).GetMethod("DataGridView1_CellEndEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(kartta, {Nothing, New Windows.Forms.DataGridViewCellEventArgs(4, 1)})
+        cs.tilaOnline = False
+        Assert.Equal(3200, memory.readInt16MemoryStream(1000 + (26 * 4 + 1) * 2))
+        Assert.Equal(Chr(1) & "a" & cs.laskePakettiinCS(Chr(1) & int16string.int16toString(0 + (26 * 4 + 1) * 2) & int16string.int16toString(3200)), Mid(cs.lahetysCircularBuffer(0), 2))
+    End Sub
+
+    <Fact>
+    Public Sub OneRowPageShowsOneRow()
+        For k = 0 To 25
+            memory.saveInt16MemoryStream(3756 + 2 * k, 500 + 300 * k)
+        Next
+        kartat.kartastojenRPMpisteet()
+        Dim kartta = paaikkuna.MdiChildren.OfType(Of chartForm).Single()
+        Assert.Equal(1, kartta.DataGridView1.RowCount)
+        Assert.Equal(26, kartta.DataGridView1.ColumnCount)
+    End Sub
+End Class
