@@ -77,8 +77,12 @@ Public Class chartForm
         lataus = False
     End Sub
 
+    Dim valilehti As TabPage
+
     Private Sub chartForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         lataaKartta()
+        valilehti = New TabPage(Trim(Text))
+        frmMain.AddTabPage(valilehti)
         Timer1.Enabled = True
     End Sub
 
@@ -89,33 +93,87 @@ Public Class chartForm
         If lataus Then Exit Sub
         Dim raaka As Double = Val(Replace(CStr(DataGridView1(e.ColumnIndex, e.RowIndex).Value), ",", "."))
         If otsikkoZmax <> otsikkoZmin Then raaka = (raaka - otsikkoZmin) * zKoko / (otsikkoZmax - otsikkoZmin)
-        raaka = Math.Max(0, Math.Min(If(tavuja() = 2, 65535, 255), Math.Round(raaka)))
-        Dim solu As Long = osoite(e.ColumnIndex, e.RowIndex)
+        tallennaSolu(e.ColumnIndex, e.RowIndex, raaka)
+    End Sub
+
+    ''' <summary>
+    ''' + and - change the selected cells by muutosNappaimenVaikutus, Page Up and Page Down by
+    ''' pageNappaimenVaikutus stored steps.
+    ''' </summary>
+    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles DataGridView1.KeyDown
+        Dim askel As Integer
+        Select Case e.KeyCode
+            Case Keys.Add, Keys.Oemplus
+                askel = muutosNappaimenVaikutus
+            Case Keys.Subtract, Keys.OemMinus
+                askel = -muutosNappaimenVaikutus
+            Case Keys.PageUp
+                askel = pageNappaimenVaikutus
+            Case Keys.PageDown
+                askel = -pageNappaimenVaikutus
+            Case Else
+                Exit Sub
+        End Select
+        For Each solu As DataGridViewCell In DataGridView1.SelectedCells
+            If tavuja() = 2 Then
+                tallennaSolu(solu.ColumnIndex, solu.RowIndex, readInt16MemoryStream(osoite(solu.ColumnIndex, solu.RowIndex)) + askel)
+            Else
+                tallennaSolu(solu.ColumnIndex, solu.RowIndex, readInt8MemoryStream(osoite(solu.ColumnIndex, solu.RowIndex)) + askel)
+            End If
+        Next
+        e.Handled = True
+    End Sub
+
+    ''' <summary>
+    ''' Stores a cell's raw value, kept within 0..zKoko, into the image at once; online the word
+    ''' holding the cell is also queued for the ECU at the same offset from muistinOsoite.
+    ''' </summary>
+    Sub tallennaSolu(ByVal x As Integer, ByVal y As Integer, ByVal raaka As Double)
+        raaka = Math.Max(0, Math.Min(If(tavuja() = 2, 65535, 255), Math.Min(zKoko, Math.Round(raaka))))
+        Dim solu As Long = osoite(x, y)
         If tavuja() = 2 Then
             saveInt16MemoryStream(solu, CInt(raaka))
         Else
             saveInt8MemoryStream(solu, CInt(raaka))
         End If
-        ' online the word holding the cell goes to the ECU at the same offset from muistinOsoite
         solu = solu - ((solu - recordStart) Mod 2)
         cs.lisaaLahetysjonoon(muistinOsoite + (solu - recordStart), int16string.int16toString(readInt16MemoryStream(solu)))
         lataus = True
-        DataGridView1(e.ColumnIndex, e.RowIndex).Value = naytettava(raaka)
+        DataGridView1(x, y).Value = naytettava(raaka)
         lataus = False
     End Sub
 
     ''' <summary>
-    ''' Follows the flags that frmMain sets after a bulk change of the image.
+    ''' Follows the flags that frmMain sets after a bulk change of the image; on a 26 x 26 map shows
+    ''' the live cell of the analog frame (bytes 32 and 31: column and row) and the datalog's marks.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If cs.closeAllMaps Then
             Me.Close()
+            Exit Sub
         ElseIf cs.paivitaKartat Then
             lataaKartta()
         End If
+        If kokoX <> 26 Or kokoY <> 26 Then Exit Sub
+        Dim x1 As Integer = -1, y1 As Integer = -1
+        If cs.tilaOnline And cs.analogiaTavuina IsNot Nothing Then
+            If cs.analogiaTavuina.Length >= 32 Then
+                x1 = cs.analogiaTavuina(31)
+                y1 = cs.analogiaTavuina(30)
+            End If
+        End If
+        For x = 0 To 25
+            For y = 0 To 25
+                Dim vari As Color = DataGridView1.DefaultCellStyle.BackColor
+                If cs.tiedonkeruuMerkkausTaulukko(x, y) Then vari = Color.LightSkyBlue
+                If x = x1 And y = y1 Then vari = Color.Orange
+                If DataGridView1(x, y).Style.BackColor <> vari Then DataGridView1(x, y).Style.BackColor = vari
+            Next
+        Next
     End Sub
 
     Private Sub chartForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         kartat.lataaKarttaTaulukko(kartanIndeksi) = False
+        If valilehti IsNot Nothing Then frmMain.RemoveTabPage(valilehti)
     End Sub
 End Class
