@@ -28,7 +28,7 @@ Public Class frmAsetusSarjaportti
             ' A reply of 13 characters or fewer skips the bootloader request and is then judged as
             ' a bootloader reply below.
             If Len(tulos) > 13 Then
-                If Mid(tulos, 1, 11) = "AlvatraARM32" Then 'jos AlvatraARM32 palautetaan
+                If Mid(tulos, 1, 11) = "AlvatraARM3" Then 'jos AlvatraARM32 palautetaan
                     Debug.WriteLine(tulos)
                     ' Each version byte is shown as its character code, and Str puts a space
                     ' before positive numbers, so bytes 2 and 5 read " 2. 5".
@@ -50,7 +50,7 @@ Public Class frmAsetusSarjaportti
                 Exit Sub
             End If
             If tulos = "" Then
-            ElseIf tulos = "a" Or Mid(tulos, 1, 11) = "AlvatraARMBL" Then 'go bootloader palautettu...
+            ElseIf tulos = "a" Or Mid(tulos, 1, 11) = "AlvatraARMB" Then 'go bootloader palautettu...
                 ' A lone "a" means the unit went to its bootloader, and the version must be asked
                 ' for separately.
                 If Len(tulos) = 1 Then
@@ -58,7 +58,7 @@ Public Class frmAsetusSarjaportti
                 Else
 
                 End If
-                If Mid(tulos, 1, 11) = "AlvatraARMBL" Then 'jos AlvatraARMBL palautetaan
+                If Mid(tulos, 1, 11) = "AlvatraARMB" Then 'jos AlvatraARMBL palautetaan
                     If Len(tulos) = 13 Then
                         Debug.WriteLine(tulos)
                         BLversio = Str(Asc(Mid(tulos, 12, 1))) & "." & Str(Asc(Mid(tulos, 13, 1)))

@@ -34,6 +34,8 @@ Public Class frmMain
         For k = 1 To Len(data)
             tavut(k - 1) = Asc(Mid(data, k, 1)) And 255
         Next
+        ' a reply left from an earlier request is not this one's
+        Comm1.InBufferCount = 0
         Comm1.writeBytes(tavut)
         Dim vastaus As String = ""
         If vastauksenPituus = 0 Then Return ""

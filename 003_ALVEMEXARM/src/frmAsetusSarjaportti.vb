@@ -95,7 +95,7 @@ Public Class frmAsetusSarjaportti
             Dim ss As String = frmMain.lahetaData(23, "v")
 
 
-            If Mid(ss, 1, 11) = "AlvatraARM32" Then
+            If Mid(ss, 1, 11) = "AlvatraARM3" Then
 
             Else
                 MsgBox(nimetTaul(4))

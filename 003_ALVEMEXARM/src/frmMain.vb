@@ -157,6 +157,8 @@ Partial Public Class frmMain
     ''' </summary>
     Public Function lahetaData(ByVal vastauksenPituus As Integer, ByVal data As String) As String
         Dim vastaus As String = ""
+        ' a reply left from an earlier request is not this one's
+        Comm1.InBufferCount = 0
         lahetaData64(vastauksenPituus, data)
         If vastauksenPituus = 0 Then Return ""
         Dim alku As Date = Now
@@ -178,6 +180,8 @@ Partial Public Class frmMain
         For k = 1 To Len(data)
             tavut(k - 1) = Asc(Mid(data, k, 1)) And 255
         Next
+        ' the Bluetooth connect leaves the port for the first send to open
+        If Comm1.PortOpen = False Then Comm1.PortOpen = True
         Comm1.writeBytes(tavut)
     End Sub
 

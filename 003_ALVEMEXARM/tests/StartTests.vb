@@ -8,6 +8,20 @@ Public Class StartTests
     ''' <summary>
     ''' The program reads its data files beside the running exe, which for the tests is the test host.
     ''' </summary>
+    ''' <summary>
+    ''' Answers the program's message boxes with their default button, as a user would.
+    ''' </summary>
+    Public Shared Function ViestitKuitataan() As Windows.Forms.Timer
+        Dim ajastin As New Windows.Forms.Timer With {.Interval = 300}
+        AddHandler ajastin.Tick, Sub()
+                                     For Each ikkuna In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToArray()
+                                         If ikkuna.GetType().Name.Contains("MessageBox") Then ikkuna.Close()
+                                     Next
+                                 End Sub
+        ajastin.Start()
+        Return ajastin
+    End Function
+
     Public Shared Sub TiedostotOhjelmanViereen()
         For Each tiedosto In {"lang\lang_fin.xml", "lang\lang_eng.xml", "analog.xml"}
             Dim kohde As String = IO.Path.Combine(Windows.Forms.Application.StartupPath, tiedosto.Replace("\", "/"))

@@ -1,0 +1,101 @@
+Imports Xunit
+Imports ALVEMEX.ARM
+
+' Against the ECU stand-in (stubs/ecu/start.sh) on /dev/ttyS42; needs socat and the modem-line shim.
+Public Class EcuLinkTests
+    Implements IDisposable
+    Const Portti As Integer = 42
+    Private ReadOnly paaikkuna As frmMain
+    Private ReadOnly muisti As String = IO.Path.GetTempFileName()
+    Private ReadOnly prosessit As New List(Of Integer)
+    Private ReadOnly ecunMuisti(16895) As Byte
+    Private ReadOnly kuittaus As Windows.Forms.Timer = StartTests.ViestitKuitataan()
+
+    Public Sub New()
+        StartTests.TiedostotOhjelmanViereen()
+        Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", "0")
+        For k = 0 To ecunMuisti.Length - 1
+            ecunMuisti(k) = CByte((k * 13) Mod 251)
+        Next
+        IO.File.WriteAllBytes(muisti, ecunMuisti)
+        Dim skripti As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/ecu/start.sh"))
+        Dim kaynnistys = Process.Start(New ProcessStartInfo("bash", """" & skripti & """ " & Portti & " " & muisti) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        For Each osa In kaynnistys.StandardOutput.ReadLine().Split(" "c).Where(Function(s) s.StartsWith("socat=") Or s.StartsWith("ecu="))
+            prosessit.Add(CInt(osa.Split("="c)(1)))
+        Next
+        paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
+        paaikkuna.Show()
+        cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        kuittaus.Dispose()
+        paaikkuna.Timer4.Enabled = False
+        paaikkuna.Timer9.Enabled = False
+        cs.tilaOnline_valinta = False
+        cs.tilaOnline = False
+        paaikkuna.Comm1.PortOpen = False
+        For Each p In prosessit
+            Try
+                Process.GetProcessById(p).Kill()
+            Catch
+            End Try
+        Next
+        IO.File.Delete(muisti)
+    End Sub
+
+    Private Shared Sub odota(ByVal valmis As Func(Of Boolean), ByVal sekunnit As Integer)
+        Dim alku As Date = Now
+        Do While Not valmis() And (Now - alku).TotalSeconds < sekunnit
+            Windows.Forms.Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    Private Function yhdista() As frmAsetusSarjaportti
+        Dim asetus As New frmAsetusSarjaportti
+        asetus.MdiParent = paaikkuna
+        asetus.Show()
+        asetus.CheckedListBox1.SetItemChecked(asetus.CheckedListBox1.Items.IndexOf("COM" & Portti), True)
+        asetus.Button1.PerformClick()
+        Return asetus
+    End Function
+
+    <Fact>
+    Public Sub ConnectReadsTheVersionSerialNumberAndModelAndOfflineEndsIt()
+        Dim asetus = yhdista()
+        Assert.Equal(7.7, MyCal.EcuVersioDouble, 3)
+        Assert.Equal("7. 70", Trim(cs.swVersio))
+        Assert.True(cs.KeruuModedefault)
+        Assert.Equal(12345, CInt(cs.sarjanumero))
+        Assert.Equal("ONLINE", paaikkuna.ToolStripStatusLabel1.Text)
+        odota(Function() cs.tilaOnline, 5)
+        Assert.True(cs.tilaOnline)
+        asetus.Button2.PerformClick()
+        Assert.Equal("OFFLINE", paaikkuna.ToolStripStatusLabel1.Text)
+        Assert.False(cs.tilaOnline)
+    End Sub
+
+    <Fact>
+    Public Sub ReadAllFillsTheImageAndSendAllFillsTheEcu()
+        yhdista()
+        paaikkuna.C1Command111.PerformClick()
+        odota(Function() memory.readInt8MemoryStream(1000 + 13631) = ecunMuisti(13631), 60)
+        ' after a read Timer13 compares the checksums once more (and Timer9 once after connecting)
+        odota(Function() False, 7)
+        For k = 0 To 13631
+            Assert.Equal(ecunMuisti(k), CByte(memory.readInt8MemoryStream(1000 + k)))
+        Next
+
+        memory.saveInt16MemoryStream(1000 + 5866, 6100)
+        Dim alkuaika As Date = IO.File.GetLastWriteTime(muisti)
+        paaikkuna.C1Command110.PerformClick()
+        odota(Function() IO.File.GetLastWriteTime(muisti) <> alkuaika, 90)
+        Threading.Thread.Sleep(300)
+        Dim tallennettu() As Byte = IO.File.ReadAllBytes(muisti)
+        Assert.Equal(6100, tallennettu(5866) * 256 + tallennettu(5867))
+        For k = 0 To 16639
+            Assert.Equal(CByte(memory.readInt8MemoryStream(1000 + k)), tallennettu(k))
+        Next
+    End Sub
+End Class
