@@ -54,7 +54,10 @@ Public Class frmMain
     ''' </summary>
     Public Sub avaaTiedosto()
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Dim nimi As String = OpenFileDialog1.FileName
+        ohjelmoi(OpenFileDialog1.FileName)
+    End Sub
+
+    Public Sub ohjelmoi(ByVal nimi As String)
         Dim tiedosto() As Byte = IO.File.ReadAllBytes(nimi)
         Dim lohkoja As Integer = (tiedosto.Length + 63) \ 64
         Label1.Text = IO.Path.GetFileName(nimi)
