@@ -879,11 +879,11 @@ Public Class frmSetup
 
     End Sub
 
-    Private Sub ComboBox1_GotFocus(sender As Object, e As EventArgs)
+    Private Sub ComboBox1_GotFocus(sender As Object, e As EventArgs) Handles ComboBox1.GotFocus
         Timer3.Enabled = False
     End Sub
 
-    Private Sub ComboBox1_LostFocus(sender As Object, e As EventArgs)
+    Private Sub ComboBox1_LostFocus(sender As Object, e As EventArgs) Handles ComboBox1.LostFocus
         Timer3.Enabled = True
     End Sub
 
@@ -1016,7 +1016,7 @@ Public Class frmSetup
     ''' The lambda tables are built, not read from file: 26 words from the AFR range over a 0..25
     ''' scale. Custom (index 3) writes nothing.
     ''' </summary>
-    Private Sub Button7_Click(sender As Object, e As EventArgs)
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         Timer3.Enabled = False
 
         On Error Resume Next
@@ -1151,7 +1151,7 @@ Public Class frmSetup
     End Sub
 
 
-    Private Sub btnLambdaLinearization_Click(sender As Object, e As EventArgs)
+    Private Sub btnLambdaLinearization_Click(sender As Object, e As EventArgs) Handles btnLambdaLinearization.Click
         kartat.lambdaAnturiLaajakaista()
     End Sub
 

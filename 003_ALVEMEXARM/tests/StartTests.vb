@@ -23,11 +23,13 @@ Public Class StartTests
     End Function
 
     Public Shared Sub TiedostotOhjelmanViereen()
-        For Each tiedosto In {"lang\lang_fin.xml", "lang\lang_eng.xml", "analog.xml"}
-            Dim kohde As String = IO.Path.Combine(Windows.Forms.Application.StartupPath, tiedosto.Replace("\", "/"))
-            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(kohde))
-            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, tiedosto.Replace("\", "/")), kohde, True)
+        For Each kansio In {"lang", "sensors"}
+            IO.Directory.CreateDirectory(IO.Path.Combine(Windows.Forms.Application.StartupPath, kansio))
+            For Each tiedosto In IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, kansio))
+                IO.File.Copy(tiedosto, IO.Path.Combine(Windows.Forms.Application.StartupPath, kansio, IO.Path.GetFileName(tiedosto)), True)
+            Next
         Next
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "analog.xml"), IO.Path.Combine(Windows.Forms.Application.StartupPath, "analog.xml"), True)
     End Sub
 
     <Fact>

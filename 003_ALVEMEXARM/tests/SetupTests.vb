@@ -1,0 +1,60 @@
+Imports Xunit
+Imports ALVEMEX.ARM
+
+Public Class SetupTests
+    Private ReadOnly ohjattu As frmSetup
+    Private ReadOnly kuittaus As Windows.Forms.Timer = StartTests.ViestitKuitataan()
+
+    Public Sub New()
+        StartTests.TiedostotOhjelmanViereen()
+        Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain.Show()
+        cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
+        For kanava = 0 To 3
+            memory.saveInt8MemoryStream(13658 + 16 * kanava, Asc("1"))   ' desimaalit
+        Next
+        ohjattu = New frmSetup
+        ohjattu.Show()
+    End Sub
+
+    <Fact>
+    Public Sub SensorPresetWritesTheFilesWordsAtTheCodesAddresses()
+        Dim otsikot() As String = IO.File.ReadAllLines(IO.Path.Combine(cs.installDir, "sensors", "bosch_voltage_headers.txt"))
+        Dim skaala() As String = IO.File.ReadAllLines(IO.Path.Combine(cs.installDir, "sensors", "bosch_linearization.txt"))
+        ohjattu.ComboBox2.SelectedIndex = 1
+        ' the preset button lies on a tab that is not shown
+        GetType(frmSetup).GetMethod("Button5_Click_1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ohjattu, {ohjattu.Button5, EventArgs.Empty})
+        For k = 0 To 25
+            Assert.Equal(CInt(otsikot(k)), memory.readInt16MemoryStream(4616 + 2 * k))
+            Assert.Equal(CInt(skaala(k)), memory.readInt16MemoryStream(4500 + 2 * k))
+        Next
+        ohjattu.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DatalogChannelNameIsKeptInItsRecord()
+        ' Timer2 fills the channel boxes from the image first
+        Dim alku As Date = Now
+        Do While (Now - alku).TotalSeconds < 2
+            Windows.Forms.Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Dim nimi = ohjattu.TabPage1.Controls.OfType(Of Windows.Forms.TextBox)().First(Function(t) t.Name = "name" And t.TabIndex = 0)
+        nimi.Text = "BOOST"
+        GetType(frmSetup).GetMethod("textboxNameTable_changed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ohjattu, {nimi, EventArgs.Empty})
+        Assert.Equal("BOOST   ", cs.readStringFromStream(13646, 13653))
+        ohjattu.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TpsCalibrationWritesTheHeaderRampBetweenTheTwoVoltages()
+        ohjattu.CheckBox1.Checked = False
+        ohjattu.CheckBox2.Checked = True
+        ohjattu.CheckBox3.Checked = False
+        ohjattu.TextBox1.Text = "0.5"
+        ohjattu.TextBox2.Text = "4.5"
+        ohjattu.Button3.PerformClick()
+        Assert.Equal(CInt(Math.Round(0.5 / 5 * 65535)), memory.readInt16MemoryStream(3704))
+        Assert.Equal(CInt(Math.Round(4.5 / 5 * 65535)), memory.readInt16MemoryStream(3704 + 50))
+        ohjattu.Close()
+    End Sub
+End Class
