@@ -98,4 +98,20 @@ Public Class EcuLinkTests
             Assert.Equal(CByte(memory.readInt8MemoryStream(1000 + k)), tallennettu(k))
         Next
     End Sub
+    <Fact>
+    Public Sub DatalogReadPutsTheEcusRecordsIntoKeruuAndOpensTheViewer()
+        yhdista()
+        Dim keruu As String = IO.Path.Combine(Windows.Forms.Application.StartupPath, "keruu.txt")
+        paaikkuna.C1Command106.PerformClick()
+        odota(Function() Windows.Forms.Application.OpenForms.OfType(Of frmTkeruu).Any(), 30)
+        Assert.True(Windows.Forms.Application.OpenForms.OfType(Of frmTkeruu).Any())
+        Dim loki() As Byte = IO.File.ReadAllBytes(keruu)
+        Assert.Equal(999 + 256 * 16, loki.Length)
+        For tietue = 0 To 255
+            Assert.Equal(99, CInt(loki(999 + 16 * tietue)))     ' VCC
+        Next
+        For Each katselu In Windows.Forms.Application.OpenForms.OfType(Of frmTkeruu).ToArray()
+            katselu.Close()
+        Next
+    End Sub
 End Class

@@ -7,6 +7,7 @@
 //   a n A .. n words written at A; 4-byte ack whose last byte is laskeCS of the words
 //   x        end of a full write: the memory is kept in the memory file, if one was given
 //   t/m A    datalog block A (units of 128 bytes): 'c' + 8 x 128 bytes with a byte between; 'd' at the end
+//            (256 records of 16 bytes, the .dt2 layout, from the simulated engine)
 //   u        datalog counter reset
 //   gobl     into the bootloader: "a"; there v answers "AlvatraARMB" + 1.2,
 //            w B + 64 bytes (1-byte ack laskeCS), c N + file checksum (2-byte count of blocks kept)
@@ -121,7 +122,14 @@ class Ecu
 			case 'm':
 			{
 				int at = Word(Take(2), 0) * 128;
-				if (at + 1024 > datalog.Count) { Send(Text("d")); break; }
+				if (at + 1024 > datalog.Count)
+				{
+					// the end, as long as a block: the program reads a reply only past its threshold (up to 70 bytes)
+					byte[] end = new byte[1032];
+					end[0] = (byte)'d';
+					Send(end);
+					break;
+				}
 				var block = new List<byte> { (byte)'c' };
 				for (int chunk = 0; chunk < 8; chunk++)
 				{
