@@ -23,8 +23,12 @@ Public Class EcuLinkTests
         For Each osa In kaynnistys.StandardOutput.ReadLine().Split(" "c).Where(Function(s) s.StartsWith("socat=") Or s.StartsWith("ecu="))
             prosessit.Add(CInt(osa.Split("="c)(1)))
         Next
+        Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
         paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
         paaikkuna.Show()
+        cs.tiedonsiirtoValinta = 0
+        cs.lahetysKirjoitusOsoitin = 0
+        cs.lahetysLukuOsoitin = 0
         cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
     End Sub
 
@@ -35,6 +39,8 @@ Public Class EcuLinkTests
         cs.tilaOnline_valinta = False
         cs.tilaOnline = False
         paaikkuna.Comm1.PortOpen = False
+        ' a fresh main window for the next test: this one's timers would use the port again
+        Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
         For Each p In prosessit
             Try
                 Process.GetProcessById(p).Kill()

@@ -200,14 +200,14 @@ class Ecu
 	{
 		double t = (DateTime.Now - started).TotalSeconds;
 		byte[] f = new byte[74];
-		Put(f, 2, (int)(Throttle(t) / 5 * 65535));
-		Put(f, 4, 30000);
-		Put(f, 6, 25 * 256);
-		f[7] = (byte)(Coolant(t) + 50);
-		Put(f, 12, 80 * 256);
+		Put(f, 2, (int)(Throttle(t) * 13107));          // V
+		Put(f, 4, 31583);                               // 1.00 bar
+		Put(f, 6, 250);                                 // intake air 25.0 oC
+		Put(f, 8, (int)(Coolant(t) * 10));              // engine 0.1 oC
+		Put(f, 12, 800);                                // oil 80.0 oC
 		f[13] = 125;
-		f[15] = 128;
-		f[16] = (byte)(Lambda(t) / 0.09765625);
+		f[15] = 45;
+		f[16] = (byte)(Lambda(t) * 10.24);              // wideband AFR
 		Put(f, 26, (int)Rpm(t));
 		Put(f, 28, 2500);
 		f[30] = (byte)(Throttle(t) / 5 * 25);
