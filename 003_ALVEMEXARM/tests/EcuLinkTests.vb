@@ -13,6 +13,7 @@ Public Class EcuLinkTests
 
     Public Sub New()
         StartTests.TiedostotOhjelmanViereen()
+        StartTests.Offline()
         Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", "0")
         For k = 0 To ecunMuisti.Length - 1
             ecunMuisti(k) = CByte((k * 13) Mod 251)
@@ -36,8 +37,7 @@ Public Class EcuLinkTests
         kuittaus.Dispose()
         paaikkuna.Timer4.Enabled = False
         paaikkuna.Timer9.Enabled = False
-        cs.tilaOnline_valinta = False
-        cs.tilaOnline = False
+        StartTests.Offline()
         paaikkuna.Comm1.PortOpen = False
         ' a fresh main window for the next test: this one's timers would use the port again
         Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing

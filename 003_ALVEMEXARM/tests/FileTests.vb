@@ -6,6 +6,7 @@ Public Class FileTests
 
     Public Sub New()
         StartTests.TiedostotOhjelmanViereen()
+        StartTests.Offline()
         paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
         paaikkuna.Show()
     End Sub

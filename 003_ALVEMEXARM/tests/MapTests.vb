@@ -6,6 +6,7 @@ Public Class MapTests
 
     Public Sub New()
         StartTests.TiedostotOhjelmanViereen()
+        StartTests.Offline()
         paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
         paaikkuna.Show()
         For Each sivu In paaikkuna.MdiChildren
@@ -31,6 +32,7 @@ Public Class MapTests
         cs.tilaOnline = False
         Assert.Equal(3200, memory.readInt16MemoryStream(1000 + (26 * 4 + 1) * 2))
         Assert.Equal(Chr(1) & "a" & cs.laskePakettiinCS(Chr(1) & int16string.int16toString(0 + (26 * 4 + 1) * 2) & int16string.int16toString(3200)), Mid(cs.lahetysCircularBuffer(0), 2))
+        StartTests.Offline()
     End Sub
 
     <Fact>

@@ -10,11 +10,11 @@ Public Class ReadRetryTests
     <Fact>
     Public Sub DamagedReadPacketIsRequestedAgain()
         StartTests.TiedostotOhjelmanViereen()
+        StartTests.Offline()
         Dim skripti As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/serial/pty-pair.sh"))
         Dim kaynnistys = Process.Start(New ProcessStartInfo("bash", """" & skripti & """ " & Portti & " " & Kauka) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim rivi As String = kaynnistys.StandardOutput.ReadLine()
         Dim socat = Process.GetProcessById(CInt(rivi.Substring(rivi.LastIndexOf("="c) + 1)))
-        Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
         Dim paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
         paaikkuna.Show()
         cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
@@ -70,7 +70,8 @@ Public Class ReadRetryTests
             vastaa(oikea)
             Assert.Equal("r" & Chr(0) & Chr(64), pyynto())
         Finally
-            Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
+            StartTests.Offline()
+            paaikkuna.Comm1.PortOpen = False
             socat.Kill()
         End Try
     End Sub

@@ -6,6 +6,7 @@ Public Class SettingsTests
 
     Public Sub New()
         StartTests.TiedostotOhjelmanViereen()
+        StartTests.Offline()
         Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", "0")
         paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
         paaikkuna.Show()
@@ -64,6 +65,7 @@ Public Class SettingsTests
         Dim jonossa = cs.lahetysCircularBuffer.Where(Function(s) s <> "").ToArray()
         Assert.Equal(2, jonossa.Length)
         Assert.Equal(Chr(1) & "a" & cs.laskePakettiinCS(Chr(1) & int16string.int16toString(4866) & int16string.int16toString(5500)), Mid(jonossa(0), 2))
+        StartTests.Offline()
     End Sub
 
     <Fact>

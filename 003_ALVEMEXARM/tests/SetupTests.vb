@@ -7,6 +7,7 @@ Public Class SetupTests
 
     Public Sub New()
         StartTests.TiedostotOhjelmanViereen()
+        StartTests.Offline()
         Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain.Show()
         cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
         For kanava = 0 To 3

@@ -22,6 +22,18 @@ Public Class StartTests
         Return ajastin
     End Function
 
+    ''' <summary>
+    ''' Offline with an empty send queue, so no timer of the main window sends on a port that is gone.
+    ''' </summary>
+    Public Shared Sub Offline()
+        cs.tilaOnline = False
+        cs.tilaOnline_valinta = False
+        cs.tiedonsiirtoValinta = 0
+        cs.lahetysKirjoitusOsoitin = 0
+        cs.lahetysLukuOsoitin = 0
+        Array.Clear(cs.lahetysCircularBuffer, 0, cs.lahetysCircularBuffer.Length)
+    End Sub
+
     Public Shared Sub TiedostotOhjelmanViereen()
         For Each kansio In {"lang", "sensors"}
             IO.Directory.CreateDirectory(IO.Path.Combine(Windows.Forms.Application.StartupPath, kansio))
