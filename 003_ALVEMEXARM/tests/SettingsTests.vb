@@ -49,8 +49,8 @@ Public Class SettingsTests
         cs.tilaOnline = True
         cs.lahetysKirjoitusOsoitin = 0
         cs.lahetysLukuOsoitin = 0
-        cs.tiedonsiirtoValinta = 1
-        Array.Clear(cs.lahetysCircularBuffer, 0, cs.lahetysCircularBuffer.Length)
+        ' no ECU here: the main window's sender stays still and the queue keeps what was put in it
+        paaikkuna.Timer10.Enabled = False
         sivu.C1FlexGrid1.Row = 10
         sivu.Button1.PerformClick()
         sivu.C1FlexGrid1.Row = 2
@@ -60,6 +60,7 @@ Public Class SettingsTests
         sivu.Button_ok.PerformClick()
         odotaTallennus(sivu)
         cs.tilaOnline = False
+        paaikkuna.Timer10.Enabled = True
         Assert.Equal(0, memory.readInt16MemoryStream(5882))
         Assert.Equal(5500, memory.readInt16MemoryStream(5866))
         Dim jonossa = cs.lahetysCircularBuffer.Where(Function(s) s <> "").ToArray()
