@@ -49,8 +49,6 @@ Public Class SettingsTests
         cs.tilaOnline = True
         cs.lahetysKirjoitusOsoitin = 0
         cs.lahetysLukuOsoitin = 0
-        ' no ECU here: the main window's sender stays still and the queue keeps what was put in it
-        paaikkuna.Timer10.Enabled = False
         sivu.C1FlexGrid1.Row = 10
         sivu.Button1.PerformClick()
         sivu.C1FlexGrid1.Row = 2
@@ -58,9 +56,9 @@ Public Class SettingsTests
         sivu.groupInputText.Visible = True
         sivu.MaskedTextBox1.Text = "5500"
         sivu.Button_ok.PerformClick()
-        odotaTallennus(sivu)
+        ' the form's 3 s store, at once: no ECU is here to take the queue, so no message is pumped meanwhile
+        GetType(asetusForm).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sivu, {Nothing, EventArgs.Empty})
         cs.tilaOnline = False
-        paaikkuna.Timer10.Enabled = True
         Assert.Equal(0, memory.readInt16MemoryStream(5882))
         Assert.Equal(5500, memory.readInt16MemoryStream(5866))
         Dim jonossa = cs.lahetysCircularBuffer.Where(Function(s) s <> "").ToArray()
