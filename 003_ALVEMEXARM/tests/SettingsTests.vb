@@ -50,12 +50,12 @@ Public Class SettingsTests
         cs.lahetysKirjoitusOsoitin = 0
         cs.lahetysLukuOsoitin = 0
         sivu.C1FlexGrid1.Row = 10
-        sivu.Button1.PerformClick()
+        GetType(asetusForm).GetMethod("Button1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sivu, {sivu.Button1, EventArgs.Empty})
         sivu.C1FlexGrid1.Row = 2
         sivu.C1FlexGrid1.Focus()
         sivu.groupInputText.Visible = True
         sivu.MaskedTextBox1.Text = "5500"
-        sivu.Button_ok.PerformClick()
+        GetType(asetusForm).GetMethod("Button12_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sivu, {sivu.Button_ok, EventArgs.Empty})
         ' the form's 3 s store, at once: no ECU is here to take the queue, so no message is pumped meanwhile
         GetType(asetusForm).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sivu, {Nothing, EventArgs.Empty})
         cs.tilaOnline = False
