@@ -46,6 +46,9 @@ Public Class SettingsTests
     Public Sub PresetAndTypedValuesAreStoredAndQueuedOnline()
         memory.saveInt16MemoryStream(5882, 1)
         Dim sivu = avaaRajoittimet()
+        odotaTallennus(sivu)
+        sivu.C1FlexGrid1.Row = 10
+        Assert.Equal(10, sivu.C1FlexGrid1.RowSel)
         cs.tilaOnline = True
         cs.lahetysKirjoitusOsoitin = 0
         cs.lahetysLukuOsoitin = 0
