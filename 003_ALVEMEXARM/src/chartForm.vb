@@ -35,6 +35,12 @@ Public Class chartForm
         Return recordStart + (x * kokoY + y) * tavuja()
     End Function
 
+    ' a cell's stored value: a word or a byte as zKoko says
+    Private Function raaka(ByVal x As Integer, ByVal y As Integer) As Integer
+        If tavuja() = 2 Then Return readInt16MemoryStream(osoite(x, y))
+        Return readInt8MemoryStream(osoite(x, y))
+    End Function
+
     ' the axis record's word, or the step between min and max where the page has no record
     Private Function otsikko(ByVal i As Integer, ByVal koko As Integer, ByVal min As Double, ByVal max As Double, ByVal des As Integer, ByVal tietue As Long) As String
         If tietue > 999 Then Return Trim(Str(readInt16MemoryStream(tietue + 2 * i)))
@@ -66,11 +72,7 @@ Public Class chartForm
         For y = 0 To kokoY - 1
             DataGridView1.Rows(y).HeaderCell.Value = otsikko(y, kokoY, otsikkoYmin, otsikkoYmax, otsikkoYdes, recordStart_yOtsikot)
             For x = 0 To kokoX - 1
-                If tavuja() = 2 Then
-                    DataGridView1(x, y).Value = naytettava(readInt16MemoryStream(osoite(x, y)))
-                Else
-                    DataGridView1(x, y).Value = naytettava(readInt8MemoryStream(osoite(x, y)))
-                End If
+                DataGridView1(x, y).Value = naytettava(raaka(x, y))
             Next
         Next
         lblYksikot.Text = otsikkoXyksikko & " / " & otsikkoYyksikko & " : " & otsikkoZyksikko
@@ -115,11 +117,7 @@ Public Class chartForm
                 Exit Sub
         End Select
         For Each solu As DataGridViewCell In DataGridView1.SelectedCells
-            If tavuja() = 2 Then
-                tallennaSolu(solu.ColumnIndex, solu.RowIndex, readInt16MemoryStream(osoite(solu.ColumnIndex, solu.RowIndex)) + askel)
-            Else
-                tallennaSolu(solu.ColumnIndex, solu.RowIndex, readInt8MemoryStream(osoite(solu.ColumnIndex, solu.RowIndex)) + askel)
-            End If
+            tallennaSolu(solu.ColumnIndex, solu.RowIndex, raaka(solu.ColumnIndex, solu.RowIndex) + askel)
         Next
         e.Handled = True
     End Sub

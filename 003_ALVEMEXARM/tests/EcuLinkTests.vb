@@ -50,14 +50,6 @@ Public Class EcuLinkTests
         IO.File.Delete(muisti)
     End Sub
 
-    Private Shared Sub odota(ByVal valmis As Func(Of Boolean), ByVal sekunnit As Integer)
-        Dim alku As Date = Now
-        Do While Not valmis() And (Now - alku).TotalSeconds < sekunnit
-            Windows.Forms.Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
     Private Function yhdista() As frmAsetusSarjaportti
         Dim asetus As New frmAsetusSarjaportti
         asetus.MdiParent = paaikkuna
@@ -75,7 +67,7 @@ Public Class EcuLinkTests
         Assert.True(cs.KeruuModedefault)
         Assert.Equal(12345, CInt(cs.sarjanumero))
         Assert.Equal("ONLINE", paaikkuna.ToolStripStatusLabel1.Text)
-        odota(Function() cs.tilaOnline, 5)
+        StartTests.Odota(Function() cs.tilaOnline, 5)
         Assert.True(cs.tilaOnline)
         asetus.Button2.PerformClick()
         Assert.Equal("OFFLINE", paaikkuna.ToolStripStatusLabel1.Text)
@@ -86,9 +78,9 @@ Public Class EcuLinkTests
     Public Sub ReadAllFillsTheImageAndSendAllFillsTheEcu()
         yhdista()
         paaikkuna.C1Command111.PerformClick()
-        odota(Function() memory.readInt8MemoryStream(1000 + 13631) = ecunMuisti(13631), 60)
+        StartTests.Odota(Function() memory.readInt8MemoryStream(1000 + 13631) = ecunMuisti(13631), 60)
         ' after a read Timer13 compares the checksums once more (and Timer9 once after connecting)
-        odota(Function() False, 7)
+        StartTests.Odota(Function() False, 7)
         For k = 0 To 13631
             Assert.Equal(ecunMuisti(k), CByte(memory.readInt8MemoryStream(1000 + k)))
         Next
@@ -96,7 +88,7 @@ Public Class EcuLinkTests
         memory.saveInt16MemoryStream(1000 + 5866, 6100)
         Dim alkuaika As Date = IO.File.GetLastWriteTime(muisti)
         paaikkuna.C1Command110.PerformClick()
-        odota(Function() IO.File.GetLastWriteTime(muisti) <> alkuaika, 90)
+        StartTests.Odota(Function() IO.File.GetLastWriteTime(muisti) <> alkuaika, 90)
         Threading.Thread.Sleep(300)
         Dim tallennettu() As Byte = IO.File.ReadAllBytes(muisti)
         Assert.Equal(6100, tallennettu(5866) * 256 + tallennettu(5867))
@@ -109,7 +101,7 @@ Public Class EcuLinkTests
         yhdista()
         Dim keruu As String = IO.Path.Combine(Windows.Forms.Application.StartupPath, "keruu.txt")
         paaikkuna.C1Command106.PerformClick()
-        odota(Function() Windows.Forms.Application.OpenForms.OfType(Of frmTkeruu).Any(), 30)
+        StartTests.Odota(Function() Windows.Forms.Application.OpenForms.OfType(Of frmTkeruu).Any(), 30)
         Assert.True(Windows.Forms.Application.OpenForms.OfType(Of frmTkeruu).Any())
         Dim loki() As Byte = IO.File.ReadAllBytes(keruu)
         Assert.Equal(999 + 256 * 16, loki.Length)

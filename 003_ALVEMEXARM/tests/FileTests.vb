@@ -5,10 +5,7 @@ Public Class FileTests
     Private ReadOnly paaikkuna As frmMain
 
     Public Sub New()
-        StartTests.TiedostotOhjelmanViereen()
-        StartTests.Offline()
-        paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
-        paaikkuna.Show()
+        paaikkuna = StartTests.Kaynnissa()
     End Sub
 
     <Fact>

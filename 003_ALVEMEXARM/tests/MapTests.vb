@@ -5,14 +5,10 @@ Public Class MapTests
     Private ReadOnly paaikkuna As frmMain
 
     Public Sub New()
-        StartTests.TiedostotOhjelmanViereen()
-        StartTests.Offline()
-        paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
-        paaikkuna.Show()
+        paaikkuna = StartTests.Kaynnissa()
         For Each sivu In paaikkuna.MdiChildren
             sivu.Close()
         Next
-        cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
     End Sub
 
     <Fact>

@@ -35,11 +35,7 @@ Public Class ReadRetryTests
                                             End Sub) With {.IsBackground = True}
         lukija.Start()
         Dim pyynto = Function() As String
-                         Dim alku As Date = Now
-                         Do While saapuneet.Count < 3 And (Now - alku).TotalSeconds < 5
-                             Windows.Forms.Application.DoEvents()
-                             Threading.Thread.Sleep(10)
-                         Loop
+                         StartTests.Odota(Function() saapuneet.Count >= 3, 5)
                          Dim s As String = ""
                          Dim b As Byte
                          Do While Len(s) < 3 AndAlso saapuneet.TryDequeue(b)

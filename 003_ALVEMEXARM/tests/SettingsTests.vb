@@ -5,13 +5,8 @@ Public Class SettingsTests
     Private ReadOnly paaikkuna As frmMain
 
     Public Sub New()
-        StartTests.TiedostotOhjelmanViereen()
-        StartTests.Offline()
         Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", "0")
-        paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
-        paaikkuna.Show()
-        cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
-        cs.tilaOnline = False
+        paaikkuna = StartTests.Kaynnissa()
     End Sub
 
     Private Function avaaRajoittimet() As asetusForm
@@ -22,12 +17,9 @@ Public Class SettingsTests
         Return paaikkuna.MdiChildren.OfType(Of asetusForm).Single()
     End Function
 
-    Private Sub odotaTallennus(ByVal sivu As asetusForm)
-        Dim alku As Date = Now
-        Do While (Now - alku).TotalMilliseconds < 3500
-            Windows.Forms.Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
+    ' the page stores its edits every 3 s
+    Private Sub odotaTallennus()
+        StartTests.Odota(Function() False, 3.5)
     End Sub
 
     <Fact>
@@ -46,7 +38,7 @@ Public Class SettingsTests
     Public Sub PresetAndTypedValuesAreStoredAndQueuedOnline()
         memory.saveInt16MemoryStream(5882, 1)
         Dim sivu = avaaRajoittimet()
-        odotaTallennus(sivu)
+        odotaTallennus()
         sivu.C1FlexGrid1.Row = 10
         Assert.Equal(10, sivu.C1FlexGrid1.RowSel)
         cs.tilaOnline = True
@@ -78,7 +70,7 @@ Public Class SettingsTests
         sivu.C1FlexGrid1.SetData(1, 1, "70000", True)
         GetType(asetusForm).GetMethod("C1FlexGrid1_AfterEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sivu, {Nothing, Nothing})
         Assert.Equal("Maximum", sivu.Text)
-        odotaTallennus(sivu)
+        odotaTallennus()
         Assert.Equal(6300, memory.readInt16MemoryStream(5864))
     End Sub
 End Class

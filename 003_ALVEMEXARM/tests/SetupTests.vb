@@ -6,10 +6,7 @@ Public Class SetupTests
     Private ReadOnly kuittaus As Windows.Forms.Timer = StartTests.ViestitKuitataan()
 
     Public Sub New()
-        StartTests.TiedostotOhjelmanViereen()
-        StartTests.Offline()
-        Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain.Show()
-        cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
+        StartTests.Kaynnissa()
         For kanava = 0 To 3
             memory.saveInt8MemoryStream(13658 + 16 * kanava, Asc("1"))   ' desimaalit
         Next
@@ -34,11 +31,7 @@ Public Class SetupTests
     <Fact>
     Public Sub DatalogChannelNameIsKeptInItsRecord()
         ' Timer2 fills the channel boxes from the image first
-        Dim alku As Date = Now
-        Do While (Now - alku).TotalSeconds < 2
-            Windows.Forms.Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
+        StartTests.Odota(Function() False, 2)
         Dim nimi = ohjattu.TabPage1.Controls.OfType(Of Windows.Forms.TextBox)().First(Function(t) t.Name = "name" And t.TabIndex = 0)
         nimi.Text = "BOOST"
         GetType(frmSetup).GetMethod("textboxNameTable_changed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ohjattu, {nimi, EventArgs.Empty})

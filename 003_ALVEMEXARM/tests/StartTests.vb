@@ -34,6 +34,29 @@ Public Class StartTests
         Array.Clear(cs.lahetysCircularBuffer, 0, cs.lahetysCircularBuffer.Length)
     End Sub
 
+    ''' <summary>
+    ''' Pumps the program's messages until valmis holds or the seconds run out.
+    ''' </summary>
+    Public Shared Sub Odota(ByVal valmis As Func(Of Boolean), ByVal sekunnit As Double)
+        Dim alku As Date = Now
+        Do While Not valmis() And (Now - alku).TotalSeconds < sekunnit
+            Windows.Forms.Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' The program started and offline, over a blank memory image: its main window.
+    ''' </summary>
+    Public Shared Function Kaynnissa() As frmMain
+        TiedostotOhjelmanViereen()
+        Offline()
+        Dim paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
+        paaikkuna.Show()
+        cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
+        Return paaikkuna
+    End Function
+
     Public Shared Sub TiedostotOhjelmanViereen()
         For Each kansio In {"lang", "sensors"}
             IO.Directory.CreateDirectory(IO.Path.Combine(Windows.Forms.Application.StartupPath, kansio))

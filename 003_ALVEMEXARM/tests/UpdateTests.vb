@@ -17,11 +17,7 @@ Public Class UpdateTests
             IO.File.Delete(IO.Path.Combine(My.Application.Info.DirectoryPath, "update.txt"))
             Dim ikkuna As New frmUpdate
             ikkuna.Show()
-            Dim alku As Date = Now
-            Do While Not ikkuna.LinkLabel2.Visible And (Now - alku).TotalSeconds < 10
-                Windows.Forms.Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
+            StartTests.Odota(Function() ikkuna.LinkLabel2.Visible, 10)
             Return ikkuna
         Finally
             p.Kill()
