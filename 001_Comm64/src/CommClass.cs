@@ -161,7 +161,10 @@ namespace Comm64
 		private void Raise()
 		{
 			Form f = ParentForm;
-			if (f != null && f.IsHandleCreated && !f.IsDisposed)
+			if (f == null)
+				RaiseReceive();
+			// a form without a window (not yet shown, or closed) has no thread to raise it on
+			else if (f.IsHandleCreated && !f.IsDisposed)
 			{
 				try
 				{
@@ -171,12 +174,12 @@ namespace Comm64
 				{
 				}
 			}
-			else
-				RaiseReceive();
 		}
 
 		private void RaiseReceive()
 		{
+			// one still queued when the port was closed is dropped
+			if (!PortOpen) return;
 			CommEvent = COMMEVENTS.comEvReceive;
 			OnCommEventHandler h = OnComm;
 			if (h != null) h();

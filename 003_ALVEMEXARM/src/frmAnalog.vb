@@ -6,6 +6,17 @@ Partial Public Class frmAnalog
 
     Private components As System.ComponentModel.IContainer
 
+    'Form overrides dispose to clean up the component list: its timers stop with the form.
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
     Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
     Friend WithEvents Label23 As System.Windows.Forms.Label
     Friend WithEvents pic_ign As System.Windows.Forms.PictureBox

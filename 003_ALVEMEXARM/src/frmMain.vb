@@ -18,6 +18,17 @@ Partial Public Class frmMain
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
+    'Form overrides dispose to clean up the component list: its timers stop with the form.
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
     Friend WithEvents C1Command133 As C1.Win.C1Command.C1Command
     Friend WithEvents C1CommandLink157 As C1.Win.C1Command.C1CommandLink
     Friend WithEvents C1Command134 As C1.Win.C1Command.C1Command

@@ -31,6 +31,7 @@ Public Class EcuLinkTests
         cs.lahetysKirjoitusOsoitin = 0
         cs.lahetysLukuOsoitin = 0
         cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
+        paaikkuna.lue_cs()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -39,6 +40,9 @@ Public Class EcuLinkTests
         paaikkuna.Timer9.Enabled = False
         StartTests.Offline()
         paaikkuna.Comm1.PortOpen = False
+        For Each sivu In paaikkuna.MdiChildren
+            sivu.Close()
+        Next
         ' a fresh main window for the next test: this one's timers would use the port again
         Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
         For Each p In prosessit
@@ -59,6 +63,13 @@ Public Class EcuLinkTests
         Return asetus
     End Function
 
+    ''' <summary>
+    ''' Timer9 compares the checksums 3 s after connecting; the blank image differs, so it reads the ECU.
+    ''' </summary>
+    Private Sub tarkistusOhi()
+        StartTests.Odota(Function() Not paaikkuna.Timer9.Enabled And Not paaikkuna.tiedonsiirto_luku, 40)
+    End Sub
+
     <Fact>
     Public Sub ConnectReadsTheVersionSerialNumberAndModelAndOfflineEndsIt()
         Dim asetus = yhdista()
@@ -77,6 +88,7 @@ Public Class EcuLinkTests
     <Fact>
     Public Sub ReadAllFillsTheImageAndSendAllFillsTheEcu()
         yhdista()
+        tarkistusOhi()
         paaikkuna.C1Command111.PerformClick()
         StartTests.Odota(Function() memory.readInt8MemoryStream(1000 + 13631) = ecunMuisti(13631), 60)
         ' after a read Timer13 compares the checksums once more (and Timer9 once after connecting)
@@ -99,6 +111,7 @@ Public Class EcuLinkTests
     <Fact>
     Public Sub DatalogReadPutsTheEcusRecordsIntoKeruuAndOpensTheViewer()
         yhdista()
+        tarkistusOhi()
         Dim keruu As String = IO.Path.Combine(Windows.Forms.Application.StartupPath, "keruu.txt")
         paaikkuna.C1Command106.PerformClick()
         StartTests.Odota(Function() Windows.Forms.Application.OpenForms.OfType(Of frmTkeruu).Any(), 30)
@@ -111,5 +124,50 @@ Public Class EcuLinkTests
         For Each katselu In Windows.Forms.Application.OpenForms.OfType(Of frmTkeruu).ToArray()
             katselu.Close()
         Next
+    End Sub
+    <Fact>
+    Public Sub LiveFramesDecodeIntoThePanelAndTheGauges()
+        yhdista()
+        Array.Clear(cs.analogiaTaulukko, 0, cs.analogiaTaulukko.Length)
+        StartTests.Odota(Function() cs.analogiaTaulukko(7) > 0 And cs.analogiaTaulukko(2) <> 0, 15)
+        Assert.InRange(cs.analogiaTaulukko(7), 1000, 4000)     ' rpm
+        Assert.InRange(cs.analogiaTaulukko(0), 0.5, 4.5)       ' throttle, V
+        Assert.Equal(25.0, cs.analogiaTaulukko(2))             ' intake air
+        Assert.InRange(cs.analogiaTaulukko(5), 20, 90)         ' engine
+        paaikkuna.C1Command113.PerformClick()
+        Dim mittarit = Windows.Forms.Application.OpenForms.OfType(Of frmMittarit).Single()
+        StartTests.Odota(Function() mittarit.txtRpm.Text = Str(cs.analogiaTaulukko(7)) And mittarit.C1LinearGauge2.Value = 25, 3)
+        Assert.Equal(Str(cs.analogiaTaulukko(7)), mittarit.txtRpm.Text)
+        Assert.Equal(25.0, mittarit.C1LinearGauge2.Value)
+        mittarit.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChecksumsCompareAndMapAndCommentEditsReachTheEcuOnline()
+        yhdista()
+        tarkistusOhi()
+        Dim paneeli = CType(paaikkuna.Splitter1.Controls(0), frmAnalog)
+        Assert.Equal(ecunMuisti(13631), CByte(memory.readInt8MemoryStream(1000 + 13631)))
+        StartTests.Odota(Function() paneeli.lbl_ign.Text = "ECU vs FILE: OK", 20)
+        Assert.Equal("ECU vs FILE: OK", paneeli.lbl_ign.Text)
+        memory.saveInt16MemoryStream(1000 + 300, 4321)
+        StartTests.Odota(Function() paneeli.lbl_ign.Text = "ECU vs FILE: !", 20)
+        Assert.Equal("ECU vs FILE: !", paneeli.lbl_ign.Text)
+
+        kartat.seosPerus()
+        Dim kartta = paaikkuna.MdiChildren.OfType(Of chartForm).Single()
+        kartta.DataGridView1(4, 1).Value = "3.2"
+        GetType(chartForm).GetMethod("DataGridView1_CellEndEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(kartta, {Nothing, New Windows.Forms.DataGridViewCellEventArgs(4, 1)})
+        StartTests.Odota(Function() cs.lahetysLukuOsoitin = cs.lahetysKirjoitusOsoitin And Not cs.tiedonsiirto_online_lahetys, 10)
+        paneeli.TextBoxA.Text = "TESTCAR"
+        GetType(frmAnalog).GetMethod("TextBoxA_LostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(paneeli, {Nothing, EventArgs.Empty})
+        StartTests.Odota(Function() cs.lahetysLukuOsoitin = cs.lahetysKirjoitusOsoitin And Not cs.tiedonsiirto_online_lahetys, 10)
+        kartta.Close()
+        ' a second read copies in at its end what the ECU holds: the edits, and not the local word at 300
+        paaikkuna.C1Command111.PerformClick()
+        StartTests.Odota(Function() memory.readInt16MemoryStream(1000 + 300) <> 4321, 60)
+        Assert.Equal(ecunMuisti(300) * 256 + ecunMuisti(301), memory.readInt16MemoryStream(1000 + 300))
+        Assert.Equal(3200, memory.readInt16MemoryStream(1000 + (26 * 4 + 1) * 2))
+        Assert.Equal("TESTCAR     ", String.Concat(Enumerable.Range(5350, 12).Select(Function(k) Chr(memory.readInt8MemoryStream(k)))))
     End Sub
 End Class

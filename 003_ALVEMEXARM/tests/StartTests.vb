@@ -23,9 +23,14 @@ Public Class StartTests
     End Function
 
     ''' <summary>
-    ''' Offline with an empty send queue, so no timer of the main window sends on a port that is gone.
+    ''' Offline with an empty send queue, so no timer of the main window sends on a port that is gone,
+    ''' and with no write, opened file or closing of the maps pending, as after a start.
     ''' </summary>
     Public Shared Sub Offline()
+        cs.uudelleenLahetys = False
+        cs.tiedostoAvattu = False
+        cs.tiedonsiirto_online_lahetys = False
+        cs.closeAllMaps = False
         cs.tilaOnline = False
         cs.tilaOnline_valinta = False
         cs.tiedonsiirtoValinta = 0

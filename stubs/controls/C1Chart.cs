@@ -122,8 +122,12 @@ namespace C1.Win.C1Chart
 	{
 		private double min = double.NaN, max = double.NaN;
 		public Axis() { ScrollBar = new AxisScrollBar(); ValueLabels = new ValueLabelsCollection(); GridMajor = new ChartGridStyle(); }
-		public double Max { get { return max; } set { max = value; } }
-		public double Min { get { return min; } set { min = value; AutoMin = false; } }
+		// unset or automatic, a bound reads as the one drawn, taken from the data
+		internal Func<bool, double> Bound;
+		internal double SetMax { get { return max; } }
+		internal double SetMin { get { return min; } }
+		public double Max { get { return double.IsNaN(max) && Bound != null ? Bound(true) : max; } set { max = value; } }
+		public double Min { get { return (AutoMin || double.IsNaN(min)) && Bound != null ? Bound(false) : min; } set { min = value; AutoMin = false; } }
 		public bool AutoMin { get; set; }
 		public string Text { get; set; }
 		public AxisScrollBar ScrollBar { get; private set; }
@@ -160,6 +164,9 @@ namespace C1.Win.C1Chart
 		{
 			DoubleBuffered = true;
 			ChartArea = new Area();
+			double x0, x1, y0, y1;
+			ChartArea.AxisX.Bound = upper => { Ranges(out x0, out x1, out y0, out y1); return upper ? x1 : x0; };
+			ChartArea.AxisY.Bound = upper => { Ranges(out x0, out x1, out y0, out y1); return upper ? y1 : y0; };
 			ChartGroups = new ChartGroupsCollection(this);
 			Interaction = new Interaction();
 		}
@@ -186,10 +193,10 @@ namespace C1.Win.C1Chart
 			List<ChartDataSeries> all = ChartGroups[0].ChartData.SeriesList;
 			IEnumerable<double> xs = all.SelectMany(s => Enumerable.Range(0, s.X.Count).Select(i => s.X.At(i))).Where(v => !double.IsNaN(v));
 			IEnumerable<double> ys = all.SelectMany(s => Enumerable.Range(0, s.Y.Count).Select(i => s.Y.At(i))).Where(v => !double.IsNaN(v));
-			x0 = Pick(ChartArea.AxisX.Min, ChartArea.AxisX.AutoMin, xs.DefaultIfEmpty(0).Min());
-			x1 = double.IsNaN(ChartArea.AxisX.Max) ? xs.DefaultIfEmpty(1).Max() : ChartArea.AxisX.Max;
-			y0 = Pick(ChartArea.AxisY.Min, ChartArea.AxisY.AutoMin, ys.DefaultIfEmpty(0).Min());
-			y1 = double.IsNaN(ChartArea.AxisY.Max) ? ys.DefaultIfEmpty(1).Max() : ChartArea.AxisY.Max;
+			x0 = Pick(ChartArea.AxisX.SetMin, ChartArea.AxisX.AutoMin, xs.DefaultIfEmpty(0).Min());
+			x1 = double.IsNaN(ChartArea.AxisX.SetMax) ? xs.DefaultIfEmpty(1).Max() : ChartArea.AxisX.SetMax;
+			y0 = Pick(ChartArea.AxisY.SetMin, ChartArea.AxisY.AutoMin, ys.DefaultIfEmpty(0).Min());
+			y1 = double.IsNaN(ChartArea.AxisY.SetMax) ? ys.DefaultIfEmpty(1).Max() : ChartArea.AxisY.SetMax;
 			if (x1 <= x0) x1 = x0 + 1;
 			if (y1 <= y0) y1 = y0 + 1;
 		}

@@ -35,6 +35,7 @@ class Ecu
 		// one stream each way: a stream that both reads and writes would send back what it had read ahead
 		input = new FileStream(args[0], FileMode.Open, FileAccess.Read, FileShare.ReadWrite, 1);
 		output = new FileStream(args[0], FileMode.Open, FileAccess.Write, FileShare.ReadWrite, 1);
+		Console.WriteLine("ready");
 		while (true) Answer(Next());
 	}
 

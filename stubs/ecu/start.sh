@@ -9,4 +9,7 @@ line=$(bash "$here/../serial/pty-pair.sh" "$n" "/tmp/ecu-$n")
 exe="$here/bin/Debug/net48/Ecu.exe"
 [ -f "$exe" ] || dotnet build "$here/Ecu.csproj" >/dev/null
 mono "$exe" "/tmp/ecu-$n" $mem </dev/null >"/tmp/ecu-$n.log" 2>&1 &
-echo "$line ecu=$!"
+ecu=$!
+# the programs' first request waits 1 s for its reply: answer only once the stand-in listens
+for i in $(seq 100); do grep -q ready "/tmp/ecu-$n.log" && break; sleep 0.1; done
+echo "$line ecu=$ecu"
