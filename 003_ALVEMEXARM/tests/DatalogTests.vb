@@ -76,9 +76,8 @@ Public Class DatalogTests
             memory.saveInt16MemoryStream(3704 + 2 * k, 2560 * k)          ' load breakpoints, x 256
         Next
         Dim lomake = katselu()
-        Dim kasittelija = Function(nimi As String) GetType(frmTkeruu).GetMethod(nimi, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        kasittelija("frmTkeruu_KeyDown").Invoke(lomake, {Nothing, New Windows.Forms.KeyEventArgs(Windows.Forms.Keys.ShiftKey)})
-        kasittelija("C1Chart2_MouseMove").Invoke(lomake, {Nothing, New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.None, 0, lomake.C1Chart2.Width \ 2, lomake.C1Chart2.Height \ 2, 0)})
+        StartTests.Kasittelija(lomake, "frmTkeruu_KeyDown", Nothing, New Windows.Forms.KeyEventArgs(Windows.Forms.Keys.ShiftKey))
+        StartTests.Kasittelija(lomake, "C1Chart2_MouseMove", Nothing, New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.None, 0, lomake.C1Chart2.Width \ 2, lomake.C1Chart2.Height \ 2, 0))
         ' 2400 rpm lies between 2300 (6) and 2600; load 25600 is breakpoint 10
         Assert.True(cs.tiedonkeruuMerkkausTaulukko(6, 10))
         Assert.Equal(1, cs.tiedonkeruuMerkkausTaulukko.Cast(Of Boolean).Count(Function(m) m))

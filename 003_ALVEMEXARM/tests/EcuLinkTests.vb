@@ -157,10 +157,10 @@ Public Class EcuLinkTests
         kartat.seosPerus()
         Dim kartta = paaikkuna.MdiChildren.OfType(Of chartForm).Single()
         kartta.DataGridView1(4, 1).Value = "3.2"
-        GetType(chartForm).GetMethod("DataGridView1_CellEndEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(kartta, {Nothing, New Windows.Forms.DataGridViewCellEventArgs(4, 1)})
+        StartTests.Kasittelija(kartta, "DataGridView1_CellEndEdit", Nothing, New Windows.Forms.DataGridViewCellEventArgs(4, 1))
         StartTests.Odota(Function() cs.lahetysLukuOsoitin = cs.lahetysKirjoitusOsoitin And Not cs.tiedonsiirto_online_lahetys, 10)
         paneeli.TextBoxA.Text = "TESTCAR"
-        GetType(frmAnalog).GetMethod("TextBoxA_LostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(paneeli, {Nothing, EventArgs.Empty})
+        StartTests.Kasittelija(paneeli, "TextBoxA_LostFocus", Nothing, EventArgs.Empty)
         StartTests.Odota(Function() cs.lahetysLukuOsoitin = cs.lahetysKirjoitusOsoitin And Not cs.tiedonsiirto_online_lahetys, 10)
         kartta.Close()
         ' a second read copies in at its end what the ECU holds: the edits, and not the local word at 300

@@ -24,7 +24,7 @@ Public Class MapTests
         cs.lahetysKirjoitusOsoitin = 0
         Array.Clear(cs.lahetysCircularBuffer, 0, cs.lahetysCircularBuffer.Length)
         kartta.DataGridView1(4, 1).Value = "3.2"
-        GetType(chartForm).GetMethod("DataGridView1_CellEndEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(kartta, {Nothing, New Windows.Forms.DataGridViewCellEventArgs(4, 1)})
+        StartTests.Kasittelija(kartta, "DataGridView1_CellEndEdit", Nothing, New Windows.Forms.DataGridViewCellEventArgs(4, 1))
         cs.tilaOnline = False
         Assert.Equal(3200, memory.readInt16MemoryStream(1000 + (26 * 4 + 1) * 2))
         Assert.Equal(Chr(1) & "a" & cs.laskePakettiinCS(Chr(1) & int16string.int16toString(0 + (26 * 4 + 1) * 2) & int16string.int16toString(3200)), Mid(cs.lahetysCircularBuffer(0), 2))

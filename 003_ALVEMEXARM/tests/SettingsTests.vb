@@ -45,14 +45,14 @@ Public Class SettingsTests
         cs.lahetysKirjoitusOsoitin = 0
         cs.lahetysLukuOsoitin = 0
         sivu.C1FlexGrid1.Row = 10
-        GetType(asetusForm).GetMethod("Button1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sivu, {sivu.Button1, EventArgs.Empty})
+        StartTests.Kasittelija(sivu, "Button1_Click", sivu.Button1, EventArgs.Empty)
         sivu.C1FlexGrid1.Row = 2
         sivu.C1FlexGrid1.Focus()
         sivu.groupInputText.Visible = True
         sivu.MaskedTextBox1.Text = "5500"
-        GetType(asetusForm).GetMethod("Button12_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sivu, {sivu.Button_ok, EventArgs.Empty})
+        StartTests.Kasittelija(sivu, "Button12_Click", sivu.Button_ok, EventArgs.Empty)
         ' the form's 3 s store, at once: no ECU is here to take the queue, so no message is pumped meanwhile
-        GetType(asetusForm).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sivu, {Nothing, EventArgs.Empty})
+        StartTests.Kasittelija(sivu, "Timer1_Tick", Nothing, EventArgs.Empty)
         cs.tilaOnline = False
         Assert.Equal(0, memory.readInt16MemoryStream(5882))
         Assert.Equal(5500, memory.readInt16MemoryStream(5866))
@@ -68,7 +68,7 @@ Public Class SettingsTests
         Dim sivu = avaaRajoittimet()
         sivu.C1FlexGrid1.Row = 1
         sivu.C1FlexGrid1.SetData(1, 1, "70000", True)
-        GetType(asetusForm).GetMethod("C1FlexGrid1_AfterEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sivu, {Nothing, Nothing})
+        StartTests.Kasittelija(sivu, "C1FlexGrid1_AfterEdit", Nothing, Nothing)
         Assert.Equal("Maximum", sivu.Text)
         odotaTallennus()
         Assert.Equal(6300, memory.readInt16MemoryStream(5864))

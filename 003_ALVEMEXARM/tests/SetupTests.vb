@@ -20,7 +20,7 @@ Public Class SetupTests
         Dim skaala() As String = IO.File.ReadAllLines(IO.Path.Combine(cs.installDir, "sensors", "bosch_linearization.txt"))
         ohjattu.ComboBox2.SelectedIndex = 1
         ' the preset button lies on a tab that is not shown
-        GetType(frmSetup).GetMethod("Button5_Click_1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ohjattu, {ohjattu.Button5, EventArgs.Empty})
+        StartTests.Kasittelija(ohjattu, "Button5_Click_1", ohjattu.Button5, EventArgs.Empty)
         For k = 0 To 25
             Assert.Equal(CInt(otsikot(k)), memory.readInt16MemoryStream(4616 + 2 * k))
             Assert.Equal(CInt(skaala(k)), memory.readInt16MemoryStream(4500 + 2 * k))
@@ -34,7 +34,7 @@ Public Class SetupTests
         StartTests.Odota(Function() False, 2)
         Dim nimi = ohjattu.TabPage1.Controls.OfType(Of Windows.Forms.TextBox)().First(Function(t) t.Name = "name" And t.TabIndex = 0)
         nimi.Text = "BOOST"
-        GetType(frmSetup).GetMethod("textboxNameTable_changed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ohjattu, {nimi, EventArgs.Empty})
+        StartTests.Kasittelija(ohjattu, "textboxNameTable_changed", nimi, EventArgs.Empty)
         Assert.Equal("BOOST   ", cs.readStringFromStream(13646, 13653))
         ohjattu.Close()
     End Sub

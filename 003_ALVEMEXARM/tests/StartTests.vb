@@ -62,6 +62,13 @@ Public Class StartTests
         Return paaikkuna
     End Function
 
+    ''' <summary>
+    ''' Runs a form's private handler with these arguments, where a click or key would not reach it.
+    ''' </summary>
+    Public Shared Sub Kasittelija(ByVal lomake As Object, ByVal nimi As String, ByVal ParamArray argumentit() As Object)
+        lomake.GetType().GetMethod(nimi, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lomake, argumentit)
+    End Sub
+
     Public Shared Sub TiedostotOhjelmanViereen()
         For Each kansio In {"lang", "sensors"}
             IO.Directory.CreateDirectory(IO.Path.Combine(Windows.Forms.Application.StartupPath, kansio))
