@@ -168,8 +168,6 @@ Partial Public Class frmMain
     ''' </summary>
     Public Function lahetaData(ByVal vastauksenPituus As Integer, ByVal data As String) As String
         Dim vastaus As String = ""
-        ' a reply left from an earlier request is not this one's
-        Comm1.InBufferCount = 0
         lahetaData64(vastauksenPituus, data)
         If vastauksenPituus = 0 Then Return ""
         Dim alku As Date = Now
@@ -193,6 +191,8 @@ Partial Public Class frmMain
         Next
         ' the Bluetooth connect leaves the port for the first send to open
         If Comm1.PortOpen = False Then Comm1.PortOpen = True
+        ' a reply left from an earlier request is not this one's: the handlers count the bytes
+        Comm1.InBufferCount = 0
         Comm1.writeBytes(tavut)
     End Sub
 

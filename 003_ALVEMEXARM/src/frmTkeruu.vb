@@ -1246,6 +1246,8 @@ Public Class frmTkeruu
             Dim CHECKbOX As CheckBox
             CHECKbOX = New CheckBox
             Me.Controls.Add(CHECKbOX)
+            ' added last it would lie under MenuStrip1, which fills the form
+            CHECKbOX.BringToFront()
             CHECKbOX.TabIndex = top
             ' The header text is also the control name. The chart code finds a channel's colour
             ' with Me.Controls.Item(name), which returns the first match ignoring case. Two

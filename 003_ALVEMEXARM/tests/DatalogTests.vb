@@ -48,9 +48,12 @@ Public Class DatalogTests
     Private Function katselu() As frmTkeruu
         Dim lomake As New frmTkeruu
         lomake.Show()
+        ' drawn as it opens, with the channel boxes over the menu strip that fills the form
+        StartTests.Odota(Function() lomake.C1Chart2.ChartGroups(0).ChartData.SeriesList.Count > 2 AndAlso lomake.C1Chart2.ChartGroups(0).ChartData.SeriesList(2).Y.Count > 0, 5)
+        Assert.Equal(40.0, CDbl(lomake.C1Chart2.ChartGroups(0).ChartData.SeriesList(2).Y(0)))
+        Assert.True(lomake.Controls.GetChildIndex(lomake.Controls("RPM")) < lomake.Controls.GetChildIndex(lomake.MenuStrip1))
         ' the user picks the channels to draw: one box less
         CType(lomake.Controls("an2"), Windows.Forms.CheckBox).Checked = False
-        StartTests.Odota(Function() lomake.C1Chart2.ChartGroups(0).ChartData.SeriesList.Count > 2 AndAlso lomake.C1Chart2.ChartGroups(0).ChartData.SeriesList(2).Y.Count > 0, 5)
         Return lomake
     End Function
 

@@ -60,19 +60,22 @@ namespace C1.Win.C1Chart
 
 	public class ChartDataSeriesCollection : List<ChartDataSeries>
 	{
-		public ChartDataSeries AddNewSeries() { ChartDataSeries s = new ChartDataSeries(); Add(s); return s; }
+		private readonly Control chart;
+		internal ChartDataSeriesCollection(Control chart) { this.chart = chart; }
+		// the loaders clear and add the series anew, so the chart is drawn again once they are done
+		public ChartDataSeries AddNewSeries() { ChartDataSeries s = new ChartDataSeries(); Add(s); chart.Invalidate(); return s; }
 	}
 
 	public class ChartData
 	{
-		public ChartData() { SeriesList = new ChartDataSeriesCollection(); }
+		internal ChartData(Control chart) { SeriesList = new ChartDataSeriesCollection(chart); }
 		public ChartDataSeriesCollection SeriesList { get; private set; }
 	}
 
 	public class ChartGroup
 	{
 		private readonly C1Chart chart;
-		internal ChartGroup(C1Chart chart) { this.chart = chart; ChartData = new ChartData(); }
+		internal ChartGroup(C1Chart chart) { this.chart = chart; ChartData = new ChartData(chart); }
 		public ChartData ChartData { get; private set; }
 		public Chart2DTypeEnum ChartType { get; set; }
 
@@ -183,7 +186,8 @@ namespace C1.Win.C1Chart
 		protected override void OnCreateControl()
 		{
 			base.OnCreateControl();
-			if (Load != null) Load(this, EventArgs.Empty);
+			// after the form's own Load, which sets up what the chart's Load handler reads
+			BeginInvoke(new MethodInvoker(() => { if (Load != null) Load(this, EventArgs.Empty); }));
 		}
 
 		internal Rectangle Plot { get { return new Rectangle(40, 8, Math.Max(1, ClientSize.Width - 50), Math.Max(1, ClientSize.Height - 30)); } }
