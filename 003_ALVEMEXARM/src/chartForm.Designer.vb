@@ -16,6 +16,11 @@ Partial Class chartForm
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
         Me.lblYksikot = New System.Windows.Forms.Label()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.SeurantaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.KopioiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MerkinnatToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TyhjennaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -43,12 +48,19 @@ Partial Class chartForm
         '
         Me.Timer1.Interval = 500
         '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SeurantaToolStripMenuItem, Me.KopioiToolStripMenuItem, Me.MerkinnatToolStripMenuItem})
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MerkinnatToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TyhjennaToolStripMenuItem})
+        '
         'chartForm
         '
         Me.ClientSize = New System.Drawing.Size(700, 450)
         Me.Controls.Add(Me.DataGridView1)
         Me.Controls.Add(Me.lblYksikot)
         Me.Controls.Add(Me.C1Chart3D1)
+        Me.Controls.Add(Me.MenuStrip1)
         Me.Name = "chartForm"
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
@@ -58,4 +70,9 @@ Partial Class chartForm
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents lblYksikot As System.Windows.Forms.Label
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents SeurantaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents KopioiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MerkinnatToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TyhjennaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -24,6 +24,11 @@ Public Class chartForm
     Public karttaAktiivinenLippu As Integer
     Public specialToiminto As Integer
     Dim lataus As Boolean
+    ''' <summary>
+    ''' The chart window's texts: 1 and 16 tracking on and off, 2 copy, 4 markings, 18 clear.
+    ''' </summary>
+    Dim nimetTaul() As String = CType(frmMain.kielitiedot.chartFormLang(), String())
+    Dim seuranta As Boolean = True
 
     Private Function tavuja() As Integer
         If zKoko > 255 Then Return 2
@@ -83,6 +88,11 @@ Public Class chartForm
 
     Private Sub chartForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         lataaKartta()
+        ' while the live cell is followed, the command turns it off
+        SeurantaToolStripMenuItem.Text = nimetTaul(16)
+        KopioiToolStripMenuItem.Text = nimetTaul(2)
+        MerkinnatToolStripMenuItem.Text = nimetTaul(4)
+        TyhjennaToolStripMenuItem.Text = nimetTaul(18)
         valilehti = New TabPage(Trim(Text))
         frmMain.AddTabPage(valilehti)
         Timer1.Enabled = True
@@ -154,7 +164,7 @@ Public Class chartForm
         End If
         If kokoX <> 26 Or kokoY <> 26 Then Exit Sub
         Dim x1 As Integer = -1, y1 As Integer = -1
-        If cs.tilaOnline And cs.analogiaTavuina IsNot Nothing Then
+        If seuranta And cs.tilaOnline And cs.analogiaTavuina IsNot Nothing Then
             If cs.analogiaTavuina.Length >= 32 Then
                 x1 = cs.analogiaTavuina(31)
                 y1 = cs.analogiaTavuina(30)
@@ -168,6 +178,22 @@ Public Class chartForm
                 If DataGridView1(x, y).Style.BackColor <> vari Then DataGridView1(x, y).Style.BackColor = vari
             Next
         Next
+    End Sub
+
+    Private Sub SeurantaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SeurantaToolStripMenuItem.Click
+        seuranta = Not seuranta
+        SeurantaToolStripMenuItem.Text = If(seuranta, nimetTaul(16), nimetTaul(1))
+    End Sub
+
+    Private Sub KopioiToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles KopioiToolStripMenuItem.Click
+        If DataGridView1.GetCellCount(DataGridViewElementStates.Selected) > 0 Then Clipboard.SetDataObject(DataGridView1.GetClipboardContent())
+    End Sub
+
+    ''' <summary>
+    ''' Clears the datalog's marks, here and in every map window.
+    ''' </summary>
+    Private Sub TyhjennaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TyhjennaToolStripMenuItem.Click
+        Array.Clear(cs.tiedonkeruuMerkkausTaulukko, 0, cs.tiedonkeruuMerkkausTaulukko.Length)
     End Sub
 
     Private Sub chartForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed

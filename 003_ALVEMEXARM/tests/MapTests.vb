@@ -41,4 +41,30 @@ Public Class MapTests
         Assert.Equal(1, kartta.DataGridView1.RowCount)
         Assert.Equal(26, kartta.DataGridView1.ColumnCount)
     End Sub
+
+    <Fact>
+    Public Sub MenusCarryTheChartWindowTextsFollowTheLiveCellAndClearTheMarks()
+        Dim nimet() As String = CType(paaikkuna.kielitiedot.chartFormLang(), String())
+        cs.tiedonkeruuMerkkausTaulukko(6, 10) = True
+        cs.analogiaTavuina = New Byte(40) {}
+        cs.analogiaTavuina(31) = 2     ' live column
+        cs.analogiaTavuina(30) = 3     ' live row
+        cs.tilaOnline = True
+        kartat.seosPerus()
+        Dim kartta = paaikkuna.MdiChildren.OfType(Of chartForm).Single()
+        Assert.Equal({nimet(16), nimet(2), nimet(4), nimet(18)}, {kartta.SeurantaToolStripMenuItem.Text, kartta.KopioiToolStripMenuItem.Text, kartta.MerkinnatToolStripMenuItem.Text, kartta.TyhjennaToolStripMenuItem.Text})
+        StartTests.Odota(Function() kartta.DataGridView1(2, 3).Style.BackColor = Drawing.Color.Orange, 3)
+        Assert.Equal(Drawing.Color.Orange, kartta.DataGridView1(2, 3).Style.BackColor)
+        Assert.Equal(Drawing.Color.LightSkyBlue, kartta.DataGridView1(6, 10).Style.BackColor)
+
+        kartta.SeurantaToolStripMenuItem.PerformClick()
+        kartta.TyhjennaToolStripMenuItem.PerformClick()
+        StartTests.Odota(Function() False, 1.2)
+        cs.tilaOnline = False
+        Assert.Equal(nimet(1), kartta.SeurantaToolStripMenuItem.Text)
+        Assert.NotEqual(Drawing.Color.Orange, kartta.DataGridView1(2, 3).Style.BackColor)
+        Assert.NotEqual(Drawing.Color.LightSkyBlue, kartta.DataGridView1(6, 10).Style.BackColor)
+        Assert.False(cs.tiedonkeruuMerkkausTaulukko(6, 10))
+        kartta.Close()
+    End Sub
 End Class
