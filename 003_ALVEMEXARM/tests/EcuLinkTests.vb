@@ -12,8 +12,6 @@ Public Class EcuLinkTests
     Private ReadOnly kuittaus As Windows.Forms.Timer = StartTests.ViestitKuitataan()
 
     Public Sub New()
-        StartTests.TiedostotOhjelmanViereen()
-        StartTests.Offline()
         Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", "0")
         For k = 0 To ecunMuisti.Length - 1
             ecunMuisti(k) = CByte((k * 13) Mod 251)
@@ -25,12 +23,10 @@ Public Class EcuLinkTests
             prosessit.Add(CInt(osa.Split("="c)(1)))
         Next
         Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
-        paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
-        paaikkuna.Show()
+        paaikkuna = StartTests.Kaynnissa()
         cs.tiedonsiirtoValinta = 0
         cs.lahetysKirjoitusOsoitin = 0
         cs.lahetysLukuOsoitin = 0
-        cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
         paaikkuna.lue_cs()
     End Sub
 

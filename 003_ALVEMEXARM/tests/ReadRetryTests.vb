@@ -9,15 +9,11 @@ Public Class ReadRetryTests
 
     <Fact>
     Public Sub DamagedReadPacketIsRequestedAgain()
-        StartTests.TiedostotOhjelmanViereen()
-        StartTests.Offline()
+        Dim paaikkuna = StartTests.Kaynnissa()
         Dim skripti As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/serial/pty-pair.sh"))
         Dim kaynnistys = Process.Start(New ProcessStartInfo("bash", """" & skripti & """ " & Portti & " " & Kauka) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim rivi As String = kaynnistys.StandardOutput.ReadLine()
         Dim socat = Process.GetProcessById(CInt(rivi.Substring(rivi.LastIndexOf("="c) + 1)))
-        Dim paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
-        paaikkuna.Show()
-        cs.muistiStream = New IO.MemoryStream(New Byte(1000 + 16895) {})
         cs.bluetooth = 0
         cs.KeruuModedefault = True
         Dim sisaan As New IO.FileStream(Kauka, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite, 1)
