@@ -514,6 +514,7 @@ Partial Public Class frmMain
             End If
 
             Timer9.Enabled = True
+            Timer4.Enabled = True
 
             Me.C1MainMenu1.Enabled = True
         End If

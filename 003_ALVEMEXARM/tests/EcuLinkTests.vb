@@ -103,6 +103,11 @@ Public Class EcuLinkTests
         For k = 0 To 16639
             Assert.Equal(CByte(memory.readInt8MemoryStream(1000 + k)), tallennettu(k))
         Next
+        ' after the write the live frames come again and carry the checksum of what was written
+        cs.analogiaTaulukko(7) = 0
+        StartTests.Odota(Function() cs.analogiaTaulukko(7) > 0 And cs.ecuSramCS16 = cs.checksum16stream, 10)
+        Assert.True(cs.analogiaTaulukko(7) > 0)
+        Assert.Equal(cs.checksum16stream, cs.ecuSramCS16)
     End Sub
     <Fact>
     Public Sub DatalogReadPutsTheEcusRecordsIntoKeruuAndOpensTheViewer()

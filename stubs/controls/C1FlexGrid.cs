@@ -193,6 +193,7 @@ namespace C1.Win.C1FlexGrid
 			if (e.RowIndex < 0 || !images.TryGetValue(new Point(e.ColumnIndex, e.RowIndex), out img) || img == null) return;
 			e.Paint(e.ClipBounds, DataGridViewPaintParts.Background | DataGridViewPaintParts.Border);
 			e.Graphics.DrawImage(img, e.CellBounds.X + 1, e.CellBounds.Y + 1, Math.Min(img.Width, e.CellBounds.Width - 2), Math.Min(img.Height, e.CellBounds.Height - 2));
+			e.Paint(e.ClipBounds, DataGridViewPaintParts.ContentForeground);
 			e.Handled = true;
 		}
 
