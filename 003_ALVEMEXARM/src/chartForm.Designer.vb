@@ -57,6 +57,7 @@ Partial Class chartForm
         'chartForm
         '
         Me.ClientSize = New System.Drawing.Size(700, 450)
+        Me.KeyPreview = True
         Me.Controls.Add(Me.DataGridView1)
         Me.Controls.Add(Me.lblYksikot)
         Me.Controls.Add(Me.C1Chart3D1)

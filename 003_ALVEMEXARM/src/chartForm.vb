@@ -46,15 +46,19 @@ Public Class chartForm
         Return readInt8MemoryStream(osoite(x, y))
     End Function
 
-    ' the axis record's word, or the step between min and max where the page has no record
-    Private Function otsikko(ByVal i As Integer, ByVal koko As Integer, ByVal min As Double, ByVal max As Double, ByVal des As Integer, ByVal tietue As Long) As String
+    ' the axis record's word as its own page shows it (a V word over 0..5 V, two decimals; rpm as
+    ' it is), or the step between min and max where the page has no record
+    Private Function otsikko(ByVal i As Integer, ByVal koko As Integer, ByVal min As Double, ByVal max As Double, ByVal des As Integer, ByVal tietue As Long, ByVal yksikko As String) As String
+        If tietue > 999 And yksikko = "V" Then Return Trim(Str(Math.Round(readInt16MemoryStream(tietue + 2 * i) * 5 / 65535, 2)))
         If tietue > 999 Then Return Trim(Str(readInt16MemoryStream(tietue + 2 * i)))
         Return otsikko(i, koko, min, max, des)
     End Function
 
-    Private Function naytettava(ByVal raaka As Double) As Double
-        If zKoko = 0 Then Return raaka
-        Return Math.Round(otsikkoZmin + raaka * (otsikkoZmax - otsikkoZmin) / zKoko, Math.Max(0, Math.Min(15, otsikkoZdes)))
+    ' a cell's text: the grid parses a typed text by the type of the value it replaces, so a text
+    ' reaches CellEndEdit and its own rule as it was typed
+    Private Function naytettava(ByVal raaka As Double) As String
+        If zKoko = 0 Then Return CStr(raaka)
+        Return CStr(Math.Round(otsikkoZmin + raaka * (otsikkoZmax - otsikkoZmin) / zKoko, Math.Max(0, Math.Min(15, otsikkoZdes))))
     End Function
 
     Private Function otsikko(ByVal i As Integer, ByVal koko As Integer, ByVal min As Double, ByVal max As Double, ByVal des As Integer) As String
@@ -63,19 +67,24 @@ Public Class chartForm
     End Function
 
     ''' <summary>
-    ''' Fills the grid from the image.
+    ''' Fills the grid from the image. A one-row table (tyyppi 1) lays its cells along the page's Y
+    ''' axis, whose unit heads the row; its X values are filler.
     ''' </summary>
     Sub lataaKartta()
         lataus = True
         DataGridView1.ColumnCount = kokoX
         DataGridView1.RowCount = kokoY
         For x = 0 To kokoX - 1
-            DataGridView1.Columns(x).HeaderText = otsikko(x, kokoX, otsikkoXmin, otsikkoXmax, otsikkoXdes, recordStart_xOtsikot)
+            If tyyppi = 1 Then
+                DataGridView1.Columns(x).HeaderText = otsikko(x, kokoX, otsikkoYmin, otsikkoYmax, otsikkoYdes, recordStart_yOtsikot, otsikkoYyksikko)
+            Else
+                DataGridView1.Columns(x).HeaderText = otsikko(x, kokoX, otsikkoXmin, otsikkoXmax, otsikkoXdes, recordStart_xOtsikot, otsikkoXyksikko)
+            End If
             DataGridView1.Columns(x).Width = 48
             DataGridView1.Columns(x).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
         For y = 0 To kokoY - 1
-            DataGridView1.Rows(y).HeaderCell.Value = otsikko(y, kokoY, otsikkoYmin, otsikkoYmax, otsikkoYdes, recordStart_yOtsikot)
+            DataGridView1.Rows(y).HeaderCell.Value = If(tyyppi = 1, otsikkoYyksikko, otsikko(y, kokoY, otsikkoYmin, otsikkoYmax, otsikkoYdes, recordStart_yOtsikot, otsikkoYyksikko))
             For x = 0 To kokoX - 1
                 DataGridView1(x, y).Value = naytettava(raaka(x, y))
             Next
@@ -109,27 +118,37 @@ Public Class chartForm
     End Sub
 
     ''' <summary>
-    ''' + and - change the selected cells by muutosNappaimenVaikutus, Page Up and Page Down by
-    ''' pageNappaimenVaikutus stored steps.
+    ''' The step a key gives the selected cells: + and - muutosNappaimenVaikutus, Page Up and Page
+    ''' Down pageNappaimenVaikutus stored steps; 0 for any other key.
     ''' </summary>
-    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles DataGridView1.KeyDown
-        Dim askel As Integer
-        Select Case e.KeyCode
+    Private Function askel(ByVal nappain As Keys) As Integer
+        Select Case nappain
             Case Keys.Add, Keys.Oemplus
-                askel = muutosNappaimenVaikutus
+                Return muutosNappaimenVaikutus
             Case Keys.Subtract, Keys.OemMinus
-                askel = -muutosNappaimenVaikutus
+                Return -muutosNappaimenVaikutus
             Case Keys.PageUp
-                askel = pageNappaimenVaikutus
+                Return pageNappaimenVaikutus
             Case Keys.PageDown
-                askel = -pageNappaimenVaikutus
-            Case Else
-                Exit Sub
+                Return -pageNappaimenVaikutus
         End Select
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' KeyPreview brings the step keys here before the grid, which would open its editor on them
+    ''' (as they go down and as they come up) or move the current cell; in the editor they are typed.
+    ''' </summary>
+    Private Sub chartForm_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+        If DataGridView1.IsCurrentCellInEditMode Or askel(e.KeyCode) = 0 Then Exit Sub
         For Each solu As DataGridViewCell In DataGridView1.SelectedCells
-            tallennaSolu(solu.ColumnIndex, solu.RowIndex, raaka(solu.ColumnIndex, solu.RowIndex) + askel)
+            tallennaSolu(solu.ColumnIndex, solu.RowIndex, raaka(solu.ColumnIndex, solu.RowIndex) + askel(e.KeyCode))
         Next
-        e.Handled = True
+        e.SuppressKeyPress = True
+    End Sub
+
+    Private Sub chartForm_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyUp
+        If Not DataGridView1.IsCurrentCellInEditMode And askel(e.KeyCode) <> 0 Then e.Handled = True
     End Sub
 
     ''' <summary>

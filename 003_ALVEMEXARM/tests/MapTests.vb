@@ -15,10 +15,13 @@ Public Class MapTests
     Public Sub FuelMapShowsTheWordsScaledAndStoresAnEditOnlineToo()
         memory.saveInt16MemoryStream(1000 + (26 * 2 + 3) * 2, 2500)   ' rpm-sarake 2, kuorma-rivi 3
         memory.saveInt16MemoryStream(3756 + 4, 1500)                  ' rpm-otsikko 2
+        memory.saveInt16MemoryStream(3704 + 2, 13107)                 ' kuorma-otsikko 1, V
+        memory.saveInt16MemoryStream(3704 + 4, 32768)
         kartat.seosPerus()
         Dim kartta = paaikkuna.MdiChildren.OfType(Of chartForm).Single()
         Assert.Equal(2.5, CDbl(kartta.DataGridView1(2, 3).Value))
         Assert.Equal("1500", kartta.DataGridView1.Columns(2).HeaderText)
+        Assert.Equal({"1", "2.5"}, {kartta.DataGridView1.Rows(1).HeaderCell.Value, kartta.DataGridView1.Rows(2).HeaderCell.Value})
 
         cs.tilaOnline = True
         cs.lahetysKirjoitusOsoitin = 0
@@ -32,7 +35,7 @@ Public Class MapTests
     End Sub
 
     <Fact>
-    Public Sub OneRowPageShowsOneRow()
+    Public Sub OneRowPageShowsOneRowAlongItsYAxis()
         For k = 0 To 25
             memory.saveInt16MemoryStream(3756 + 2 * k, 500 + 300 * k)
         Next
@@ -40,6 +43,50 @@ Public Class MapTests
         Dim kartta = paaikkuna.MdiChildren.OfType(Of chartForm).Single()
         Assert.Equal(1, kartta.DataGridView1.RowCount)
         Assert.Equal(26, kartta.DataGridView1.ColumnCount)
+        kartta.Close()
+        kartat.seosMoottorinLampotilakorjaus()
+        kartta = paaikkuna.MdiChildren.OfType(Of chartForm).Single()
+        Assert.Equal({"-35", "115", "°C"}, {kartta.DataGridView1.Columns(0).HeaderText, kartta.DataGridView1.Columns(25).HeaderText, kartta.DataGridView1.Rows(0).HeaderCell.Value})
+    End Sub
+
+    ''' <summary>
+    ''' A key as the grid gets it from the window system: down, then up.
+    ''' </summary>
+    Private Sub nappain(ByVal ruudukko As Windows.Forms.Control, ByVal nappi As Windows.Forms.Keys)
+        For Each viesti In {&H100, &H101}
+            Dim m = Windows.Forms.Message.Create(ruudukko.Handle, viesti, New IntPtr(nappi), IntPtr.Zero)
+            ruudukko.GetType().GetMethod("ProcessKeyMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ruudukko, New Object() {m})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub StepKeysChangeOnlyTheSelectionAndTypedTextGoesThroughCellEndEdit()
+        kartat.seosPerus()
+        Dim kartta = paaikkuna.MdiChildren.OfType(Of chartForm).Single()
+        Dim ruudukko = kartta.DataGridView1
+        ruudukko.CurrentCell = ruudukko(2, 2)
+        ruudukko.ClearSelection()
+        For Each solu In {ruudukko(1, 1), ruudukko(2, 1), ruudukko(1, 2), ruudukko(2, 2)}
+            solu.Selected = True
+        Next
+        For Each nappi In {Windows.Forms.Keys.Add, Windows.Forms.Keys.PageUp, Windows.Forms.Keys.PageUp, Windows.Forms.Keys.PageDown}
+            nappain(ruudukko, nappi)
+            Assert.False(ruudukko.IsCurrentCellInEditMode)
+            Assert.Equal(ruudukko(2, 2), ruudukko.CurrentCell)
+        Next
+        For Each solu In {ruudukko(1, 1), ruudukko(2, 1), ruudukko(1, 2), ruudukko(2, 2)}
+            Assert.Equal(100 + 2000, memory.readInt16MemoryStream(1000 + (26 * solu.ColumnIndex + solu.RowIndex) * 2))
+        Next
+        Assert.Equal(0, memory.readInt16MemoryStream(1000 + (26 * 3 + 2) * 2))
+
+        For Each kirjoitettu In {"3,25", "abc"}
+            ruudukko.CurrentCell = ruudukko(5, 5)
+            ruudukko.BeginEdit(True)
+            ruudukko.EditingControl.Text = kirjoitettu
+            Assert.True(ruudukko.EndEdit())
+            Assert.Equal(If(kirjoitettu = "abc", 0, 3250), memory.readInt16MemoryStream(1000 + (26 * 5 + 5) * 2))
+        Next
+        kartta.Close()
     End Sub
 
     <Fact>
