@@ -71,21 +71,28 @@ Partial Public Class asetusForm
 
     ''' <summary>
     ''' Turns a typed display value back into the stored value of the cursor row: the stored value
-    ''' (a word, 0..65535) whose naytaAsetuksenSelite text is nearest to it.
+    ''' (a word, 0..65535) whose naytaAsetuksenSelite text is nearest to it. A number shown for a
+    ''' run of stored values (2.5 V for 32702..32833) stands for the middle of the run; a text such
+    ''' as OFF, which Val reads as 0, for its first value.
     ''' </summary>
     Public Function arvonSyotto(ByVal arvo As Double, ByVal tapa As Integer) As Double
         Dim rivi As Integer = C1FlexGrid1.Row
         Dim yksikko As String = C1FlexGrid1.GetData(rivi, 2)
         Dim paras As Long = 0
+        Dim viimeinen As Long = 0
         Dim ero As Double = Double.MaxValue
         For raaka As Long = 0 To 65535
-            Dim d As Double = Math.Abs(Val(naytaAsetuksenSelite(yksikko, raaka)) - arvo)
+            Dim teksti As String = naytaAsetuksenSelite(yksikko, raaka)
+            Dim d As Double = Math.Abs(Val(teksti) - arvo)
             If d < ero Then
                 ero = d
                 paras = raaka
+                viimeinen = raaka
+            ElseIf d = ero And raaka = viimeinen + 1 And (Val(teksti) <> 0 Or Trim(teksti) = "0") Then
+                viimeinen = raaka
             End If
         Next
-        Return paras
+        Return Math.Round((paras + viimeinen) / 2)
     End Function
 
     ''' <summary>

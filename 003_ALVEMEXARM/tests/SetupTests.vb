@@ -25,6 +25,15 @@ Public Class SetupTests
             Assert.Equal(CInt(otsikot(k)), memory.readInt16MemoryStream(4616 + 2 * k))
             Assert.Equal(CInt(skaala(k)), memory.readInt16MemoryStream(4500 + 2 * k))
         Next
+        ' Timer3 names each loaded preset again from the checksum of its tables
+        For Each esiasetus In {Tuple.Create(ohjattu.ComboBox2, "Button5_Click_1", 5), Tuple.Create(ohjattu.ComboBox3, "Button6_Click", 4), Tuple.Create(ohjattu.ComboBox4, "Button10_Click", 5)}
+            For valinta = 0 To esiasetus.Item3 - 1
+                esiasetus.Item1.SelectedIndex = valinta
+                StartTests.Kasittelija(ohjattu, esiasetus.Item2, Nothing, EventArgs.Empty)
+                StartTests.Kasittelija(ohjattu, "Timer3_Tick", Nothing, EventArgs.Empty)
+                Assert.Equal(valinta, esiasetus.Item1.SelectedIndex)
+            Next
+        Next
         ohjattu.Close()
     End Sub
 

@@ -102,7 +102,7 @@ namespace C1.Win.C1FlexGrid
 			AllowUserToDeleteRows = false;
 			MultiSelect = false;
 			base.SelectionMode = DataGridViewSelectionMode.CellSelect;
-			EditMode = DataGridViewEditMode.EditProgrammatically;
+			EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2;
 			Rows = new RowCollection(this);
 			Cols = new ColumnCollection(this);
 			Styles = new CellStyleCollection();
@@ -202,6 +202,13 @@ namespace C1.Win.C1FlexGrid
 			base.OnCurrentCellChanged(e);
 			if (RowColChange != null) RowColChange(this, e);
 			if (SelChange != null) SelChange(this, e);
+		}
+
+		// A click only selects (Mono's grid would open its editor on a click on the current cell, and the
+		// second click of a double-click would go to it): typing or F2 edits, a double-click is DoubleClick.
+		protected override bool SetCurrentCellAddressCore(int columnIndex, int rowIndex, bool setAnchorCellAddress, bool validateCurrentCell, bool throughMouseClick)
+		{
+			return base.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, false);
 		}
 
 		protected override void OnCellEndEdit(DataGridViewCellEventArgs e)
