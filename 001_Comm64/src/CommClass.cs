@@ -111,10 +111,18 @@ namespace Comm64
 			reader = new Thread(ReadLoop);
 			reader.IsBackground = true;
 			reader.Start();
+			AppDomain.CurrentDomain.ProcessExit += CloseOnExit;
+		}
+
+		// Mono's runtime does not end (End, Environment.Exit) while a SerialPort is open and read
+		private void CloseOnExit(object sender, EventArgs e)
+		{
+			if (PortOpen) Close();
 		}
 
 		private void Close()
 		{
+			AppDomain.CurrentDomain.ProcessExit -= CloseOnExit;
 			reading = false;
 			if (reader != null && reader != Thread.CurrentThread) reader.Join(1000);
 			reader = null;

@@ -96,4 +96,19 @@ public class CommTests : IDisposable
 			Assert.Equal(new byte[] { 0x76, 0xFE }, got);
 		}
 	}
+
+	[Fact]
+	public void AProgramHoldingAnOpenPortStillEnds()
+	{
+		// a program of its own (Mono's C# shell) opens the port, lets the reader start, then ends as End does
+		string program = "var c = new Comm64.Comm(); c.Settings = \\\"115200,n,8,1\\\"; c.CommPort = " + Port +
+			"; c.PortOpen = true; System.Threading.Thread.Sleep(300); System.Environment.Exit(0);";
+		using (Process p = Process.Start(new ProcessStartInfo("csharp", "-r:\"" + typeof(Comm).Assembly.Location + "\" -e \"" + program + "\"") { UseShellExecute = false }))
+		{
+			bool ended = p.WaitForExit(10000);
+			if (!ended) p.Kill();
+			Assert.True(ended);
+			Assert.Equal(0, p.ExitCode);
+		}
+	}
 }

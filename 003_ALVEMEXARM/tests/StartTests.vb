@@ -24,7 +24,7 @@ Public Class StartTests
 
     ''' <summary>
     ''' Offline with an empty send queue, so no timer of the main window sends on a port that is gone,
-    ''' and with no write, opened file or closing of the maps pending, as after a start.
+    ''' and with no write, opened file, closing of the maps or transfer window pending, as after a start.
     ''' </summary>
     Public Shared Sub Offline()
         cs.uudelleenLahetys = False
@@ -37,6 +37,8 @@ Public Class StartTests
         cs.lahetysKirjoitusOsoitin = 0
         cs.lahetysLukuOsoitin = 0
         Array.Clear(cs.lahetysCircularBuffer, 0, cs.lahetysCircularBuffer.Length)
+        ' a transfer window closes itself on its next tick once no transfer is under way
+        Odota(Function() Not Windows.Forms.Application.OpenForms.OfType(Of frmCommunication).Any(), 2)
     End Sub
 
     ''' <summary>
