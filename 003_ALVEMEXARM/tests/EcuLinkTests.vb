@@ -54,7 +54,9 @@ Public Class EcuLinkTests
         Dim asetus As New frmAsetusSarjaportti
         asetus.MdiParent = paaikkuna
         asetus.Show()
-        asetus.CheckedListBox1.SetItemChecked(asetus.CheckedListBox1.Items.IndexOf("COM" & Portti), True)
+        ' a click selects the row, which clears the saved port's tick, then the space key ticks it
+        asetus.CheckedListBox1.SelectedIndex = asetus.CheckedListBox1.Items.IndexOf("COM" & Portti)
+        asetus.CheckedListBox1.SetItemChecked(asetus.CheckedListBox1.SelectedIndex, True)
         asetus.Button1.PerformClick()
         Return asetus
     End Function

@@ -49,16 +49,6 @@ Public Class MapTests
         Assert.Equal({"-35", "115", "°C"}, {kartta.DataGridView1.Columns(0).HeaderText, kartta.DataGridView1.Columns(25).HeaderText, kartta.DataGridView1.Rows(0).HeaderCell.Value})
     End Sub
 
-    ''' <summary>
-    ''' A key as the grid gets it from the window system: down, then up.
-    ''' </summary>
-    Private Sub nappain(ByVal ruudukko As Windows.Forms.Control, ByVal nappi As Windows.Forms.Keys)
-        For Each viesti In {&H100, &H101}
-            Dim m = Windows.Forms.Message.Create(ruudukko.Handle, viesti, New IntPtr(nappi), IntPtr.Zero)
-            ruudukko.GetType().GetMethod("ProcessKeyMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ruudukko, New Object() {m})
-        Next
-    End Sub
-
     <Fact>
     Public Sub StepKeysChangeOnlyTheSelectionAndTypedTextGoesThroughCellEndEdit()
         kartat.seosPerus()
@@ -70,7 +60,8 @@ Public Class MapTests
             solu.Selected = True
         Next
         For Each nappi In {Windows.Forms.Keys.Add, Windows.Forms.Keys.PageUp, Windows.Forms.Keys.PageUp, Windows.Forms.Keys.PageDown}
-            nappain(ruudukko, nappi)
+            StartTests.Viesti(ruudukko, &H100, nappi, 0)     ' down
+            StartTests.Viesti(ruudukko, &H101, nappi, 0)     ' up
             Assert.False(ruudukko.IsCurrentCellInEditMode)
             Assert.Equal(ruudukko(2, 2), ruudukko.CurrentCell)
         Next

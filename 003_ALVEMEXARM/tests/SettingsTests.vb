@@ -62,14 +62,6 @@ Public Class SettingsTests
         StartTests.Offline()
     End Sub
 
-    ''' <summary>
-    ''' A mouse button message as the grid gets it from the window system, at a point of the grid.
-    ''' </summary>
-    Private Sub hiiri(ByVal ruudukko As Windows.Forms.Control, ByVal viesti As Integer, ByVal paikka As Drawing.Point)
-        Dim m = Windows.Forms.Message.Create(ruudukko.Handle, viesti, New IntPtr(1), New IntPtr(paikka.Y * 65536 + paikka.X))
-        ruudukko.GetType().GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ruudukko, New Object() {m})
-    End Sub
-
     <Fact>
     Public Sub DoubleClickOnARowOpensTheNumberBoxWhoseVoltsAreStoredAsTheirWord()
         For Each auki In paaikkuna.MdiChildren
@@ -79,11 +71,11 @@ Public Class SettingsTests
         Dim sivu = paaikkuna.MdiChildren.OfType(Of asetusForm).Single()
         Assert.Equal("V", sivu.C1FlexGrid1.GetData(9, 2))
         Dim ruutu = sivu.C1FlexGrid1.GetCellDisplayRectangle(1, 8, False)
-        Dim keski As New Drawing.Point(ruutu.X + ruutu.Width \ 2, ruutu.Y + ruutu.Height \ 2)
+        Dim keski As Integer = (ruutu.Y + ruutu.Height \ 2) * 65536 + ruutu.X + ruutu.Width \ 2
         ' a click on the row, then a double-click on it; no press opens the grid's own editor, which
         ' would take the rest of the double-click
         For Each viesti In {&H201, &H202, &H201, &H202, &H203, &H202}
-            hiiri(sivu.C1FlexGrid1, viesti, keski)
+            StartTests.Viesti(sivu.C1FlexGrid1, viesti, 1, keski)
             Assert.False(sivu.C1FlexGrid1.IsCurrentCellInEditMode)
         Next
         Assert.True(sivu.groupInputText.Visible)

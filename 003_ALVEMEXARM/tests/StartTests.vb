@@ -71,6 +71,14 @@ Public Class StartTests
         lomake.GetType().GetMethod(nimi, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lomake, argumentit)
     End Sub
 
+    ''' <summary>
+    ''' A window message (a key, a mouse button) as the control gets it from the window system.
+    ''' </summary>
+    Public Shared Sub Viesti(ByVal ohjain As Windows.Forms.Control, ByVal viesti As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
+        Dim m = Windows.Forms.Message.Create(ohjain.Handle, viesti, New IntPtr(wParam), New IntPtr(lParam))
+        ohjain.GetType().GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ohjain, New Object() {m})
+    End Sub
+
     Public Shared Sub TiedostotOhjelmanViereen()
         For Each kansio In {"lang", "sensors"}
             IO.Directory.CreateDirectory(IO.Path.Combine(Windows.Forms.Application.StartupPath, kansio))
