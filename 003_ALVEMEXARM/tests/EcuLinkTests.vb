@@ -24,9 +24,6 @@ Public Class EcuLinkTests
         Next
         Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
         paaikkuna = StartTests.Kaynnissa()
-        cs.tiedonsiirtoValinta = 0
-        cs.lahetysKirjoitusOsoitin = 0
-        cs.lahetysLukuOsoitin = 0
         paaikkuna.lue_cs()
     End Sub
 
