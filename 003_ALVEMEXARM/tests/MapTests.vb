@@ -32,6 +32,7 @@ Public Class MapTests
         Assert.Equal(3200, memory.readInt16MemoryStream(1000 + (26 * 4 + 1) * 2))
         Assert.Equal(Chr(1) & "a" & cs.laskePakettiinCS(Chr(1) & int16string.int16toString(0 + (26 * 4 + 1) * 2) & int16string.int16toString(3200)), Mid(cs.lahetysCircularBuffer(0), 2))
         StartTests.Offline()
+        kartta.Close()
     End Sub
 
     <Fact>
@@ -47,6 +48,7 @@ Public Class MapTests
         kartat.seosMoottorinLampotilakorjaus()
         kartta = paaikkuna.MdiChildren.OfType(Of chartForm).Single()
         Assert.Equal({"-35", "115", "°C"}, {kartta.DataGridView1.Columns(0).HeaderText, kartta.DataGridView1.Columns(25).HeaderText, kartta.DataGridView1.Rows(0).HeaderCell.Value})
+        kartta.Close()
     End Sub
 
     <Fact>

@@ -94,6 +94,10 @@ Public Class StartTests
         TiedostotOhjelmanViereen()
         For Each kieli As String In {"1", "0"}
             Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", kieli)
+            ' windows closed, not only disposed with the old main window, free their page flags
+            For Each sivu In Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain.MdiChildren
+                sivu.Close()
+            Next
             Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
             Dim paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
             paaikkuna.Show()
