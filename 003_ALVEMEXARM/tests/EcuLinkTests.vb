@@ -22,7 +22,7 @@ Public Class EcuLinkTests
         For Each osa In kaynnistys.StandardOutput.ReadLine().Split(" "c).Where(Function(s) s.StartsWith("socat=") Or s.StartsWith("ecu="))
             prosessit.Add(CInt(osa.Split("="c)(1)))
         Next
-        Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
+        StartTests.PaaikkunaPois()
         paaikkuna = StartTests.Kaynnissa()
         paaikkuna.lue_cs()
     End Sub
@@ -33,11 +33,8 @@ Public Class EcuLinkTests
         paaikkuna.Timer9.Enabled = False
         StartTests.Offline()
         paaikkuna.Comm1.PortOpen = False
-        For Each sivu In paaikkuna.MdiChildren
-            sivu.Close()
-        Next
         ' a fresh main window for the next test: this one's timers would use the port again
-        Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
+        StartTests.PaaikkunaPois()
         For Each p In prosessit
             Try
                 Process.GetProcessById(p).Kill()

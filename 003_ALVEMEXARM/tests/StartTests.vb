@@ -79,6 +79,17 @@ Public Class StartTests
         ohjain.GetType().GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ohjain, New Object() {m})
     End Sub
 
+    ''' <summary>
+    ''' Drops the main window, so that its next use makes a new one as a start does. Its pages are
+    ''' closed first: disposed with it, they would keep their page flags set and never be built again.
+    ''' </summary>
+    Public Shared Sub PaaikkunaPois()
+        For Each sivu In Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain.MdiChildren
+            sivu.Close()
+        Next
+        Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
+    End Sub
+
     Public Shared Sub TiedostotOhjelmanViereen()
         For Each kansio In {"lang", "sensors"}
             IO.Directory.CreateDirectory(IO.Path.Combine(Windows.Forms.Application.StartupPath, kansio))
@@ -94,11 +105,7 @@ Public Class StartTests
         TiedostotOhjelmanViereen()
         For Each kieli As String In {"1", "0"}
             Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", kieli)
-            ' windows closed, not only disposed with the old main window, free their page flags
-            For Each sivu In Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain.MdiChildren
-                sivu.Close()
-            Next
-            Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain = Nothing
+            PaaikkunaPois()
             Dim paaikkuna = Global.ALVEMEX.ARM.My.MyProject.Forms.frmMain
             paaikkuna.Show()
             Assert.Equal(If(kieli = "1", "Avaa säätötiedosto", "Open tuning file"), paaikkuna.C1CommandLink37.Text)
