@@ -140,9 +140,10 @@ Public Class chartForm
     ''' (as they go down and as they come up) or move the current cell; in the editor they are typed.
     ''' </summary>
     Private Sub chartForm_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
-        If DataGridView1.IsCurrentCellInEditMode Or askel(e.KeyCode) = 0 Then Exit Sub
+        Dim muutos As Integer = askel(e.KeyCode)
+        If DataGridView1.IsCurrentCellInEditMode Or muutos = 0 Then Exit Sub
         For Each solu As DataGridViewCell In DataGridView1.SelectedCells
-            tallennaSolu(solu.ColumnIndex, solu.RowIndex, raaka(solu.ColumnIndex, solu.RowIndex) + askel(e.KeyCode))
+            tallennaSolu(solu.ColumnIndex, solu.RowIndex, raaka(solu.ColumnIndex, solu.RowIndex) + muutos)
         Next
         e.SuppressKeyPress = True
     End Sub
