@@ -46,12 +46,24 @@ Public Class chartForm
         Return readInt8MemoryStream(osoite(x, y))
     End Function
 
-    ' the axis record's word as its own page shows it (a V word over 0..5 V, two decimals; rpm as
-    ' it is), or the step between min and max where the page has no record
-    Private Function otsikko(ByVal i As Integer, ByVal koko As Integer, ByVal min As Double, ByVal max As Double, ByVal des As Integer, ByVal tietue As Long, ByVal yksikko As String) As String
-        If tietue > 999 And yksikko = "V" Then Return Trim(Str(Math.Round(readInt16MemoryStream(tietue + 2 * i) * 5 / 65535, 2)))
-        If tietue > 999 Then Return Trim(Str(readInt16MemoryStream(tietue + 2 * i)))
-        Return otsikko(i, koko, min, max, des)
+    ' the axis record's word as its own page shows it, two decimals: TPS points (3704, 7726, 8048)
+    ' in V over 0..5, MAP points (7502, 7778) in bar over the range their pages take from 7560,
+    ' 7562 and 7564, rpm points as they are; or the step between min and max where there is no record
+    Private Function otsikko(ByVal i As Integer, ByVal koko As Integer, ByVal min As Double, ByVal max As Double, ByVal des As Integer, ByVal tietue As Long) As String
+        If tietue <= 999 Then Return otsikko(i, koko, min, max, des)
+        Dim sana As Integer = readInt16MemoryStream(tietue + 2 * i)
+        Select Case tietue
+            Case 3704, 7726, 8048
+                Return CStr(Math.Round(sana * 5 / 65535, 2))
+            Case 7502, 7778
+                Dim ala As Double = -1, yla As Double = 3.15
+                If readInt16MemoryStream(7560) = 1 Then
+                    ala = readInt16MemoryStream(7562) / 1000 - 1
+                    yla = readInt16MemoryStream(7564) / 1000 - 1
+                End If
+                Return CStr(Math.Round(ala + sana * (yla - ala) / 65535, 2))
+        End Select
+        Return CStr(sana)
     End Function
 
     ' a cell's text: the grid parses a typed text by the type of the value it replaces, so a text
@@ -62,8 +74,8 @@ Public Class chartForm
     End Function
 
     Private Function otsikko(ByVal i As Integer, ByVal koko As Integer, ByVal min As Double, ByVal max As Double, ByVal des As Integer) As String
-        If koko <= 1 Then Return Trim(Str(min))
-        Return Trim(Str(Math.Round(min + i * (max - min) / (koko - 1), Math.Max(0, Math.Min(15, des)))))
+        If koko <= 1 Then Return CStr(min)
+        Return CStr(Math.Round(min + i * (max - min) / (koko - 1), Math.Max(0, Math.Min(15, des))))
     End Function
 
     ''' <summary>
@@ -76,15 +88,15 @@ Public Class chartForm
         DataGridView1.RowCount = kokoY
         For x = 0 To kokoX - 1
             If tyyppi = 1 Then
-                DataGridView1.Columns(x).HeaderText = otsikko(x, kokoX, otsikkoYmin, otsikkoYmax, otsikkoYdes, recordStart_yOtsikot, otsikkoYyksikko)
+                DataGridView1.Columns(x).HeaderText = otsikko(x, kokoX, otsikkoYmin, otsikkoYmax, otsikkoYdes, recordStart_yOtsikot)
             Else
-                DataGridView1.Columns(x).HeaderText = otsikko(x, kokoX, otsikkoXmin, otsikkoXmax, otsikkoXdes, recordStart_xOtsikot, otsikkoXyksikko)
+                DataGridView1.Columns(x).HeaderText = otsikko(x, kokoX, otsikkoXmin, otsikkoXmax, otsikkoXdes, recordStart_xOtsikot)
             End If
             DataGridView1.Columns(x).Width = 48
             DataGridView1.Columns(x).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
         For y = 0 To kokoY - 1
-            DataGridView1.Rows(y).HeaderCell.Value = If(tyyppi = 1, otsikkoYyksikko, otsikko(y, kokoY, otsikkoYmin, otsikkoYmax, otsikkoYdes, recordStart_yOtsikot, otsikkoYyksikko))
+            DataGridView1.Rows(y).HeaderCell.Value = If(tyyppi = 1, otsikkoYyksikko, otsikko(y, kokoY, otsikkoYmin, otsikkoYmax, otsikkoYdes, recordStart_yOtsikot))
             For x = 0 To kokoX - 1
                 DataGridView1(x, y).Value = naytettava(raaka(x, y))
             Next
@@ -108,10 +120,11 @@ Public Class chartForm
     End Sub
 
     ''' <summary>
-    ''' A typed value goes back into the image as the nearest stored value.
+    ''' A typed value goes back into the image as the nearest stored value; a text left as it was
+    ''' shown keeps its word.
     ''' </summary>
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
-        If lataus Then Exit Sub
+        If lataus Or CStr(DataGridView1(e.ColumnIndex, e.RowIndex).Value) = naytettava(Me.raaka(e.ColumnIndex, e.RowIndex)) Then Exit Sub
         Dim raaka As Double = Val(Replace(CStr(DataGridView1(e.ColumnIndex, e.RowIndex).Value), ",", "."))
         If otsikkoZmax <> otsikkoZmin Then raaka = (raaka - otsikkoZmin) * zKoko / (otsikkoZmax - otsikkoZmin)
         tallennaSolu(e.ColumnIndex, e.RowIndex, raaka)

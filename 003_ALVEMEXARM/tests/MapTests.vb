@@ -36,6 +36,36 @@ Public Class MapTests
     End Sub
 
     <Fact>
+    Public Sub HeadersShowTheirRecordsAsTheirPagesDoAndACellLeftUnchangedKeepsItsWord()
+        memory.saveInt16MemoryStream(7502 + 2, 32768)                 ' MAP-piste 1, 26 ja 13 pistettä
+        memory.saveInt16MemoryStream(7778 + 2, 32768)
+        memory.saveInt16MemoryStream(7562, 500)
+        memory.saveInt16MemoryStream(7564, 3500)
+        memory.saveInt16MemoryStream(&H1D82, 1)                       ' kuorma bar
+        For Each seurataanMap In {0, 1}
+            memory.saveInt16MemoryStream(7560, seurataanMap)
+            For Each sivu In New Action() {AddressOf kartat.seosPerus, AddressOf kartat.lambdaSaadonTavoite}
+                sivu()
+                Dim karttaBar = paaikkuna.MdiChildren.OfType(Of chartForm).Single()
+                Assert.Equal(If(seurataanMap = 1, "1", "1.08"), karttaBar.DataGridView1.Rows(1).HeaderCell.Value)
+                karttaBar.Close()
+            Next
+        Next
+
+        memory.saveInt16MemoryStream(&H1D82, 0)                       ' kuorma V
+        memory.saveInt16MemoryStream(3704 + 2, 8000)
+        memory.saveInt16MemoryStream(1000, 1234)                      ' solu (0,0), näkyy 1.23
+        kartat.seosPerus()
+        Dim kartta = paaikkuna.MdiChildren.OfType(Of chartForm).Single()
+        Assert.Equal("0.61", kartta.DataGridView1.Rows(1).HeaderCell.Value)
+        kartta.DataGridView1.CurrentCell = kartta.DataGridView1(0, 0)
+        kartta.DataGridView1.BeginEdit(True)
+        Assert.True(kartta.DataGridView1.EndEdit())
+        Assert.Equal(1234, memory.readInt16MemoryStream(1000))
+        kartta.Close()
+    End Sub
+
+    <Fact>
     Public Sub OneRowPageShowsOneRowAlongItsYAxis()
         For k = 0 To 25
             memory.saveInt16MemoryStream(3756 + 2 * k, 500 + 300 * k)
