@@ -52,18 +52,19 @@ Public Class chartForm
     Private Function otsikko(ByVal i As Integer, ByVal koko As Integer, ByVal min As Double, ByVal max As Double, ByVal des As Integer, ByVal tietue As Long) As String
         If tietue <= 999 Then Return otsikko(i, koko, min, max, des)
         Dim sana As Integer = readInt16MemoryStream(tietue + 2 * i)
+        Dim ala As Double = 0, yla As Double = 5
         Select Case tietue
             Case 3704, 7726, 8048
-                Return CStr(Math.Round(sana * 5 / 65535, 2))
             Case 7502, 7778
-                Dim ala As Double = -1, yla As Double = 3.15
+                ala = -1 : yla = 3.15
                 If readInt16MemoryStream(7560) = 1 Then
                     ala = readInt16MemoryStream(7562) / 1000 - 1
                     yla = readInt16MemoryStream(7564) / 1000 - 1
                 End If
-                Return CStr(Math.Round(ala + sana * (yla - ala) / 65535, 2))
+            Case Else
+                Return CStr(sana)
         End Select
-        Return CStr(sana)
+        Return CStr(Math.Round(ala + sana * (yla - ala) / 65535, 2))
     End Function
 
     ' a cell's text: the grid parses a typed text by the type of the value it replaces, so a text
