@@ -20,7 +20,9 @@ Public Class frmAsetusSarjaportti
             'tarkastetaan onko herkinperustoiminto1 laitteessa (joka kerta kun avataan portti!!!!!!!!!!!!!!!!)
             tulos = frmMain.lahetaData(15, "v")
 
+            ' With no reply the port is closed again, so that the next try sets it anew.
             If tulos = "" Then
+                frmMain.Comm1.PortOpen = False
                 MsgBox("Ei yhteyttä Hesteciin, tarkasta kaapeli ja sarjaportin asetus!")
                 Exit Sub
             End If
@@ -46,6 +48,7 @@ Public Class frmAsetusSarjaportti
                 tulos = frmMain.lahetaData(1, "gobl") 'go bootloader
             End If
             If tulos = "" Then
+                frmMain.Comm1.PortOpen = False
                 MsgBox("Ei yhteyttä Hesteciin, tarkasta kaapeli ja sarjaportin asetus!")
                 Exit Sub
             End If
@@ -130,7 +133,7 @@ Public Class frmAsetusSarjaportti
         'valitaan vain yksi!
         Dim I As Integer
         For I = 0 To Me.CheckedListBox1.Items.Count - 1
-            Me.CheckedListBox1.SetItemChecked(I, False)
+            If I <> Me.CheckedListBox1.SelectedIndex Then Me.CheckedListBox1.SetItemChecked(I, False)
         Next
         
     End Sub

@@ -25,7 +25,9 @@ Public Class FlashTests
             lataaja.Comm1.Settings = "115200,n,8,1"
             Dim asetus As New frmAsetusSarjaportti
             asetus.Show()
+            ' a click ticks the row, then selects it
             asetus.CheckedListBox1.SetItemChecked(0, True)
+            asetus.CheckedListBox1.SelectedIndex = 0
             asetus.Button1.PerformClick()
 
             Dim firmware(64 * 5 + 10) As Byte
@@ -42,6 +44,14 @@ Public Class FlashTests
             Assert.Equal(lataaja.ProgressBar1.Maximum, lataaja.ProgressBar1.Value)
             IO.File.Delete(tiedosto)
             IO.File.Delete(muisti & ".firmware")
+
+            ' with the unit silent the try ends with the port closed, ready for the next try
+            Process.GetProcessById(prosessit.Last()).Kill()
+            asetus = New frmAsetusSarjaportti
+            asetus.Show()
+            asetus.CheckedListBox1.SetItemChecked(0, True)
+            asetus.Button1.PerformClick()
+            Assert.False(lataaja.Comm1.PortOpen)
         Finally
             kuittaus.Dispose()
             For Each p In prosessit
