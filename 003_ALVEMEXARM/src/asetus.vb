@@ -8,8 +8,8 @@ Module asetus
       ok = True
       ' Writing under HKEY_LOCAL_MACHINE usually needs administrator rights. On failure the error
       ' is shown and False is returned.
-      Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\communication", "comPort", sarjaPortti)
-      Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\communication", "bluetooth", Str(bluetooth))
+      Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\communication", "comPort", comPortti)
+      Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\communication", "bluetooth", Str(bluetooth2))
     Catch
       MsgBox(ErrorToString())
       ok = False

@@ -46,6 +46,8 @@ Partial Public Class frmAnalog
         If tiedonsiirtoValinta > 0 Then Exit Sub
         Dim palkki As Bitmap = New Bitmap(5, 40)
         Dim g As Graphics = Graphics.FromImage(palkki)
+        g.Dispose()
+        palkki.Dispose()
         Dim pituus As Integer
 
         ' flashCS is set further down from the current frame, so these colours show the comparison
@@ -737,18 +739,23 @@ Partial Public Class frmAnalog
                     ad1Arvo = ad1Arvo + Asc(Mid(analogiaTesti, x4b + 1, 1))
                     adRiviTaul(16).setMeasureValue(ad1Arvo)
 
-                    ' Bytes 70–71 are the ECU's 16-bit SRAM checksum, compared on the next tick.
-                    ad1Arvo = Asc(Mid(analogiaTesti, x3b, 1))
-                    ad1Arvo = ad1Arvo * 256
-                    ad1Arvo = ad1Arvo + Asc(Mid(analogiaTesti, x3b + 1, 1))
-                    x10 = ad1Arvo
-                    lbl_sramcs16.Text = "0x" & Convert.ToString(x10, 16)
-                    ecuSramCS16 = x10
+                    ' Bytes 70–71 are the ECU's 16-bit SRAM checksum, compared on the next tick. A
+                    ' frame too short for them keeps the last checksum.
+                    If analogiaTavuina.Length >= (x3b + 1) Then
+                        ad1Arvo = Asc(Mid(analogiaTesti, x3b, 1))
+                        ad1Arvo = ad1Arvo * 256
+                        ad1Arvo = ad1Arvo + Asc(Mid(analogiaTesti, x3b + 1, 1))
+                        x10 = ad1Arvo
+                        lbl_sramcs16.Text = "0x" & Convert.ToString(x10, 16)
+                        ecuSramCS16 = x10
+                    End If
 
-                    ad1Arvo = Asc(Mid(analogiaTesti, x17, 1))
-                    ad1Arvo = ad1Arvo * 256
-                    ad1Arvo = ad1Arvo + Asc(Mid(analogiaTesti, x17 + 1, 1))
-                    adRiviTaul(25).setMeasureValue(ad1Arvo)
+                    If analogiaTavuina.Length >= (x17 + 1) Then
+                        ad1Arvo = Asc(Mid(analogiaTesti, x17, 1))
+                        ad1Arvo = ad1Arvo * 256
+                        ad1Arvo = ad1Arvo + Asc(Mid(analogiaTesti, x17 + 1, 1))
+                        adRiviTaul(25).setMeasureValue(ad1Arvo)
+                    End If
 
                     ad1Arvo = Asc(Mid(analogiaTesti, x15, 1))
                     ad1Arvo = ad1Arvo * 256

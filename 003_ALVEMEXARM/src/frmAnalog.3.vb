@@ -142,7 +142,7 @@ Partial Public Class frmAnalog
         Me.C1FlexGridAnalogDisplay.SetData(2, 2, calcMAP(adRiviTaul(1).getMeasureValue, adRiviTaul(1).getExtra2int), True)
 
         Me.C1FlexGridAnalogDisplay.SetData(4, 2, calcLambdaWB(adRiviTaul(3).getMeasureValue), True)
-        Me.C1FlexGridAnalogDisplay.SetData(5, 2, calcIAT(adRiviTaul(4).getMeasureValue, adRiviTaul(4).getExtra1str, adRiviTaul(5).getExtra2int), True)
+        Me.C1FlexGridAnalogDisplay.SetData(5, 2, calcIAT(adRiviTaul(4).getMeasureValue, adRiviTaul(4).getExtra1str, adRiviTaul(4).getExtra2int), True)
         Me.C1FlexGridAnalogDisplay.SetData(6, 2, calcTempMotor(adRiviTaul(5).getMeasureValue, adRiviTaul(5).getExtra1str, adRiviTaul(5).getExtra2int), True)
         Me.C1FlexGridAnalogDisplay.SetData(7, 2, calcTempOil(adRiviTaul(6).getMeasureValue), True)
         Me.C1FlexGridAnalogDisplay.SetData(8, 2, calcVoltage(adRiviTaul(7).getMeasureValue, adRiviTaul(7).getExtra1str, adRiviTaul(7).getExtra2int), True)

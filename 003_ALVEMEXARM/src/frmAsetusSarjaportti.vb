@@ -128,6 +128,7 @@ Public Class frmAsetusSarjaportti
             If aa = "" Then
                 cs.swVersio = cs.swVersio & "?"
                 cs.muistiStream.WriteByte(0)
+                tavuluku = 0
             Else
                 cs.muistiStream.WriteByte(Asc(aa))
                 tavuluku = Asc(aa)
@@ -371,8 +372,9 @@ Public Class frmAsetusSarjaportti
         Dim ix As Integer
 
 
+        ' Only the clicked port keeps its tick.
         For ix = 0 To Me.CheckedListBox1.Items.Count - 1
-            Me.CheckedListBox1.SetItemChecked(ix, False)
+            If ix <> Me.CheckedListBox1.SelectedIndex Then Me.CheckedListBox1.SetItemChecked(ix, False)
 
         Next
 
@@ -445,10 +447,16 @@ Public Class frmAsetusSarjaportti
 
 
     ''' <summary>
-    ''' This runs every 2000 ms, and the rebuild keeps a check only on the saved port, or on the
-    ''' only port, so an unsaved choice is lost.
+    ''' This runs every 2000 ms. The rebuild checks the saved port, or the only port, unless the
+    ''' user has ticked ports: those stay the ones ticked.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Dim valitut = Me.CheckedListBox1.CheckedItems.Cast(Of Object).Select(Function(p) p.ToString()).ToList()
+        Dim ix As Integer
         haePortit()
+        If valitut.Count = 0 Then Exit Sub
+        For ix = 0 To Me.CheckedListBox1.Items.Count - 1
+            Me.CheckedListBox1.SetItemChecked(ix, valitut.Contains(Me.CheckedListBox1.Items(ix).ToString()))
+        Next
     End Sub
 End Class

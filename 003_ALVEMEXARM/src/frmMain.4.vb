@@ -745,6 +745,7 @@ Partial Public Class frmMain
         y.ProgressBar1.ForeColor = Color.Red
         y.GroupBox1.Text = nimetTaul(7).ToString
 
+        Err.Clear()
         If cs.bluetooth = 0 Then Comm1.PortOpen = False
 
         Comm1.OutBufferSize = 1024
@@ -758,6 +759,12 @@ Partial Public Class frmMain
         Comm1.rThreshold = 1
 
         If cs.bluetooth = 0 Then Comm1.PortOpen = True
+        ' A port that does not close, configure or open ends the write here, with its error shown.
+        If Err.Number <> 0 Then
+            MsgBox(ErrorToString())
+            cs.tiedonsiirtoValinta = 0
+            Exit Sub
+        End If
 
         tiedonsiirto_luku = False
         tiedonkeruu_luku = False
@@ -780,6 +787,7 @@ Partial Public Class frmMain
         ' From here on errors are skipped, so a missing keruu.txt does not stop the read.
         On Error Resume Next
         Kill(Application.StartupPath & "\keruu.txt")
+        Err.Clear()
         If cs.bluetooth = 0 Then Comm1.PortOpen = False
         Comm1.TxTimeout = 1
         Comm1.RxTimeout = 1
@@ -788,6 +796,12 @@ Partial Public Class frmMain
         Comm1.InBufferSize = 4096
         Comm1.InputLen = 0
         If cs.bluetooth = 0 Then Comm1.PortOpen = True
+        ' but a port that does not reopen ends the read, with its error shown
+        If Err.Number <> 0 Then
+            MsgBox(ErrorToString())
+            tiedonkeruu_luku = False
+            Exit Sub
+        End If
         cs.csOsoitin = 0
         cs.tiedonkeruuOsoite = 0
         cs.nykyinenSiirtoOsoitin = 0
@@ -810,6 +824,7 @@ Partial Public Class frmMain
         tiedonkeruu_luku = True
         On Error Resume Next
         Kill(Application.StartupPath & "\keruu.txt")
+        Err.Clear()
         If cs.bluetooth = 0 Then Comm1.PortOpen = False
         Comm1.TxTimeout = 1
         Comm1.RxTimeout = 1
@@ -818,6 +833,11 @@ Partial Public Class frmMain
         Comm1.InBufferSize = 4096
         Comm1.InputLen = 0
         If cs.bluetooth = 0 Then Comm1.PortOpen = True
+        If Err.Number <> 0 Then
+            MsgBox(ErrorToString())
+            tiedonkeruu_luku = False
+            Exit Sub
+        End If
         cs.csOsoitin = 0
         cs.tiedonkeruuOsoite = 0
         cs.nykyinenSiirtoOsoitin = 0
@@ -863,10 +883,15 @@ Partial Public Class frmMain
 
     Private Sub C1Command116_Click(sender As Object, e As ClickEventArgs) Handles C1Command116.Click
         ' Registry.SetValue creates the key if it is missing. Writing under HKEY_LOCAL_MACHINE
-        ' needs write access there; otherwise it throws and the window stays open. The value is
-        ' stored as the string "1" here and "0" in C1Command118, and the two check marks are kept
-        ' opposite.
-        Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", "1")
+        ' needs write access there; otherwise the error is shown and the window stays open. The
+        ' value is stored as the string "1" here and "0" in C1Command118, and the two check marks
+        ' are kept opposite.
+        Try
+            Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", "1")
+        Catch
+            MsgBox(ErrorToString())
+            Exit Sub
+        End Try
         C1Command116.Checked = True
         C1Command118.Checked = False
         cs.kieliValinta = "1"
@@ -877,7 +902,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub C1Command118_Click(sender As Object, e As ClickEventArgs) Handles C1Command118.Click
-        Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", "0")
+        Try
+            Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\Language", "Language", "0")
+        Catch
+            MsgBox(ErrorToString())
+            Exit Sub
+        End Try
         C1Command116.Checked = False
         C1Command118.Checked = True
         cs.kieliValinta = "0"

@@ -70,8 +70,9 @@ Partial Public Class frmMain
                     indata64 = Comm1.readBytes(4)
 
 
-                    ' The fourth reply byte must equal the first character of the queued entry.
-                    If Asc(Mid(cs.lahetysCircularBuffer(cs.lahetysLukuOsoitin), 1, 1)) = indata64(3) Then
+                    ' The fourth reply byte must equal the first character of the queued entry; an
+                    ' acknowledgment for an entry already cleared matches nothing.
+                    If cs.lahetysCircularBuffer(cs.lahetysLukuOsoitin) <> "" AndAlso Asc(Mid(cs.lahetysCircularBuffer(cs.lahetysLukuOsoitin), 1, 1)) = indata64(3) Then
 
                         ListBox1.Items.Add("cs oikein:")
 
@@ -657,9 +658,9 @@ Partial Public Class frmMain
 
                 If cs.tiedostoAvattu Then
                     cs.tiedostoAvattu = False
-                    ' This box has only an OK button, so the file is always sent.
-                    MsgBox("There is difference in ecu memory, send file?")
-                    lahetaTiedosto()
+                    If MsgBox("There is difference in ecu memory, send file?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                        lahetaTiedosto()
+                    End If
 
                 Else
 

@@ -45,12 +45,17 @@ Public Class EcuLinkTests
     End Sub
 
     Private Function yhdista() As frmAsetusSarjaportti
+        ' no port saved yet
+        cs.sarjaPortti = ""
         Dim asetus As New frmAsetusSarjaportti
         asetus.MdiParent = paaikkuna
         asetus.Show()
-        ' a click selects the row, which clears the saved port's tick, then the space key ticks it
-        asetus.CheckedListBox1.SelectedIndex = asetus.CheckedListBox1.Items.IndexOf("COM" & Portti)
-        asetus.CheckedListBox1.SetItemChecked(asetus.CheckedListBox1.SelectedIndex, True)
+        ' a click ticks the port's row and then selects it, which clears the other ticks; the list
+        ' is built again every 2 s
+        Dim rivi As Integer = asetus.CheckedListBox1.Items.IndexOf("COM" & Portti)
+        asetus.CheckedListBox1.SetItemChecked(rivi, True)
+        asetus.CheckedListBox1.SelectedIndex = rivi
+        StartTests.Kasittelija(asetus, "Timer1_Tick", Nothing, EventArgs.Empty)
         asetus.Button1.PerformClick()
         Return asetus
     End Function
@@ -64,6 +69,8 @@ Public Class EcuLinkTests
 
     <Fact>
     Public Sub ConnectReadsTheVersionSerialNumberAndModelAndOfflineEndsIt()
+        ' a file opened before connecting, and the ECU's memory differs from it
+        cs.tiedostoAvattu = True
         Dim asetus = yhdista()
         Assert.Equal(7.7, MyCal.EcuVersioDouble, 3)
         Assert.Equal("7. 70", Trim(cs.swVersio))
@@ -72,6 +79,10 @@ Public Class EcuLinkTests
         Assert.Equal("ONLINE", paaikkuna.ToolStripStatusLabel1.Text)
         StartTests.Odota(Function() cs.tilaOnline, 5)
         Assert.True(cs.tilaOnline)
+        ' asked whether to send the file, the user does not answer Yes: nothing is sent
+        StartTests.Odota(Function() Not paaikkuna.Timer9.Enabled, 10)
+        Assert.False(cs.tiedostoAvattu)
+        Assert.False(paaikkuna.tiedonsiirto_lahetys)
         asetus.Button2.PerformClick()
         Assert.Equal("OFFLINE", paaikkuna.ToolStripStatusLabel1.Text)
         Assert.False(cs.tilaOnline)
@@ -137,6 +148,44 @@ Public Class EcuLinkTests
         Assert.Equal(Str(cs.analogiaTaulukko(7)), mittarit.txtRpm.Text)
         Assert.Equal(25.0, mittarit.C1LinearGauge2.Value)
         mittarit.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ShortFrameStrayAcknowledgmentAndAPortThatFailsLeaveTheTransfersAsTheyWere()
+        ' a live frame that ends before the ECU's checksum keeps the last checksum
+        Dim paneeli = CType(paaikkuna.Splitter1.Controls(0), frmAnalog)
+        cs.tilaOnline = True
+        cs.analogiaOK = True
+        cs.ecuSramCS16 = 1234
+        cs.analogiaTavuina = Enumerable.Repeat(CByte(7), 70).ToArray()
+        paneeli.Timer1_Tick(Nothing, EventArgs.Empty)
+        paneeli.Timer1_Tick(Nothing, EventArgs.Empty)
+        Assert.Equal(1234, cs.ecuSramCS16)
+
+        ' an acknowledgment that comes again after its entry was cleared matches no entry
+        Dim kaapeli As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/serial/pty-pair.sh"))
+        Dim rivi As String = Process.Start(New ProcessStartInfo("bash", """" & kaapeli & """ 46 /tmp/alvemex-46") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadLine()
+        prosessit.Add(CInt(rivi.Substring(rivi.LastIndexOf("=") + 1)))
+        paaikkuna.Comm1.CommPort = 46
+        paaikkuna.Comm1.PortOpen = True
+        cs.tiedonsiirto_online_lahetys = True
+        IO.File.WriteAllBytes("/tmp/alvemex-46", {CByte(0), CByte(0), CByte(0), CByte(Asc("a"))})
+        ' no message is pumped meanwhile: the handler is run here, once, as the event would run it
+        For k = 1 To 200
+            If paaikkuna.Comm1.InBufferCount = 4 Then Exit For
+            Threading.Thread.Sleep(10)
+        Next
+        paaikkuna.Comm1.CommEvent = 2
+        paaikkuna.Comm1_OnComm()
+        Assert.Equal(0, cs.lahetysLukuOsoitin)
+        cs.tiedonsiirto_online_lahetys = False
+        paaikkuna.Comm1.PortOpen = False
+
+        ' a port that does not open stops the write before it starts, with its error shown
+        paaikkuna.Comm1.CommPort = 59
+        paaikkuna.lahetaTiedosto()
+        Assert.False(paaikkuna.tiedonsiirto_lahetys)
+        Assert.Equal(0, cs.tiedonsiirtoValinta)
     End Sub
 
     <Fact>

@@ -116,5 +116,13 @@ Public Class StartTests
             Assert.True(cs.muistiStream.Length >= 999 + 16896)
             Assert.IsType(Of frmAnalog)(paaikkuna.Splitter1.Controls(0))
         Next
+        ' the serial port and Bluetooth choice are saved as given, for the next start to read
+        Dim portti As String = cs.sarjaPortti
+        cs.sarjaPortti = "3"
+        asetus.tallennaComPortti("7", 1)
+        Assert.Equal("7", Microsoft.Win32.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\communication", "comPort", Nothing))
+        Assert.Equal(" 1", Microsoft.Win32.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ALVEMEX.32b\communication", "bluetooth", Nothing))
+        cs.sarjaPortti = portti
+        asetus.tallennaComPortti(portti, 0)
     End Sub
 End Class
