@@ -91,6 +91,8 @@ Public Class frmTkeruu
         ' Under On Error Resume Next a failing read or a series index past the end is skipped and
         ' the loop goes on. The chart can then be left partly filled with no message.
         On Error Resume Next
+        ' A start moved back past the first record (Page Down, zoom out, full view) stays at it.
+        If recordSelectdChart1 < 0 Then recordSelectdChart1 = 0
 
         Dim i As Integer
         Dim colorArray() As Integer
@@ -179,6 +181,11 @@ Public Class frmTkeruu
                             C1Chart2.ChartGroups(0).ChartData.SeriesList(valfix).SymbolStyle.Color = Me.Controls.Item(checkboxHeaderTable(valfix)).BackColor
                             C1Chart2.ChartGroups(0).ChartData.SeriesList(valfix).SymbolStyle.Size = 1
                             C1Chart2.ChartGroups(0).ChartData.SeriesList(valfix).SymbolStyle.OutlineWidth = 1
+                            If valfix = curveIndexSelected Then
+                                C1Chart2.ChartGroups(0).ChartData.SeriesList(valfix).LineStyle.Thickness = 3
+                            Else
+                                C1Chart2.ChartGroups(0).ChartData.SeriesList(valfix).LineStyle.Thickness = 1
+                            End If
                         End If
                     Next
 
@@ -278,9 +285,9 @@ Public Class frmTkeruu
                         End If
                     Next
 
-                    ' Characters 13 to 32 go to series 19 to 38 (index + 6); 38 is the last of the
+                    ' Characters 14 to 32 go to series 20 to 38 (index + 6); 38 is the last of the
                     ' 39 channels.
-                    For valfix = 13 To 32
+                    For valfix = 14 To 32
                         Value1 = Asc(Mid(datavaluestring1, valfix, 1))
 
                         maxValue = Asc(Mid(datavaluestring2, valfix, 1))
@@ -392,7 +399,7 @@ Public Class frmTkeruu
             For valfix = 0 To 15
                 Value1 = Asc(Mid(datavaluestring1, (valfix + 1), 1))
                 maxValue = Asc(Mid(datavaluestring2, (valfix + 1), 1))
-                C1Chart1.ChartGroups(0).ChartData.SeriesList(valfix).X.Add(linecount)
+                C1Chart1.ChartGroups(0).ChartData.SeriesList(valfix).X.Add(recordOffset / If(KeruuModedefault, 128, 256))
                 C1Chart1.ChartGroups(0).ChartData.SeriesList(valfix).Y.Add(Value1)
                 If kanavaTaulukko(valfix) = False Then
                     C1Chart1.ChartGroups(0).ChartData.SeriesList(valfix).LineStyle.Color = System.Drawing.Color.Transparent
@@ -418,9 +425,10 @@ Public Class frmTkeruu
 
         End While
 
-        ' After N points recordOffset is 256 N, so the X maximum is 2 N. For example, 100 points
-        ' give an axis up to 200.
-        C1Chart1.ChartArea.AxisX.Max = recordOffset / 128
+        ' X counts the detail chart's start units (8 records: 128 bytes, 256 in the 32-byte
+        ' layout), as the mouse handler reads it. After N points recordOffset is 256 N, so the X
+        ' maximum is 2 N (N in the 32-byte layout). For example, 100 points give an axis up to 200.
+        C1Chart1.ChartArea.AxisX.Max = recordOffset / If(KeruuModedefault, 128, 256)
 
 
         C1Chart1.ChartGroups(0).ChartType = C1.Win.C1Chart.Chart2DTypeEnum.XYPlot
@@ -550,7 +558,7 @@ Public Class frmTkeruu
                         Case 8
                             c.Text = checkboxHeaderTable(c.TabIndex) & " " & haeSelite(CType(C1Chart2.ChartGroups(0).ChartData.SeriesList(c.TabIndex).Y(rivi), Integer), 6)
                         Case 9
-                            c.Text = checkboxHeaderTable(c.TabIndex) & " " & haeSelite(CType(C1Chart1.ChartGroups(0).ChartData.SeriesList(c.TabIndex).Y(rivi), Integer), 7)
+                            c.Text = checkboxHeaderTable(c.TabIndex) & " " & haeSelite(CType(C1Chart2.ChartGroups(0).ChartData.SeriesList(c.TabIndex).Y(rivi), Integer), 7)
                         Case 10
                             value1 = readInt16MemoryStream(4840)
                             ' Setting 4840 = 1 switches channel 10 from conversion 8 to rpm
@@ -684,7 +692,7 @@ Public Class frmTkeruu
                     Case 8
                         c.Text = checkboxHeaderTable(c.TabIndex) & " " & haeSelite(CType(C1Chart2.ChartGroups(0).ChartData.SeriesList(c.TabIndex).Y(rivi), Integer), 6)
                     Case 9
-                        c.Text = checkboxHeaderTable(c.TabIndex) & " " & haeSelite(CType(C1Chart1.ChartGroups(0).ChartData.SeriesList(c.TabIndex).Y(rivi), Integer), 7)
+                        c.Text = checkboxHeaderTable(c.TabIndex) & " " & haeSelite(CType(C1Chart2.ChartGroups(0).ChartData.SeriesList(c.TabIndex).Y(rivi), Integer), 7)
                     Case 10
                         c.Text = checkboxHeaderTable(c.TabIndex) & " " & haeSelite(CType(C1Chart2.ChartGroups(0).ChartData.SeriesList(c.TabIndex).Y(rivi), Integer), 9)
                     Case 11
@@ -951,7 +959,7 @@ Public Class frmTkeruu
         Me.Text = CStr(CInt(e.Button))
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             Dim ColorDlg As New System.Windows.Forms.ColorDialog
-            ColorDlg.ShowDialog()
+            If ColorDlg.ShowDialog() <> DialogResult.OK Then Exit Sub
             checkbox1.BackColor = ColorDlg.Color
             Debug.WriteLine(ColorDlg.Color)
             tallennaVarit()
@@ -1121,8 +1129,8 @@ Public Class frmTkeruu
             Case Keys.Delete
                 ' Delete clears all tuning marks and cell lambdas, then redraws so the chart marks
                 ' go too.
-                For i As Integer = 1 To 26
-                    For c As Integer = 1 To 26
+                For i As Integer = 0 To 26
+                    For c As Integer = 0 To 26
                         cs.tiedonkeruuMerkkausTaulukko(i, c) = False
                         cs.tiedonkeruuMerkkausTaulukko_Lambda(i, c) = 0
                     Next
@@ -1228,8 +1236,8 @@ Public Class frmTkeruu
                 cs.kartanMerkkausTaulukko(i, c) = False
             Next
         Next
-        For i As Integer = 1 To 26
-            For c As Integer = 1 To 26
+        For i As Integer = 0 To 26
+            For c As Integer = 0 To 26
                 cs.tiedonkeruuMerkkausTaulukko(i, c) = False
                 cs.tiedonkeruuMerkkausTaulukko_Lambda(i, c) = 0
             Next
@@ -1313,7 +1321,7 @@ Public Class frmTkeruu
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             Try
                 Dim ColorDlg As New System.Windows.Forms.ColorDialog
-                ColorDlg.ShowDialog()
+                If ColorDlg.ShowDialog() <> DialogResult.OK Then Exit Sub
                 C1Chart1.ChartArea.PlotArea.BackColor = ColorDlg.Color
                 C1Chart1.ChartArea.PlotArea.BackColor2 = ColorDlg.Color
                 Debug.WriteLine(ColorDlg.Color)
@@ -1511,7 +1519,7 @@ Public Class frmTkeruu
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             Try
                 Dim ColorDlg As New System.Windows.Forms.ColorDialog
-                ColorDlg.ShowDialog()
+                If ColorDlg.ShowDialog() <> DialogResult.OK Then Exit Sub
 
                 C1Chart1.ChartArea.PlotArea.BackColor = ColorDlg.Color
                 C1Chart1.ChartArea.PlotArea.BackColor2 = ColorDlg.Color

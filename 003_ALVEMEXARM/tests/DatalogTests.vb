@@ -16,6 +16,7 @@ Public Class DatalogTests
             loki(999 + 16 * tietue) = CByte(tietue)             ' VCC
             loki(999 + 16 * tietue + 1) = 100                   ' TPS: load 100 x 256
             loki(999 + 16 * tietue + 2) = 40                    ' rpm 40 x 60
+            loki(999 + 16 * tietue + 9) = CByte(tietue)         ' INJ_us / 256
         Next
         IO.File.WriteAllBytes(keruu, loki)
     End Sub
@@ -70,6 +71,58 @@ Public Class DatalogTests
         Assert.Equal(loki, IO.File.ReadAllBytes(keruu))
         StartTests.Odota(Function() lomake.C1Chart2.ChartGroups(0).ChartData.SeriesList(2).Y.Count > 0, 5)
         Assert.Equal(40.0, CDbl(lomake.C1Chart2.ChartGroups(0).ChartData.SeriesList(2).Y(0)))
+    End Sub
+
+    ''' <summary>
+    ''' The channel box's text for the detail chart's point rivi, as the cursor there writes it. The
+    ''' chart starts where the load puts it, 8 records on: point 5 is record 13.
+    ''' </summary>
+    Private Shared Function selite(ByVal lomake As frmTkeruu, ByVal kanava As Integer, ByVal rivi As Integer) As String
+        StartTests.Kasittelija(lomake, "naytaSelitteet", rivi)
+        Return lomake.Controls.OfType(Of Windows.Forms.CheckBox)().Single(Function(c) c.TabIndex = kanava).Text
+    End Function
+
+    <Fact>
+    Public Sub DetailWindowStaysOnTheLogAndTheCursorShowsItsOwnPoint()
+        Dim lomake = katselu()
+        Dim analogitiedosto As Boolean = analogPreferences.analogFileLoaded
+        analogPreferences.analogFileLoaded = False
+        Assert.EndsWith(" 3328 us", selite(lomake, 9, 5))
+        analogPreferences.analogFileLoaded = analogitiedosto
+        ' from the start the load gives, Page Down and then the full view stay at the first record
+        StartTests.Kasittelija(lomake, "frmTkeruu_KeyDown", Nothing, New Windows.Forms.KeyEventArgs(Windows.Forms.Keys.PageDown))
+        Assert.Equal(40.0, CDbl(lomake.C1Chart2.ChartGroups(0).ChartData.SeriesList(2).Y(0)))
+        StartTests.Kasittelija(lomake, "frmTkeruu_KeyDown", Nothing, New Windows.Forms.KeyEventArgs(Windows.Forms.Keys.Add))
+        StartTests.Kasittelija(lomake, "Button5_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(40.0, CDbl(lomake.C1Chart2.ChartGroups(0).ChartData.SeriesList(2).Y(0)))
+        Assert.Equal(0.0, CDbl(lomake.C1Chart2.ChartGroups(0).ChartData.SeriesList(0).Y(0)))
+    End Sub
+
+    <Fact>
+    Public Sub WideLogKeepsItsFlagAndCustomBytesApartAndTheCursorShowsItsOwnPoint()
+        MyCal.EcuVersioDouble = 9.1
+        cs.KeruuModedefault = False
+        Dim leveä(999 + 32 * 64 - 1) As Byte
+        For tietue = 0 To 63
+            leveä(999 + 32 * tietue + 2) = 40               ' rpm
+            leveä(999 + 32 * tietue + 9) = CByte(tietue)    ' INJ_us / 256
+            leveä(999 + 32 * tietue + 12) = &H80            ' flags: bit 7 only, series 19
+            leveä(999 + 32 * tietue + 13) = 77              ' the first custom channel, series 20
+        Next
+        IO.File.WriteAllBytes(keruu, leveä)
+        Try
+            Dim lomake As New frmTkeruu
+            lomake.Show()
+            Dim sarjat = lomake.C1Chart2.ChartGroups(0).ChartData.SeriesList
+            StartTests.Odota(Function() sarjat.Count > 20 AndAlso sarjat(2).Y.Count > 0, 5)
+            Assert.Equal(sarjat(2).Y.Count, sarjat(19).Y.Count)
+            Assert.Equal(64.0, CDbl(sarjat(19).Y(1)))
+            Assert.Equal(77.0, CDbl(sarjat(20).Y(1)))
+            Assert.EndsWith(" 3328 us", selite(lomake, 9, 5))
+        Finally
+            MyCal.EcuVersioDouble = 0
+            cs.KeruuModedefault = True
+        End Try
     End Sub
 
     <Fact>
