@@ -96,7 +96,7 @@ Partial Public Class asetusForm
 
                 Case "hz.."
                     arvoMaksimi = 655
-                    arvoMinimi = 655
+                    arvoMinimi = 0
 
                 Case "oC"
                     arvoMaksimi = 6553.5
@@ -196,10 +196,10 @@ Partial Public Class asetusForm
             muutettu = True
 
             ' Hiding the box is the last step, so an exception anywhere above leaves the box open,
-            ' and the empty Catch drops the error without a message.
+            ' and the error is shown.
             groupInputText.Visible = False
         Catch
-
+            MsgBox(ErrorToString())
         End Try
     End Sub
 

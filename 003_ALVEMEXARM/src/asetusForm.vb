@@ -805,28 +805,28 @@ Partial Public Class asetusForm
                                 Case Else
                                     value = "sytytys %"
                             End Select
-                        ElseIf versio1 > 6032 Then
-                            Select Case arvo
-                                Case 0
-                                    value = nimetTaul(24)
-                                Case 2
-                                    value = "Ruisku ja sytytys % rajoitin"
-                                Case 255
-                                    value = "Ruisku % rajoitin"
-                                Case Else
-                                    value = "sytytys %"
-                            End Select
-                        Else
-                            Select Case arvo
-                                Case 0
-                                    value = nimetTaul(24)
-                                Case 1
-                                    value = nimetTaul(25)
-                                Case Else
-                                    value = "-"
-                            End Select
-
                         End If
+                    ElseIf versio1 > 6032 Then
+                        Select Case arvo
+                            Case 0
+                                value = nimetTaul(24)
+                            Case 2
+                                value = "Ruisku ja sytytys % rajoitin"
+                            Case 255
+                                value = "Ruisku % rajoitin"
+                            Case Else
+                                value = "sytytys %"
+                        End Select
+                    Else
+                        Select Case arvo
+                            Case 0
+                                value = nimetTaul(24)
+                            Case 1
+                                value = nimetTaul(25)
+                            Case Else
+                                value = "-"
+                        End Select
+
                     End If
 
                 Else

@@ -68,7 +68,7 @@ Public Class frmSetup
             End If
 
 
-            If TextBox1.Text < TextBox2.Text Then
+            If Val(TextBox1.Text) < Val(TextBox2.Text) Then
                 If Val(TextBox2.Text) - Val(TextBox1.Text) < 1 Then
                     TextInfo.Text = "Huom! Kaasuläpän asentoanturin signaalin muutos liian pieni? . Tarkasta kaasuläpän asentoanturin toiminta!"
                 End If
@@ -79,11 +79,11 @@ Public Class frmSetup
             End If
 
             'jos väärät luku arvot onko joku sensori muuttunut kytkentä
-            If TextBox1.Text = "0" Then
+            If Trim(TextBox1.Text) = "0" Then
                 TextInfo.Text = "Huom! Kaasuläpän asentoanturin minimi 0V. Tarkasta kaasuläpän asentoanturin asento!"
             End If
 
-            If TextBox2.Text = "5" Then
+            If Trim(TextBox2.Text) = "5" Then
                 TextInfo.Text = "Huom! Kaasuläpän asentoanturin maksimiarvo 5V. Tarkasta kaasuläpän asentoanturin asento!"
             End If
         Else
@@ -92,7 +92,7 @@ Public Class frmSetup
             End If
 
 
-            If TextBox1.Text < TextBox2.Text Then
+            If Val(TextBox1.Text) < Val(TextBox2.Text) Then
                 If Val(TextBox2.Text) - Val(TextBox1.Text) < 1 Then
                     TextInfo.Text = "Note! TPS sensor range too small (< 1V). Check TPS sensor/connection."
                 End If
@@ -103,11 +103,11 @@ Public Class frmSetup
             End If
 
             'jos väärät luku arvot onko joku sensori muuttunut kytkentä
-            If TextBox1.Text = "0" Then
+            If Trim(TextBox1.Text) = "0" Then
                 TextInfo.Text = "Note! TPS minimum is 0V. Check TPS sensor/connection."
             End If
 
-            If TextBox2.Text = "5" Then
+            If Trim(TextBox2.Text) = "5" Then
                 TextInfo.Text = "Note! TPS maximum is 5V. Check TPS sensor/connection."
             End If
         End If
@@ -466,6 +466,7 @@ Public Class frmSetup
 
 
         Catch ex As Exception
+            newfile.Close()
             MessageBox.Show("Cannot read file. Error: " & ex.Message)
         End Try
 
@@ -567,7 +568,8 @@ Public Class frmSetup
         Dim outputvalue As Integer
         Dim outputstringtemp As String
 
-        outputvalue = Asc(inputString)
+        ' an empty box reads as the lowest value
+        outputvalue = Asc(inputString & "0")
 
         If outputvalue < 48 Then
             outputvalue = 48
@@ -819,7 +821,7 @@ Public Class frmSetup
         Label17.Text = Str(Checksum)
         ' sitten katsotaan mitä sing löytyy että mitä ollut säädetty
 
-        If ComboBox3.Focused Then
+        If ComboBox1.Focused Then
             ' ei mitään muutoksia
         Else
             Select Case Checksum

@@ -417,8 +417,8 @@ Module kartat
             lataaAsetustaulukko(7, "Lower limiter camshaft delay", &H109C, &HCB4, 1, "ms")
         End If
 
-        ' Page index 1 is shared with rajoittimet.
-        naytaAsetusLomake(1, kNimetTaulSettings(99), 7)
+        ' A page index of its own, so that the limiter page (1) open does not stop this one.
+        naytaAsetusLomake(13, kNimetTaulSettings(99), 7)
     End Sub
 
     Public Sub rajoittimet()
@@ -1457,8 +1457,8 @@ Module kartat
                                       ByVal koko As Integer)
 
         Dim asetusArvoIndeksi As String = Chr(0) & Chr(0) & Chr(0)
-        ' lomakkeenIndeksi must lie in 0..50, the bounds of naytaAsetusTaulukko. Pages 1, 6 and 8
-        ' are each opened by two methods. While one of them is flagged open, calling the other
+        ' lomakkeenIndeksi must lie in 0..50, the bounds of naytaAsetusTaulukko. Pages 6 and 8 are
+        ' each opened by two methods. While one of them is flagged open, calling the other
         ' only raises the window already open under that index.
         If naytaAsetusTaulukko(lomakkeenIndeksi) = True Then
             Dim answer As Boolean = False

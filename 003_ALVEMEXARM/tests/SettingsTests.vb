@@ -32,6 +32,15 @@ Public Class SettingsTests
         Assert.Equal("1/min", sivu.C1FlexGrid1.GetData(1, 2))
         Assert.Equal("Ignition", sivu.C1FlexGrid1.GetData(10, 1))
         Assert.StartsWith("a:", sivu.Text)
+        ' the Finnish limiter mode texts follow the firmware version as the English ones do
+        Dim versio As String = cs.swVersio
+        cs.kieliValinta = "1"
+        cs.swVersio = "07. 20"
+        Assert.Equal("-", sivu.naytaAsetuksenSelite("lmode", 2))
+        cs.swVersio = "06. 50"
+        Assert.Equal("Ruisku ja sytytys % rajoitin", sivu.naytaAsetuksenSelite("lmode", 2))
+        cs.kieliValinta = "0"
+        cs.swVersio = versio
     End Sub
 
     <Fact>

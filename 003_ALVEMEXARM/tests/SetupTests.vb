@@ -34,6 +34,13 @@ Public Class SetupTests
                 Assert.Equal(valinta, esiasetus.Item1.SelectedIndex)
             Next
         Next
+        ' a lambda sensor the user picks stays picked while its list has the focus
+        ohjattu.TabControl1.SelectedTab = ohjattu.TabPage3
+        ohjattu.ComboBox1.Focus()
+        ohjattu.ComboBox1.SelectedIndex = 1
+        StartTests.Kasittelija(ohjattu, "Timer3_Tick", Nothing, EventArgs.Empty)
+        Assert.True(ohjattu.ComboBox1.Focused)
+        Assert.Equal(1, ohjattu.ComboBox1.SelectedIndex)
         ohjattu.Close()
     End Sub
 
@@ -45,6 +52,10 @@ Public Class SetupTests
         nimi.Text = "BOOST"
         StartTests.Kasittelija(ohjattu, "textboxNameTable_changed", nimi, EventArgs.Empty)
         Assert.Equal("BOOST   ", cs.readStringFromStream(13646, 13653))
+        ' a decimals box left empty is stored as 0
+        ohjattu.TabPage1.Controls.OfType(Of Windows.Forms.TextBox)().First(Function(t) t.Name = "dec" And t.TabIndex = 0).Text = ""
+        StartTests.Kasittelija(ohjattu, "textboxNameTable_changed", nimi, EventArgs.Empty)
+        Assert.Equal("0", cs.readStringFromStream(13658, 13658))
         ohjattu.Close()
     End Sub
 
