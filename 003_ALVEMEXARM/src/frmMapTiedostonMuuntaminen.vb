@@ -142,9 +142,11 @@ Public Class frmMapTiedostonMuuntaminen
             ' succeeded.
             txtKerroin.Text = 1
         Catch ex As Exception
-
-
-
+            ' A file that cannot be read is closed and shown, and with its fields unread there is
+            ' nothing to convert.
+            FileClose(2)
+            MsgBox(ex.Message)
+            ButtonMuunna.Enabled = False
         End Try
 
     End Sub

@@ -34,8 +34,8 @@ Public Class frmUpdate
             weburl = "http://www.update-server.example/wy/AlvemexSetup.exe"
             latauslevy = My.Application.Info.DirectoryPath.ToString + "\AlvemexSetup.exe"
             Try
-                latausNo = 2
                 WebClient1.DownloadFileAsync(New Uri(weburl), latauslevy)
+                latausNo = 2
             Catch ex As Exception
 
             End Try
@@ -52,9 +52,15 @@ Public Class frmUpdate
 
         Select Case latausNo
             Case 1   'Lataus 1, update tiedosto...
+                ' a failed check leaves no update.txt, or an old one
+                If e.Cancelled OrElse e.Error IsNot Nothing Then
+                    Label1.Text = "Ei yhteyttä, tarkista internet asetukset ja yritä uudelleen!"
+                    Exit Sub
+                End If
                 Dim strUppversio As String = System.IO.File.ReadAllText(My.Application.Info.DirectoryPath.ToString + "\update.txt")
                 LinkLabel2.Visible = True
-                If strUppversio > My.Application.Info.Version.ToString Then
+                Dim uusiVersio As Version = Nothing
+                If Version.TryParse(strUppversio, uusiVersio) AndAlso uusiVersio > My.Application.Info.Version Then
                     Debug.WriteLine(My.Application.Info.Version.ToString)
                     Label1.Visible = False
                     Label3.Text = "Uusin säätöohjelma versio saatavilla:" + strUppversio
@@ -76,8 +82,11 @@ Public Class frmUpdate
                 End
 
             Case 3
+                If e.Cancelled OrElse e.Error IsNot Nothing Then
+                    Exit Sub
+                End If
                 Dim versionsfile As String = My.Application.Info.DirectoryPath.ToString + "\versions.txt"
-                Process.Start("wordpad.exe", "C:\versions.txt")
+                Process.Start("wordpad.exe", """" & versionsfile & """")
         End Select
 
     End Sub
@@ -103,8 +112,8 @@ Public Class frmUpdate
             Label2.Visible = False
             Label3.Visible = False
             Label4.Visible = True
-            latausNo = 2
             WebClient1.DownloadFileAsync(New Uri(weburl), latauslevy)
+            latausNo = 2
         Catch ex As Exception
 
         End Try
@@ -130,11 +139,13 @@ Public Class frmUpdate
         Dim latauslevy As String
 
         weburl = "http://www.update-server.example/wy/versions.txt"
-        latauslevy = "c:\versions.txt"
+        latauslevy = My.Application.Info.DirectoryPath.ToString + "\versions.txt"
 
         Try
-            latausNo = 3
+            ' latausNo names the download only once it has started: the call fails while another
+            ' download runs, and that one's completion must still be taken as its own
             WebClient1.DownloadFileAsync(New Uri(weburl), latauslevy)
+            latausNo = 3
         Catch ex As Exception
 
         End Try

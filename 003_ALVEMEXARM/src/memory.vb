@@ -79,7 +79,7 @@ Module memory
 
         ' luetaan lohkoja muistiin
         For j = firstEnd To secondEnd
-            If j > inputMemoryStream.Length Then
+            If j >= inputMemoryStream.Length Then
                 Exit For
             End If
             'lopeta jos on menty ohjelmamuistiohjelman loppuun

@@ -57,6 +57,23 @@ Public Class FileTests
         Assert.Equal(6300, memory.readInt16MemoryStream(5864))
         Assert.True(paaikkuna.Timer2.Enabled)
         muunnin.Close()
+
+        ' a map file too short to read is reported and converts nothing, and closes again
+        Dim kuittaus = StartTests.ViestitKuitataan()
+        IO.File.WriteAllBytes(cs.tiedostonNimiMap, New Byte(99) {})
+        For kerta = 1 To 2
+            Dim lyhyt As New frmMapTiedostonMuuntaminen
+            lyhyt.Show()
+            lyhyt.ButtonMuunna.PerformClick()
+            Assert.Equal(1500, memory.readInt16MemoryStream(1000))
+            lyhyt.Close()
+        Next
+        IO.File.WriteAllBytes(cs.tiedostonNimiMap, vanha)
+        muunnin = New frmMapTiedostonMuuntaminen
+        muunnin.Show()
+        Assert.Equal(" 1500", muunnin.txtPerusaukioloaika.Text)
+        muunnin.Close()
+        kuittaus.Dispose()
         IO.File.Delete(cs.tiedostonNimiMap)
     End Sub
 End Class

@@ -26,6 +26,9 @@ Public Class MemoryTests
         cs.KeruuModedefault = False
         memory.memorystreamCS(cs.muistiStream)
         Assert.Equal(308, cs.checksum16stream)
+        ' a stream that ends inside the range is summed to its last byte, once
+        Assert.Equal(9 Xor 200, memory.memorystreamCS(New IO.MemoryStream(New Byte(998) {}.Concat({CByte(9), CByte(200)}).ToArray())))
+        Assert.Equal(1 + 9 + 200, cs.checksum16stream)
     End Sub
 
     <Fact>

@@ -13,7 +13,7 @@ Public Class AnalogProcess
 
   ' --- XML-tiedoston lataus ---
   Public Sub LoadAnalogXml()
-    Dim fs As FileStream
+    Dim fs As FileStream = Nothing
 
     Try
       ' The file is looked up in the startup folder. If it is missing or unreadable,
@@ -23,6 +23,7 @@ Public Class AnalogProcess
       fs.Close()
       analogPreferences.analogFileLoaded = True
     Catch
+      If fs IsNot Nothing Then fs.Close()
       analogPreferences.analogFileLoaded = False
     End Try
   End Sub
