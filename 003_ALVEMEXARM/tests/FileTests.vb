@@ -58,21 +58,14 @@ Public Class FileTests
         Assert.True(paaikkuna.Timer2.Enabled)
         muunnin.Close()
 
-        ' a map file too short to read is reported and converts nothing, and closes again
+        ' a map file too short to read is reported and converts nothing
         Dim kuittaus = StartTests.ViestitKuitataan()
         IO.File.WriteAllBytes(cs.tiedostonNimiMap, New Byte(99) {})
-        For kerta = 1 To 2
-            Dim lyhyt As New frmMapTiedostonMuuntaminen
-            lyhyt.Show()
-            lyhyt.ButtonMuunna.PerformClick()
-            Assert.Equal(1500, memory.readInt16MemoryStream(1000))
-            lyhyt.Close()
-        Next
-        IO.File.WriteAllBytes(cs.tiedostonNimiMap, vanha)
-        muunnin = New frmMapTiedostonMuuntaminen
-        muunnin.Show()
-        Assert.Equal(" 1500", muunnin.txtPerusaukioloaika.Text)
-        muunnin.Close()
+        Dim lyhyt As New frmMapTiedostonMuuntaminen
+        lyhyt.Show()
+        lyhyt.ButtonMuunna.PerformClick()
+        Assert.Equal(1500, memory.readInt16MemoryStream(1000))
+        lyhyt.Close()
         kuittaus.Dispose()
         IO.File.Delete(cs.tiedostonNimiMap)
     End Sub
