@@ -17,11 +17,7 @@ Public Class EcuLinkTests
             ecunMuisti(k) = CByte((k * 13) Mod 251)
         Next
         IO.File.WriteAllBytes(muisti, ecunMuisti)
-        Dim skripti As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/ecu/start.sh"))
-        Dim kaynnistys = Process.Start(New ProcessStartInfo("bash", """" & skripti & """ " & Portti & " " & muisti) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        For Each osa In kaynnistys.StandardOutput.ReadLine().Split(" "c).Where(Function(s) s.StartsWith("socat=") Or s.StartsWith("ecu="))
-            prosessit.Add(CInt(osa.Split("="c)(1)))
-        Next
+        kaynnista("ecu/start.sh", Portti & " " & muisti)
         StartTests.PaaikkunaPois()
         paaikkuna = StartTests.Kaynnissa()
         paaikkuna.lue_cs()
@@ -42,6 +38,18 @@ Public Class EcuLinkTests
             End Try
         Next
         IO.File.Delete(muisti)
+    End Sub
+
+    ''' <summary>
+    ''' Runs a stubs/ script with these arguments and keeps the processes its first line names
+    ''' (socat=, ecu=), for Dispose to end.
+    ''' </summary>
+    Private Sub kaynnista(ByVal skripti As String, ByVal argumentit As String)
+        Dim polku As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/" & skripti))
+        Dim kaynnistys = Process.Start(New ProcessStartInfo("bash", """" & polku & """ " & argumentit) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        For Each osa In kaynnistys.StandardOutput.ReadLine().Split(" "c).Where(Function(s) s.StartsWith("socat=") Or s.StartsWith("ecu="))
+            prosessit.Add(CInt(osa.Split("="c)(1)))
+        Next
     End Sub
 
     Private Function yhdista() As frmAsetusSarjaportti
@@ -163,9 +171,7 @@ Public Class EcuLinkTests
         Assert.Equal(1234, cs.ecuSramCS16)
 
         ' an acknowledgment that comes again after its entry was cleared matches no entry
-        Dim kaapeli As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/serial/pty-pair.sh"))
-        Dim rivi As String = Process.Start(New ProcessStartInfo("bash", """" & kaapeli & """ 46 /tmp/alvemex-46") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadLine()
-        prosessit.Add(CInt(rivi.Substring(rivi.LastIndexOf("=") + 1)))
+        kaynnista("serial/pty-pair.sh", "46 /tmp/alvemex-46")
         paaikkuna.Comm1.CommPort = 46
         paaikkuna.Comm1.PortOpen = True
         cs.tiedonsiirto_online_lahetys = True
