@@ -292,7 +292,7 @@ namespace Comm64
 			// 
 			lbDemoMode.AutoSize = true;
 			lbDemoMode.BackColor = System.Drawing.Color.Transparent;
-			lbDemoMode.Font = new Font(b.s(1531867540), 9.75F, System.Drawing.FontStyle.Bold | System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, ((byte) (0)));
+			lbDemoMode.Font = new Font(b.s(1531867540), 9.75F, System.Drawing.FontStyle.Bold | System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, 0);
 			lbDemoMode.ForeColor = System.Drawing.Color.Red;
 			lbDemoMode.Location = new Point(94, 9);
 			lbDemoMode.Name = b.s(1531867505);
@@ -308,8 +308,8 @@ namespace Comm64
 			this.BackColor = System.Drawing.Color.White;
 			this.BackgroundImage = (System.Drawing.Image)a.ea();
 			this.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None;
-			base.ClientSize = new Size(368, 242);
-			base.ControlBox = false;
+			this.ClientSize = new Size(368, 242);
+			this.ControlBox = false;
 			this.Controls.Add(lbDemoMode);
 			this.Controls.Add(bnVisitComWeb);
 			this.Controls.Add(lbBurst);
@@ -321,16 +321,16 @@ namespace Comm64
 			this.Controls.Add(lbVersionLabel);
 			this.Controls.Add(bnSite);
 			this.Controls.Add(bnNo);
-			base.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle;
-			base.MaximizeBox = false;
-			base.MinimizeBox = false;
-			base.Name = b.s(1531867425);
-			base.ShowInTaskbar = false;
-			base.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide;
-			base.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen;
+			this.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle;
+			this.MaximizeBox = false;
+			this.MinimizeBox = false;
+			this.Name = b.s(1531867425);
+			this.ShowInTaskbar = false;
+			this.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide;
+			this.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen;
 			this.Text = b.s(1531867438);
-			base.TopMost = true;
-			base.Load += new System.EventHandler(FormIcon_Load);
+			this.TopMost = true;
+			this.Load += new System.EventHandler(FormIcon_Load);
 			this.ResumeLayout(false);
 			this.PerformLayout();
 		}
