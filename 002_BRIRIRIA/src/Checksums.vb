@@ -10,16 +10,15 @@ Module Checksums
     ''' For example, "AB" gives 0x41 Xor 0x42 = 0x03.
     ''' </summary>
     Public Function laskePakettiinCS(ByVal paketti As String) As String
-        Dim valiTAVU As String = paketti
         Dim summa As Integer = 0
-        Dim totta As Integer
-        For Hcs = 1 To Len(valiTAVU)
-            totta = Asc(Mid(valiTAVU, Hcs, 1))
-            summa = summa Xor totta
+        Dim tavu As Integer
+        For Hcs = 1 To Len(paketti)
+            tavu = Asc(Mid(paketti, Hcs, 1))
+            summa = summa Xor tavu
         Next
-        valiTAVU = valiTAVU & Chr(summa)
+        paketti = paketti & Chr(summa)
 
-        Return valiTAVU
+        Return paketti
 
     End Function
     Public Function lueTiedostonCS(ByVal tiedostonKoko As Long, ByVal tiedostonNimi As String) As Integer
@@ -32,7 +31,7 @@ Module Checksums
         ' A one-character buffer makes each FileGet read a single byte.
         pilkottu = New String(Chr(0), 1)
         FileOpen(4, tiedostonNimi, OpenMode.Binary, OpenAccess.Read)
-        For juu = 1 To tiedostonKoko
+        For k = 1 To tiedostonKoko
             ' Binary-mode positions start at 1.
             FileGet(4, pilkottu, laskuri + indeksi)
             If pilkottu = "" Then
@@ -49,37 +48,36 @@ Module Checksums
         Return pakettiCS
     End Function
     Public Function laskeCS(ByVal paketti As String) As Integer
-        Dim summa, totta, paketin_koko As Integer
-        Dim valiTAVU As String = paketti
+        Dim summa, tavu, paketin_koko As Integer
         ' The seed is 1, not 0, so the result has its low bit flipped compared with
         ' laskePakettiinCS. For example, "AB" gives 0x02.
         summa = 1
-        paketin_koko = Len(valiTAVU)
+        paketin_koko = Len(paketti)
         For Hcs = 1 To paketin_koko
-            totta = Asc(Mid(valiTAVU, Hcs, 1))
-            summa = summa Xor totta
+            tavu = Asc(Mid(paketti, Hcs, 1))
+            summa = summa Xor tavu
         Next
         Return summa
     End Function
     Function int16toString(ByVal luku As Double) As String
-        Dim viisitoista16, tavu As Double
+        Dim korkea, tavu As Double
         Dim tavu16 As String
         If luku < 0 Then luku = 0
         If luku > 255 Then
             ' For example, 300 becomes Chr(1) & Chr(44), high byte first.
-            viisitoista16 = luku / 256
+            korkea = luku / 256
         Else
-            viisitoista16 = 0
+            korkea = 0
         End If
 
-        viisitoista16 = Fix(viisitoista16)
-        tavu = luku - (viisitoista16 * 256)
+        korkea = Fix(korkea)
+        tavu = luku - (korkea * 256)
         tavu = Fix(tavu)
 
-        If viisitoista16 = 0 Then
+        If korkea = 0 Then
             tavu16 = Chr(0)
         Else
-            tavu16 = Chr(CInt(viisitoista16))
+            tavu16 = Chr(CInt(korkea))
         End If
 
         If tavu = 0 Then
