@@ -1,5 +1,4 @@
 Public Class frmAsetusSarjaportti
-    Dim joku As Integer
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
             Dim tulos As String
@@ -44,7 +43,6 @@ Public Class frmAsetusSarjaportti
                     frmMain.Comm1.PortOpen = True
                 End If
 
-                tulos = ""
                 tulos = frmMain.lahetaData(1, "gobl") 'go bootloader
             End If
             If tulos = "" Then
@@ -143,9 +141,9 @@ Public Class frmAsetusSarjaportti
         T = ""
         Try
             For I = 0 To Me.CheckedListBox1.Items.Count - 1
-                ' A state of 1 means checked; if several items are checked, the last one wins, and
-                ' with none the saved port is empty.
-                If Me.CheckedListBox1.GetItemCheckState(I) = 1 Then
+                ' If several items are checked, the last one wins, and with none the saved port is
+                ' empty.
+                If Me.CheckedListBox1.GetItemCheckState(I) = CheckState.Checked Then
                     T = Me.CheckedListBox1.Items(I).ToString
                     ' Only characters 4 and 5 are kept, so the port number must fit in two digits:
                     ' "COM7" gives "7", "COM12" gives "12".
