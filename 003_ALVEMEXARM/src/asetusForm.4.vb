@@ -1,5 +1,3 @@
-Imports ALVEMEX.ARM.inifile
-
 Partial Public Class asetusForm
     Inherits System.Windows.Forms.Form
 

@@ -18,12 +18,8 @@ Partial Public Class frmMain
     Public Sub Comm1_OnComm() Handles Comm1.OnComm
 
         Dim cData As String
-        Dim tiedostoPolku As Byte()
-        Dim cdata2 As String
 
 
-        Dim data As String
-        Dim tempStr As String
 
         ' Only event 2 runs the transfer branches. They are checked in order: online send, write,
         ' datalog read, ECU read; the first flag set wins and exits. Every other event, or event 2
@@ -199,8 +195,6 @@ Partial Public Class frmMain
 
                                 indatat = Mid(cData, 2, 128) & Mid(cData, 131, 128) & Mid(cData, 260, 128) & Mid(cData, 389, 128) & Mid(cData, 518, 128) & Mid(cData, 647, 128) & Mid(cData, 776, 128) & Mid(cData, 905, 128)
 
-                                Dim tiedosto As String
-
                                 FileOpen(3, Application.StartupPath & "\keruu.txt", OpenMode.Binary, OpenAccess.Write)
                                 ' The file byte position is 1000 plus the ECU address. temp.txt
                                 ' uses the same offset, and lahetaArvotMuistiin64 reads values
@@ -374,7 +368,6 @@ Partial Public Class frmMain
 
     Private Function lueArvotMuistista64(ByVal nykyinenLukuOsoitin As Integer, ByVal kokoY As Integer, ByVal kokoX As Integer)
 
-        Dim lahetysStr As String
 
 
         ' Set to zero before each request so leftover input does not join the reply.
@@ -455,7 +448,6 @@ Partial Public Class frmMain
     Public Function lahetaArvotMuistiin64()
         tiedonsiirto_lahetys = True
 
-        Dim Indat64 As String
 
 
         Dim nykyinen As Integer

@@ -1,9 +1,6 @@
-Imports ALVEMEX.ARM.Common.Utilities
 Imports ALVEMEX.ARM.ProcessNamespace
 Imports C1.Win.C1FlexGrid
-Imports ALVEMEX.ARM.FileNamespace
 Imports System.IO.Ports
-Imports ALVEMEX.ARM.Drivers
 Imports System.ComponentModel
 Imports System.Threading
 Imports System.Runtime.InteropServices

@@ -1294,7 +1294,6 @@ Public Class frmTkeruu
     Private Sub CommonCheckedChangeHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim CheckBox11 As CheckBox = CType(sender, CheckBox)
 
-        Dim kaynnissa As Integer
         If CheckBox11.Checked = True Then
             curveIndexSelected = CheckBox11.TabIndex
             Me.Text = Str(curveIndexSelected)
@@ -1699,7 +1698,6 @@ Public Class frmTkeruu
     ''' </summary>
     Private Sub C1Chart2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles C1Chart2.Paint
 
-        Dim ax As C1.Win.C1Chart.Axis
 
         C1Chart1.ChartArea.AxisX.ValueLabels.Clear()
 
@@ -1771,7 +1769,7 @@ Public Class frmTkeruu
         Next
     End Sub
     Public Function lueSeliteTiedostosta(ByVal value As Integer, ByVal minAdress As Integer, ByVal maxAdress As Integer, ByVal decAdress As Integer, ByVal unitAddress As Integer) As String
-        Dim minValue, maxValue, value1 As Double
+        Dim minValue, maxValue As Double
         Dim desValue As Integer
 
         ' Min and max are stored as value + 32768 in tenths: 32768 is 0.0 and 33768 is 100.0. With
