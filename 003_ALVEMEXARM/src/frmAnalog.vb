@@ -24,7 +24,7 @@ Partial Public Class frmAnalog
 
     Dim laskuri As Int32
 
-    ' analogiakehyksen purku (frmAnalog.2.vb)
+    ' analogiakehyksen purku (frmAnalog.LiveFrame.vb)
     Dim analogiaTulot As String
     Dim edellinenAnalogiaPituus As Integer
     Dim cs1, cs2 As Integer
