@@ -22,7 +22,7 @@ Partial Public Class asetusForm
     Dim dataTaulukko() As Long
     Dim nimetTaul() As String
     ''' <summary>
-    ''' These are fields rather than locals, so the range chosen in Button12_Click stays set after
+    ''' These are fields rather than locals, so the range chosen in Button_ok_Click stays set after
     ''' the handler returns.
     ''' </summary>
     Dim arvoMaksimi, arvoMinimi As Double
@@ -65,7 +65,7 @@ Partial Public Class asetusForm
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_ok.Click
+    Private Sub Button_ok_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_ok.Click
         Try
             Dim uusiarvo As Double
             Dim rivi, sarake As Integer
@@ -203,7 +203,7 @@ Partial Public Class asetusForm
         End Try
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_cancel.Click
+    Private Sub Button_cancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_cancel.Click
         ' Cancel only hides the box, so the row's value and the change flag stay as they were.
         groupInputText.Visible = False
         ' With KeyPreview on, the form receives key presses before the focused control does.
@@ -216,14 +216,14 @@ Partial Public Class asetusForm
         If MaskedTextBox1.Visible = False Then MaskedTextBox1.Text = ""
     End Sub
 
-    Private Sub Button11_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 10
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _
         dataTaulukko(C1FlexGrid1.RowSel)), True)
     End Sub
 
-    Private Sub Button12_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         muutettu = True
         dataTaulukko(C1FlexGrid1.RowSel) = 11
         C1FlexGrid1.SetData(C1FlexGrid1.RowSel, 1, naytaAsetuksenSelite(C1FlexGrid1.GetData(C1FlexGrid1.RowSel, 2), _

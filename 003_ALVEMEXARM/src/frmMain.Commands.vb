@@ -420,7 +420,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmr_checksum.Tick
+    Private Sub tmr_checksum_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmr_checksum.Tick
         lue_cs()
 
     End Sub
@@ -523,7 +523,7 @@ Partial Public Class frmMain
         kartat.lahtorajoitin_rpm_vs_aika()
     End Sub
 
-    Private Sub C1Command92_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles cmdMonikartanValinta.Click
+    Private Sub cmdMonikartanValinta_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles cmdMonikartanValinta.Click
         kartat.monikarttaValintaAsetukset()
     End Sub
 
@@ -852,7 +852,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub C1Command105_Click(sender As Object, e As ClickEventArgs) Handles C1CommandDatalogOpen.Click
+    Private Sub C1CommandDatalogOpen_Click(sender As Object, e As ClickEventArgs) Handles C1CommandDatalogOpen.Click
         Dim x As New frmTkeruu
         x.Show()
     End Sub
@@ -873,7 +873,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub C1Command105_Click_1(sender As Object, e As ClickEventArgs) Handles C1Command105.Click
+    Private Sub C1Command105_Click(sender As Object, e As ClickEventArgs) Handles C1Command105.Click
         kartat.kartastojenAikaOtsikot8()
     End Sub
 

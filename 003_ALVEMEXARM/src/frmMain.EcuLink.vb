@@ -548,7 +548,7 @@ Partial Public Class frmMain
         lueVersio()
     End Sub
 
-    Private Sub Timer5_Tick_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
+    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
 
         cs.tiedonsiirtoValinta = 0
 
@@ -843,7 +843,7 @@ Partial Public Class frmMain
         kartat.nokka2asetusarvo()
     End Sub
 
-    Private Sub Timer16_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrSendAll.Tick
+    Private Sub tmrSendAll_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrSendAll.Tick
         On Error Resume Next
 
         tmrSendAll.Enabled = False

@@ -328,7 +328,7 @@ Public Class frmMapTiedostonMuuntaminen
 
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSytka.CheckedChanged
+    Private Sub chkSytka_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSytka.CheckedChanged
 
     End Sub
 

@@ -29,7 +29,7 @@ Public Class frmSetup
 
     End Sub
 
-    Private Sub Timer1_Tick_1(sender As Object, e As EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         'TPS gauges
         On Error Resume Next
         ' Auto calibration and the live gauge need the live sensor voltage in analogiaTaulukko(0),
@@ -1048,7 +1048,7 @@ Public Class frmSetup
 
     End Sub
 
-    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles btnECTlinearization.Click
+    Private Sub btnECTlinearization_Click(sender As Object, e As EventArgs) Handles btnECTlinearization.Click
         kartat.moottoriLampotilaSkaala()
     End Sub
 

@@ -59,7 +59,7 @@ Public Class SettingsTests
         sivu.C1FlexGrid1.Focus()
         sivu.groupInputText.Visible = True
         sivu.MaskedTextBox1.Text = "5500"
-        StartTests.Kasittelija(sivu, "Button12_Click", sivu.Button_ok, EventArgs.Empty)
+        StartTests.Kasittelija(sivu, "Button_ok_Click", sivu.Button_ok, EventArgs.Empty)
         ' the form's 3 s store, at once: no ECU is here to take the queue, so no message is pumped meanwhile
         StartTests.Kasittelija(sivu, "Timer1_Tick", Nothing, EventArgs.Empty)
         cs.tilaOnline = False
@@ -89,7 +89,7 @@ Public Class SettingsTests
         Next
         Assert.True(sivu.groupInputText.Visible)
         sivu.MaskedTextBox1.Text = "2.5"
-        StartTests.Kasittelija(sivu, "Button12_Click", sivu.Button_ok, EventArgs.Empty)
+        StartTests.Kasittelija(sivu, "Button_ok_Click", sivu.Button_ok, EventArgs.Empty)
         StartTests.Kasittelija(sivu, "Timer1_Tick", Nothing, EventArgs.Empty)
         Assert.Equal(32768, memory.readInt16MemoryStream(5906))
         Assert.Equal("2.5", Trim(sivu.C1FlexGrid1.GetData(9, 1)))
