@@ -1,5 +1,4 @@
 Public Class frmAsetusSarjaportti
-    Dim joku As Integer
 
     ''' <summary>
     ''' Index 0 is the group title, 1 and 2 the button texts, 3 the no-port message and 4 the

@@ -19,12 +19,10 @@ Partial Public Class frmMain
 
         Dim cData As String
 
-
-
-        ' Only event 2 runs the transfer branches. They are checked in order: online send, write,
-        ' datalog read, ECU read; the first flag set wins and exits. Every other event, or event 2
-        ' with no flag set, falls through to the analog block below.
-        If Comm1.CommEvent = 2 Then
+        ' Only a receive event runs the transfer branches. They are checked in order: online send,
+        ' write, datalog read, ECU read; the first flag set wins and exits. Every other event, or a
+        ' receive event with no flag set, falls through to the analog block below.
+        If Comm1.CommEvent = Comm64.COMMEVENTS.comEvReceive Then
             Dim indat64 As String = New String(Chr(0), 65)
 
             If cs.tilaOnline_valinta = True Then
