@@ -1,7 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports VB = Microsoft.VisualBasic
-Imports System.Object
 
 Partial Public Class asetusForm
 	Inherits System.Windows.Forms.Form

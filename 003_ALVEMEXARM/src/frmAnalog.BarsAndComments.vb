@@ -1,5 +1,3 @@
-Imports System.Drawing.ColorTranslator
-
 Imports C1.Win.C1FlexGrid
 
 

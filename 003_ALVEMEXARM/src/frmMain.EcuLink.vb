@@ -1,12 +1,3 @@
-Imports System.IO
-Imports System.Threading
-Imports System.IO.Ports
-
-Imports System
-Imports System.IO.MemoryMappedFiles
-Imports System.Runtime.InteropServices
-
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 

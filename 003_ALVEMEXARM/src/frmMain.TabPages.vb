@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports C1.Win.C1FlexGrid
 Partial Public Class frmMain
 	Inherits System.Windows.Forms.Form
 

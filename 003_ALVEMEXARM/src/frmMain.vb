@@ -1,11 +1,8 @@
 Imports ALVEMEX.ARM.ProcessNamespace
 Imports C1.Win.C1FlexGrid
 Imports System.IO.Ports
-Imports System.ComponentModel
 Imports System.Threading
-Imports System.Runtime.InteropServices
 Imports System.Net
-Imports System.Data.SqlClient
 
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _

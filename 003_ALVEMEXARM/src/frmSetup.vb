@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Setup window. It calibrates the TPS range into map memory, picks ECT, IAT, oil and lambda sensor
 ''' tables, and edits the four datalog channel records. Several timers keep the controls in step

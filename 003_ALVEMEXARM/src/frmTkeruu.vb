@@ -1,5 +1,4 @@
 Imports C1.Win.C1Chart
-Imports Microsoft.Win32
 
 
 ''' <summary>

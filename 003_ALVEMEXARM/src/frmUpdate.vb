@@ -1,6 +1,3 @@
-Imports System.Windows.Forms.VisualStyles
-Imports System.IO
-
 Public Class frmUpdate
 
     Dim result As DialogResult

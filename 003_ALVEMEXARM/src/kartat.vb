@@ -1,8 +1,6 @@
 Imports C1.Win.C1Chart
 Imports C1.Win.C1FlexGrid
-Imports System.IO.Ports
 Imports C1.Win.C1Command
-Imports System.Security.Cryptography
 ''' <summary>
 ''' Each public method opens one map or settings page. Map methods make a single lataaKartasto call.
 ''' Settings methods stage rows with lataaAsetustaulukko, then show them with naytaAsetusLomake.

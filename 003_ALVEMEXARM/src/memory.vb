@@ -1,8 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports System
-Imports System.Runtime.InteropServices
-Imports System.String
 
 Module memory
 

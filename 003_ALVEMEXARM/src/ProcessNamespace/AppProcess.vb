@@ -1,7 +1,5 @@
-Imports System
 Imports System.IO
 Imports System.Xml
-Imports System.Windows.Forms
 
 Namespace ProcessNamespace
 ''' <summary>
