@@ -27,7 +27,7 @@ Public Class chartForm
     ''' <summary>
     ''' The chart window's texts: 1 and 16 tracking on and off, 2 copy, 4 markings, 18 clear.
     ''' </summary>
-    Dim nimetTaul() As String = CType(frmMain.kielitiedot.chartFormLang(), String())
+    Dim nimetTaul() As String = frmMain.kielitiedot.chartFormLang()
     Dim seuranta As Boolean = True
 
     Private Function tavuja() As Integer

@@ -20,7 +20,6 @@ Partial Public Class frmMain
                 cs.tilaOnline = True
             End If
 
-            Dim readdata As String = New String(Chr(0), 1024) 'kaikki yhtä merkkistä
 
             cData = ""
             luettuData = ""

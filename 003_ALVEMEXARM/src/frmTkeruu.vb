@@ -47,7 +47,7 @@ Public Class frmTkeruu
     ''' <summary>
     ''' Evaluated when the form is constructed; AsetaKielitiedot reads entries 0 to 3.
     ''' </summary>
-    Dim nimetTaul() As String = CType(frmMain.kielitiedot.frmTkeruuLang(), String())
+    Dim nimetTaul() As String = frmMain.kielitiedot.frmTkeruuLang()
 
 
     ''' <summary>
@@ -350,14 +350,12 @@ Public Class frmTkeruu
         Dim maxValue As Double
         Dim valueString As String
         Dim Value As Double
-        Dim yAxisLabel As String
 
         Dim yAxelDescription As Double
         Dim yAxelWidth As Integer
         Dim linecount As Integer
         Dim recordStart, recordOffset As Long
         Dim arvotaulukko(), nimitaulukko() As Double
-        Dim maxChartX As Double
         Dim recordKoko As Integer
         Dim datavaluestring1, datavaluestring2 As String
         Dim adresskirjain As String
@@ -771,26 +769,26 @@ Public Class frmTkeruu
             Case 1
                 ' E.g. 100 gives 0.7 + 11.0546875 = 11.7546875, shown as 11.8 V.
                 value = 0.7 + (0.110546875 * (arvo))
-                haeSelite = CStr(Str(System.Math.Round(value, 1)) & " V")
+                haeSelite = Str(System.Math.Round(value, 1)) & " V"
 
             Case 2
                 ' E.g. 50 gives 3000 RPM.
                 value = arvo * 60
-                haeSelite = CStr(Str(value) & " RPM")
+                haeSelite = Str(value) & " RPM"
             Case 3
                 ' 5/255 volt per step: 255 gives 5 V, 51 gives 1 V.
                 value = (0.0196078431372549 * (arvo))
-                haeSelite = CStr(Str(System.Math.Round(value, 2)) & " V")
+                haeSelite = Str(System.Math.Round(value, 2)) & " V"
             Case 4
                 ' Offset of 50: 0 gives -50 °C, 90 gives 40 °C.
                 value = (-50 + (arvo))
 
 
-                haeSelite = CStr(Str(System.Math.Round(value, 2)) & " °C")
+                haeSelite = Str(System.Math.Round(value, 2)) & " °C"
             Case 5
                 ' 25/256 per step: 128 gives 12.5.
                 value = (0.09765625 * (arvo))
-                haeSelite = CStr(Str(System.Math.Round(value, 2)))
+                haeSelite = Str(System.Math.Round(value, 2))
             Case 6
                 Dim versiotaso As Integer
                 Dim versionlength As Integer
@@ -842,75 +840,75 @@ Public Class frmTkeruu
                     End If
                 End If
 
-                haeSelite = CStr(Str(arvo) & " °")
+                haeSelite = Str(arvo) & " °"
             Case 7
                 ' E.g. 10 gives 2560 us.
                 value = (arvo * 256)
-                haeSelite = CStr(Str(value) & " us")
+                haeSelite = Str(value) & " us"
 
 
             Case 8
                 ' 2/255 per step: 255 gives 2.
                 value = (0.00784313725490196 * arvo)
-                haeSelite = CStr(Str(System.Math.Round(value, 2)))
+                haeSelite = Str(System.Math.Round(value, 2))
             Case 9
                 ' When setting 7560 is 1, the range runs from the value at 7562 to the value at
                 ' 7564, each / 1000 - 1. E.g. 1000 and 3000 give 0 to 2, and 128 gives 1. This
                 ' path returns before the rounding below.
                 If memory.readInt16MemoryStream(7560) = 1 Then
                     Dim topPoint, botptPoint As Integer
-                    Dim testMin1, testmax1, dataValue1, dataValue2, lopulta As Double
+                    Dim testMin1, testmax1 As Double
                     topPoint = CType(memory.readInt16MemoryStream(7562), Integer)
                     botptPoint = CType(memory.readInt16MemoryStream(7564), Integer)
                     testMin1 = (topPoint / 1000) - 1
                     testmax1 = (botptPoint / 1000) - 1
                     value = System.Math.Round(((testmax1 - testMin1) / 255) * arvo + testMin1, 2)
-                    haeSelite = CStr(Str(value))
+                    haeSelite = Str(value)
                     Exit Function
                 Else
                     ' Default range: -1 at 0 up to 3.15 at 255.
                     value = (0.01627450980392157 * arvo) - 1
                 End If
 
-                haeSelite = CStr(Str(System.Math.Round(value, 2)))
+                haeSelite = Str(System.Math.Round(value, 2))
             Case 10
-                haeSelite = CStr(Str(arvo) & " %")
+                haeSelite = Str(arvo) & " %"
 
             Case 11
                 ' Linear from analogChannelMin to analogChannelMax over 0 to 255, rounded to
                 ' analogChannelDes decimals, which must be 0 to 15.
                 If analogPreferences.analogFileLoaded = True Then
                     value = ((kartat.analogChannelMax(4) - kartat.analogChannelMin(4)) / 255) * arvo + kartat.analogChannelMin(4)
-                    haeSelite = CStr(Str(System.Math.Round(value, kartat.analogChannelDes(4))))
+                    haeSelite = Str(System.Math.Round(value, kartat.analogChannelDes(4)))
                 Else
                     ' Without an analog file it is 4 per step: 50 gives 200 C.
                     value = arvo * 4
-                    haeSelite = CStr(Str(value) & " C")
+                    haeSelite = Str(value) & " C"
                 End If
             Case 14
                 'analog tiedosto otettu käyttöön
                 If analogPreferences.analogFileLoaded = True Then
                     ' Cases 14, 15, 17 and 18 return "" when no analog file is loaded.
                     value = ((kartat.analogChannelMax(1) - kartat.analogChannelMin(1)) / 255) * arvo + kartat.analogChannelMin(1)
-                    haeSelite = CStr(Str(System.Math.Round(value, kartat.analogChannelDes(1))))
+                    haeSelite = Str(System.Math.Round(value, kartat.analogChannelDes(1)))
                 End If
             Case 15
                 'analog tiedosto otettu käyttöön
                 If analogPreferences.analogFileLoaded = True Then
                     value = ((kartat.analogChannelMax(2) - kartat.analogChannelMin(2)) / 255) * arvo + kartat.analogChannelMin(2)
-                    haeSelite = CStr(Str(System.Math.Round(value, kartat.analogChannelDes(2))))
+                    haeSelite = Str(System.Math.Round(value, kartat.analogChannelDes(2)))
                 End If
             Case 17
                 'analog tiedosto otettu käyttöön
                 If analogPreferences.analogFileLoaded = True Then
                     value = ((kartat.analogChannelMax(3) - kartat.analogChannelMin(3)) / 255) * arvo + kartat.analogChannelMin(3)
-                    haeSelite = CStr(Str(System.Math.Round(value, kartat.analogChannelDes(3))))
+                    haeSelite = Str(System.Math.Round(value, kartat.analogChannelDes(3)))
                 End If
             Case 18
                 'analog tiedosto otettu käyttöön
                 If analogPreferences.analogFileLoaded = True Then
                     value = ((kartat.analogChannelMax(0) - kartat.analogChannelMin(0)) / 255) * arvo + kartat.analogChannelMin(0)
-                    haeSelite = CStr(Str(System.Math.Round(value, kartat.analogChannelDes(0))))
+                    haeSelite = Str(System.Math.Round(value, kartat.analogChannelDes(0)))
                 End If
 
             Case 999
@@ -927,13 +925,13 @@ Public Class frmTkeruu
                 haeSelite = lueSeliteTiedostosta(arvo, 13702, 13704, 13706, 13707)
             Case 19
                 value = arvo * 4
-                haeSelite = CStr(Str(value) & " C")
+                haeSelite = Str(value) & " C"
             Case 20
                 value = (0.39215686274509803 * arvo)
-                haeSelite = CStr(Str(System.Math.Round(value, 1)))
+                haeSelite = Str(System.Math.Round(value, 1))
             Case 21
                 value = (0.00784313725490196 * arvo)
-                haeSelite = CStr(Str(System.Math.Round(value, 2)))
+                haeSelite = Str(System.Math.Round(value, 2))
             Case 24
                 ' The string result is converted back to a number for the division, so this is
                 ' arvo x 0.05: 100 gives "5".
@@ -944,7 +942,7 @@ Public Class frmTkeruu
                 If arvo > 0 Then haeSelite = "1" Else haeSelite = "0"
             Case Else
 
-                haeSelite = CStr(Str(arvo))
+                haeSelite = Str(arvo)
 
         End Select
 
@@ -1243,7 +1241,7 @@ Public Class frmTkeruu
         Next
 
         Dim top, spaces As Integer
-        Dim cbname1, namerower As String
+        Dim namerower As String
         spaces = 10
         top = 0
         spaces = 50
@@ -1354,9 +1352,9 @@ Public Class frmTkeruu
             Try
                 ' Set after the dialog has closed, so it applies from the next opening.
                 OpenFileDialog1.InitialDirectory = cs.installDir
-                Dim Cds As String = OpenFileDialog1.FileName
+                Dim nimi As String = OpenFileDialog1.FileName
                 Try
-                    FileCopy(CStr(Cds), Application.StartupPath & "\" & "keruu.txt")
+                    FileCopy(nimi, Application.StartupPath & "\" & "keruu.txt")
                     sivumaksimi = tiedostonPituus()
                 Catch
                     MsgBox("Cannot open filename", MsgBoxStyle.Critical)
@@ -1391,9 +1389,9 @@ Public Class frmTkeruu
 
 
             Try
-                Dim Cds As String = SaveFileDialog1.FileName
-                FileCopy(Application.StartupPath & "\" & "keruu.txt", CStr(Cds))
-                MessageBox.Show("Datalog saved:" & CStr(Cds))
+                Dim nimi As String = SaveFileDialog1.FileName
+                FileCopy(Application.StartupPath & "\" & "keruu.txt", nimi)
+                MessageBox.Show("Datalog saved:" & nimi)
 
             Catch exc As Exception
                 MessageBox.Show("Cannot save file. Error: " & exc.Message)
@@ -1731,7 +1729,6 @@ Public Class frmTkeruu
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         'näytä koko kartta
 
-        Dim oldzoom As Integer = chart2zoom
         ' Moves the start back by half the added span so the centre stays put. From 6000, (15000 -
         ' 6000) / 128 / 2 = 35.16 units.
         recordSelectdChart1 = recordSelectdChart1 - (15000 - chart2zoom) / 128 / 2

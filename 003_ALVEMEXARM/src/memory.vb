@@ -54,9 +54,7 @@ Module memory
         Dim inputStreamLength As Long
         Dim firstStart As Long = 1000
         Dim firstEnd As Long
-        Dim secondStart As Long
         Dim secondEnd As Long
-        Dim andThirdChecksomeBytes As Double
 
         inputStreamLength = 0
         ' The sum starts from 1, while the XOR byte starts from 0.
