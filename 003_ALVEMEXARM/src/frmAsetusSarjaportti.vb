@@ -91,46 +91,46 @@ Public Class frmAsetusSarjaportti
 
             ' The reply is read at fixed 1-based character positions up to 23, and a missing
             ' character reads as empty, giving "?" or 0.
-            Dim ss As String = frmMain.lahetaData(23, "v")
+            Dim vastaus As String = frmMain.lahetaData(23, "v")
 
 
-            If Mid(ss, 1, 11) = "AlvatraARM3" Then
+            If Mid(vastaus, 1, 11) = "AlvatraARM3" Then
 
             Else
                 MsgBox(nimetTaul(4))
                 Exit Sub
             End If
 
-            Dim aa As String
+            Dim merkki As String
 
             Dim tavuluku As Integer
-            aa = Mid(ss, 12, 1)  ' 1 alin versio
+            merkki = Mid(vastaus, 12, 1)  ' 1 alin versio
 
             ' Offsets 100 and 101 of muistiStream receive the raw version bytes, with 0 written
             ' when a byte is missing.
             cs.muistiStream.Position = 100
-            If aa = "" Then
+            If merkki = "" Then
                 cs.swVersio = "?"
 
                 cs.muistiStream.WriteByte(0)
 
             Else
-                cs.muistiStream.WriteByte(Asc(aa))
-                tavuluku = Asc(aa)
+                cs.muistiStream.WriteByte(Asc(merkki))
+                tavuluku = Asc(merkki)
                 cs.swVersio = Str(tavuluku)
 
             End If
             cs.MyCal.EcuVersioByte1 = tavuluku
-            aa = Mid(ss, 13, 1)  ' 1 rev
+            merkki = Mid(vastaus, 13, 1)  ' 1 rev
 
             cs.muistiStream.Position = 101
-            If aa = "" Then
+            If merkki = "" Then
                 cs.swVersio = cs.swVersio & "?"
                 cs.muistiStream.WriteByte(0)
                 tavuluku = 0
             Else
-                cs.muistiStream.WriteByte(Asc(aa))
-                tavuluku = Asc(aa)
+                cs.muistiStream.WriteByte(Asc(merkki))
+                tavuluku = Asc(merkki)
                 cs.swVersio = cs.swVersio & "." & Str(tavuluku)
 
             End If
@@ -146,22 +146,22 @@ Public Class frmAsetusSarjaportti
 
             End If
 
-            aa = Mid(ss, 14, 1)  ' 1 hw versio
-            If aa = "" Then
+            merkki = Mid(vastaus, 14, 1)  ' 1 hw versio
+            If merkki = "" Then
                 cs.hwVersio = "?"
 
             Else
 
-                tavuluku = Asc(aa)
+                tavuluku = Asc(merkki)
                 cs.hwVersio = Str(tavuluku)
             End If
-            aa = Mid(ss, 15, 1)  ' 1 hw versio
-            If aa = "" Then
+            merkki = Mid(vastaus, 15, 1)  ' 1 hw versio
+            If merkki = "" Then
 
                 cs.hwVersio = cs.hwVersio & "?"
             Else
 
-                tavuluku = Asc(aa)
+                tavuluku = Asc(merkki)
                 cs.hwVersio = cs.hwVersio & "." & Str(tavuluku)
 
             End If
@@ -176,50 +176,50 @@ Public Class frmAsetusSarjaportti
             End If
 
             cs.sarjanumero = 0
-            aa = Mid(ss, 16, 1)
+            merkki = Mid(vastaus, 16, 1)
 
-            If aa = "" Then
+            If merkki = "" Then
                 cs.sarjanumero = "0"
             Else
 
-                cs.sarjanumero = cs.sarjanumero + Asc(aa)
+                cs.sarjanumero = cs.sarjanumero + Asc(merkki)
 
             End If
 
 
-            aa = Mid(ss, 17, 1)
+            merkki = Mid(vastaus, 17, 1)
             ' Each shift moves the earlier bytes up, so characters 16 to 19 form a big-endian
             ' number, e.g. 0, 1, 2, 3 gives 1*65536 + 2*256 + 3 = 66051.
             cs.sarjanumero = cs.sarjanumero << 8
 
-            If aa = "" Then
+            If merkki = "" Then
                 cs.sarjanumero = cs.sarjanumero + "0"
             Else
 
-                cs.sarjanumero = cs.sarjanumero + Asc(aa)
+                cs.sarjanumero = cs.sarjanumero + Asc(merkki)
 
             End If
 
 
-            aa = Mid(ss, 18, 1)
+            merkki = Mid(vastaus, 18, 1)
 
             cs.sarjanumero = cs.sarjanumero << 8
 
-            If aa = "" Then
+            If merkki = "" Then
                 cs.sarjanumero = cs.sarjanumero + "0"
             Else
 
-                cs.sarjanumero = cs.sarjanumero + Asc(aa)
+                cs.sarjanumero = cs.sarjanumero + Asc(merkki)
 
             End If
-            aa = Mid(ss, 19, 1)
+            merkki = Mid(vastaus, 19, 1)
             cs.sarjanumero = cs.sarjanumero << 8
 
-            If aa = "" Then
+            If merkki = "" Then
                 cs.sarjanumero = cs.sarjanumero + "0"
             Else
 
-                cs.sarjanumero = cs.sarjanumero + Asc(aa)
+                cs.sarjanumero = cs.sarjanumero + Asc(merkki)
 
             End If
 
@@ -231,41 +231,41 @@ Public Class frmAsetusSarjaportti
                 MsgBox("Connected ALVATRA PRO 32")
             End If
 
-            aa = Mid(ss, 20, 1)
-            If aa = "" Then
+            merkki = Mid(vastaus, 20, 1)
+            If merkki = "" Then
                 cs.valmistusPaiva = "?"
             Else
 
-                cs.valmistusPaiva = Asc(aa)
+                cs.valmistusPaiva = Asc(merkki)
 
             End If
-            aa = Mid(ss, 21, 1)
-            If aa = "" Then
+            merkki = Mid(vastaus, 21, 1)
+            If merkki = "" Then
                 cs.valmistusKK = "?"
             Else
 
-                cs.valmistusKK = Asc(aa)
+                cs.valmistusKK = Asc(merkki)
 
             End If
-            aa = Mid(ss, 22, 1)
-            If aa = "" Then
+            merkki = Mid(vastaus, 22, 1)
+            If merkki = "" Then
                 cs.valmistusVuosi = "?"
             Else
 
                 ' Character 22 is the high byte of the year and character 23 the low byte, e.g. 7
                 ' and 10 give 7*256 + 10 = 1802.
-                cs.valmistusVuosi = Asc(aa) * 256
+                cs.valmistusVuosi = Asc(merkki) * 256
 
             End If
-            aa = Mid(ss, 23, 1)
-            If aa = "" Then
+            merkki = Mid(vastaus, 23, 1)
+            If merkki = "" Then
                 cs.valmistusVuosi = cs.valmistusVuosi + "?"
             Else
 
-                cs.valmistusVuosi = cs.valmistusVuosi + Asc(aa)
+                cs.valmistusVuosi = cs.valmistusVuosi + Asc(merkki)
 
             End If
-            Debug.WriteLine(ss)
+            Debug.WriteLine(vastaus)
 
             frmMain.ToolStripStatusLabel1.Text = "ONLINE"
             frmMain.ToolStripStatusLabel1.BackColor = Color.Green

@@ -620,7 +620,7 @@ Partial Public Class frmMain
     ''' Repeats the read call with whatever packet count and size were last stored. It does none of
     ''' the port, timer and flag setup that lueTiedostoEcusta does.
     ''' </summary>
-    Public Sub joku()
+    Public Sub lueUudelleen()
 
         lueArvotMuistista64(4, cs.lukuPakettienMaara, cs.lukuPakettienKoko)
 

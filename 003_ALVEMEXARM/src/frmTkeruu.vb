@@ -952,12 +952,12 @@ Public Class frmTkeruu
     ''' overview.
     ''' </summary>
     Private Sub CommonCheckboxMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim checkbox1 As CheckBox = CType(sender, CheckBox)
+        Dim cBox As CheckBox = CType(sender, CheckBox)
         Me.Text = CStr(CInt(e.Button))
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             Dim ColorDlg As New System.Windows.Forms.ColorDialog
             If ColorDlg.ShowDialog() <> DialogResult.OK Then Exit Sub
-            checkbox1.BackColor = ColorDlg.Color
+            cBox.BackColor = ColorDlg.Color
             Debug.WriteLine(ColorDlg.Color)
             tallennaVarit()
             lataaKartta()
@@ -1248,30 +1248,30 @@ Public Class frmTkeruu
 
         ' Checkbox N sits at y = 50 + 15 N, so channel 38 is at 620.
         For Each cBoxName As String In checkboxHeaderTable
-            Dim CHECKbOX As CheckBox
-            CHECKbOX = New CheckBox
-            Me.Controls.Add(CHECKbOX)
+            Dim cBox As CheckBox
+            cBox = New CheckBox
+            Me.Controls.Add(cBox)
             ' added last it would lie under MenuStrip1, which fills the form
-            CHECKbOX.BringToFront()
-            CHECKbOX.TabIndex = top
+            cBox.BringToFront()
+            cBox.TabIndex = top
             ' The header text is also the control name. The chart code finds a channel's colour
             ' with Me.Controls.Item(name), which returns the first match ignoring case. Two
             ' channels with the same text, possible with custom names, therefore both take the
             ' first one's colour.
-            CHECKbOX.Name = cBoxName
-            CHECKbOX.Location = New Point(1, spaces)
-            CHECKbOX.Text = cBoxName
+            cBox.Name = cBoxName
+            cBox.Location = New Point(1, spaces)
+            cBox.Text = cBoxName
             ' Checked is set before the handlers are attached, so no CheckedChanged runs here.
             ' kanavaTaulukko stays all False until a box changes or haeValinnat sets the boxes.
-            CHECKbOX.Checked = True
-            CHECKbOX.Size = New Size(180, 15)
-            CHECKbOX.Font = New Font("Arial", 8, FontStyle.Bold)
+            cBox.Checked = True
+            cBox.Size = New Size(180, 15)
+            cBox.Font = New Font("Arial", 8, FontStyle.Bold)
             spaces += 15
             namerower = Str(top)
             namerower = Trim(namerower)
             namerower = "color" & namerower
-            AddHandler CHECKbOX.CheckedChanged, AddressOf CommonCheckedChangeHandler
-            AddHandler CHECKbOX.MouseDown, AddressOf CommonCheckboxMouseClick
+            AddHandler cBox.CheckedChanged, AddressOf CommonCheckedChangeHandler
+            AddHandler cBox.MouseDown, AddressOf CommonCheckboxMouseClick
 
             top += 1
 
@@ -1289,10 +1289,10 @@ Public Class frmTkeruu
     ''' kanavaTaulukko is then rebuilt from all boxes and Timer1 redraws.
     ''' </summary>
     Private Sub CommonCheckedChangeHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim CheckBox11 As CheckBox = CType(sender, CheckBox)
+        Dim cBox As CheckBox = CType(sender, CheckBox)
 
-        If CheckBox11.Checked = True Then
-            curveIndexSelected = CheckBox11.TabIndex
+        If cBox.Checked = True Then
+            curveIndexSelected = cBox.TabIndex
             Me.Text = Str(curveIndexSelected)
         End If
         For Each C As CheckBox In Me.Controls.OfType(Of CheckBox)()

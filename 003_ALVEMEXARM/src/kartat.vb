@@ -8,7 +8,6 @@ Imports C1.Win.C1Command
 ''' </summary>
 Module kartat
 
-    Private joku As String = New String(Chr(0), 2)
     'moottorin samaan aikaan tallennettavat tiedot (torque seuranta)
     Private nimiTaulukko(40) As String 'avainsana
     ''' <summary>
