@@ -28,12 +28,12 @@ Module AnalogDisplayCalculation
       Dim mapMax, mapMin As Double
       mapMin = (alimapmax / 1000 - 1)
       mapMax = (alimapmin / 1000 - 1)
-      luku = ((mapMax - mapMin) / 65535) * luku
+      luku = ((mapMax - mapMin) / MAX) * luku
       luku = luku + mapMin
       Return Math.Round(luku, 2)
     Else
       ' The fixed scale maps 0 to -1.00 and 65535 to 3.15.
-      luku = (4.15 / 65535) * luku  ' eli 65535 -> 4.15
+      luku = (4.15 / MAX) * luku  ' eli 65535 -> 4.15
       luku = luku - 1
       Return Math.Round(luku, 2)
     End If

@@ -107,7 +107,7 @@ Partial Class frmAnalog
         'TrackBar1
         '
         Me.TrackBar1.Location = New System.Drawing.Point(223, 355)
-        Me.TrackBar1.Maximum = COLWIDTH
+        Me.TrackBar1.Maximum = 100
         Me.TrackBar1.Name = "TrackBar1"
         Me.TrackBar1.Size = New System.Drawing.Size(104, 45)
         Me.TrackBar1.TabIndex = 14
@@ -129,7 +129,7 @@ Partial Class frmAnalog
         Me.C1FlexGrid1.ScrollOptions = C1.Win.C1FlexGrid.ScrollFlags.DelayedScroll
         Me.C1FlexGrid1.Size = New System.Drawing.Size(115, 333)
         Me.C1FlexGrid1.StyleInfo = resources.GetString("C1FlexGrid1.StyleInfo")
-        Me.C1FlexGrid1.TabIndex = COLHEIGHT
+        Me.C1FlexGrid1.TabIndex = 15
         Me.C1FlexGrid1.Visible = False
         Me.C1FlexGrid1.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Silver
         '
@@ -322,7 +322,7 @@ Partial Class frmAnalog
         Me.TextBoxC.Multiline = True
         Me.TextBoxC.Name = "TextBoxC"
         Me.TextBoxC.Size = New System.Drawing.Size(153, 48)
-        Me.TextBoxC.TabIndex = ROWNUM
+        Me.TextBoxC.TabIndex = 30
         '
         'TextBoxB
         '
@@ -530,7 +530,7 @@ Partial Class frmAnalog
         Me.Label10.AutoSize = True
         Me.Label10.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.Color.White
-        Me.Label10.Location = New System.Drawing.Point(COLHEIGHT, 157)
+        Me.Label10.Location = New System.Drawing.Point(15, 157)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(54, 14)
         Me.Label10.TabIndex = 18
@@ -805,7 +805,7 @@ Partial Class frmAnalog
         '
         Me.CheckBox0.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.CheckBox0.ForeColor = System.Drawing.Color.White
-        Me.CheckBox0.Location = New System.Drawing.Point(6, COLHEIGHT)
+        Me.CheckBox0.Location = New System.Drawing.Point(6, 15)
         Me.CheckBox0.Name = "CheckBox0"
         Me.CheckBox0.Size = New System.Drawing.Size(130, 17)
         Me.CheckBox0.TabIndex = 3
@@ -855,7 +855,7 @@ Partial Class frmAnalog
         Me.luku.Name = "luku"
         Me.luku.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.luku.Size = New System.Drawing.Size(42, 14)
-        Me.luku.TabIndex = COLHEIGHT
+        Me.luku.TabIndex = 15
         Me.luku.Text = "lahetys"
         '
         'lblSiirtoluku
@@ -954,7 +954,7 @@ Partial Class frmAnalog
         Me.Label13.ForeColor = System.Drawing.Color.White
         Me.Label13.Location = New System.Drawing.Point(6, 17)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(COLWIDTH, 14)
+        Me.Label13.Size = New System.Drawing.Size(100, 14)
         Me.Label13.TabIndex = 6
         Me.Label13.Text = "tiedonsiirto_lähetys"
         '

@@ -45,8 +45,6 @@ Partial Public Class frmAnalog
     Dim an_tausta_taulukko(255) As CellStyle
 
     ''' <summary>
-    ''' Besides the cell height in pixels, this value 15 is used as a text index for row 0 and as
-    ''' row 15 of C1FlexGrid1, so changing it moves those too.
     ''' Every bar bitmap is COLWIDTH by COLHEIGHT pixels, and the value scaling divides by COLWIDTH
     ''' as full scale.
     ''' </summary>
@@ -68,9 +66,9 @@ Partial Public Class frmAnalog
 
     Private Sub frmAnalog_DoubleClick(ByVal sender As Object, _
             ByVal e As System.EventArgs) Handles Me.DoubleClick
-        ' Any width above COLWIDTH becomes 220 and any other width becomes 150, so repeated double
+        ' Any width above 100 becomes 220 and any other width becomes 150, so repeated double
         ' clicks keep a wide splitter at 220.
-        If frmMain.Splitter1.Width > COLWIDTH Then
+        If frmMain.Splitter1.Width > 100 Then
             frmMain.Splitter1.Width = 220
         Else
             frmMain.Splitter1.Width = 150
@@ -135,7 +133,7 @@ Partial Public Class frmAnalog
             ' Each table index is one less than its display grid row, because the names and units
             ' are written to rows ix + 1. With an analog file loaded, rows 2, 6, 25, 26 and 27
             ' take their name and unit from channels 0, 3, 4, 1 and 2.
-            adRiviTaul(0) = New AnalogDisplay(sAsetusTekstit(COLHEIGHT), 10000, "V", 28, 85, 0)
+            adRiviTaul(0) = New AnalogDisplay(sAsetusTekstit(15), 10000, "V", 28, 85, 0)
             adRiviTaul(1) = New AnalogDisplay(sAsetusTekstit(16), 12000, "bar", 20.5, 80, 0)
             adRiviTaul(2) = New AnalogDisplay(kartat.analogChannelNames(0), 10000, kartat.analogChannelUnits(0), 20.5, 75, 2)
             adRiviTaul(3) = New AnalogDisplay(sAsetusTekstit(18), 60000, "AFR", 10.5, 55, 0)
@@ -168,7 +166,7 @@ Partial Public Class frmAnalog
             adRiviTaul(28) = New AnalogDisplay(sAsetusTekstit(37), 10, ("°"), 0, 99, 0)
             adRiviTaul(29) = New AnalogDisplay(sAsetusTekstit(38), 10, ("°"), 0, 99, 0)
         Else
-            adRiviTaul(0) = New AnalogDisplay(sAsetusTekstit(COLHEIGHT), 10000, "V", 28, 85, 0)
+            adRiviTaul(0) = New AnalogDisplay(sAsetusTekstit(15), 10000, "V", 28, 85, 0)
             adRiviTaul(1) = New AnalogDisplay(sAsetusTekstit(16), 12000, "bar", 20.5, 80, 0)
             adRiviTaul(2) = New AnalogDisplay(sAsetusTekstit(17), 19000, "-", 27, 75, 0)
             adRiviTaul(3) = New AnalogDisplay(sAsetusTekstit(18), 60000, "AFR", 10.5, 55, 0)
@@ -308,8 +306,8 @@ Partial Public Class frmAnalog
         Me.C1FlexGrid1.SetData(14, 0, "Akkujännite korjaus", True)
         Me.C1FlexGrid1.SetData(14, 2, "us", True)
         'adRiviTaul(15) Global corr. coeff Yleisen_korjauksen_kerroin
-        Me.C1FlexGrid1.SetData(COLHEIGHT, 0, "Yleinen korjauskerroin", True)
-        Me.C1FlexGrid1.SetData(COLHEIGHT, 2, "", True)
+        Me.C1FlexGrid1.SetData(15, 0, "Yleinen korjauskerroin", True)
+        Me.C1FlexGrid1.SetData(15, 2, "", True)
         'adRiviTaul(16) Lambda korrect. slope D Lambda_saadon_korjauskerroin
         Me.C1FlexGrid1.SetData(16, 0, "Lambda säätö korjauskerroin", True)
         Me.C1FlexGrid1.SetData(16, 2, "", True)
