@@ -137,7 +137,7 @@ Partial Public Class frmMain
     ''' </summary>
     Public nimetTaul() As String
     Dim timer12_laskuri As Integer
-    Private j As frmAnalog
+    Private analogiNaytto As frmAnalog
     ''' <summary>
     ''' This array is Nothing until assigned, and Nothing behaves differently from an empty array.
     ''' For Each over Nothing throws, while For Each over a zero-length array simply does nothing.
@@ -292,12 +292,12 @@ Partial Public Class frmMain
         cs.installDir = Application.StartupPath
         cs.paaikkunanKoko = Me.Width
 
-        j = New frmAnalog
-        j.TopLevel = False
-        j.FormBorderStyle = FormBorderStyle.None
-        j.Dock = DockStyle.Fill
-        Splitter1.Controls.Add(j)
-        j.Show()
+        analogiNaytto = New frmAnalog
+        analogiNaytto.TopLevel = False
+        analogiNaytto.FormBorderStyle = FormBorderStyle.None
+        analogiNaytto.Dock = DockStyle.Fill
+        Splitter1.Controls.Add(analogiNaytto)
+        analogiNaytto.Show()
         AddHandler Me.Disposed, AddressOf frmMain_Disposed
     End Sub
 
