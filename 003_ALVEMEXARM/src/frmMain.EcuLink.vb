@@ -24,7 +24,7 @@ Partial Public Class frmMain
             cData = ""
             luettuData = ""
 
-            ' Any event 2 stops the Timer6 and Timer7 no-connection timeouts.
+            ' Any receive event stops the Timer6 and Timer7 no-connection timeouts.
             Timer7.Enabled = False
             Timer6.Enabled = False
 
