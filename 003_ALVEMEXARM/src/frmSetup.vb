@@ -646,10 +646,10 @@ Public Class frmSetup
         thisTextbox = sender
 
 
-        ' Every datalog box except the focused one is written back, not only the sender. The box
-        ' just left has already lost focus, so it is included.
+        ' Every datalog box except a focused one is written back, not only the sender. The box
+        ' just left may still report focus during its Leave, so the sender is always included.
         For Each checkTextBox In TabPage1.Controls.OfType(Of TextBox)()
-            If checkTextBox.Focused Then
+            If checkTextBox.Focused And checkTextBox IsNot thisTextbox Then
                 'ei tehdä mitään
             Else
 

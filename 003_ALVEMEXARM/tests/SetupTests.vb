@@ -10,6 +10,7 @@ Public Class SetupTests
         For kanava = 0 To 3
             memory.saveInt8MemoryStream(13658 + 16 * kanava, Asc("1"))   ' desimaalit
         Next
+        cs.KeruuModedefault = False   ' a firmware from 9.0 up: the Datalog tab is shown
         ohjattu = New frmSetup
         ohjattu.Show()
     End Sub
@@ -49,8 +50,11 @@ Public Class SetupTests
         ' Timer2 fills the channel boxes from the image first
         StartTests.Odota(Function() False, 2)
         Dim nimi = ohjattu.TabPage1.Controls.OfType(Of Windows.Forms.TextBox)().First(Function(t) t.Name = "name" And t.TabIndex = 0)
+        ' the box is left as the user leaves it: its Leave runs the handler
+        ohjattu.TabControl1.SelectedTab = ohjattu.TabPage1
+        nimi.Focus()
         nimi.Text = "BOOST"
-        StartTests.Kasittelija(ohjattu, "textboxNameTable_changed", nimi, EventArgs.Empty)
+        ohjattu.TabPage1.Controls.OfType(Of Windows.Forms.TextBox)().First(Function(t) t.Name = "name" And t.TabIndex = 1).Focus()
         Assert.Equal("BOOST   ", cs.readStringFromStream(13646, 13653))
         ' a decimals box left empty is stored as 0
         ohjattu.TabPage1.Controls.OfType(Of Windows.Forms.TextBox)().First(Function(t) t.Name = "dec" And t.TabIndex = 0).Text = ""
