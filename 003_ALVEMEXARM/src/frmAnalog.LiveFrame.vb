@@ -44,10 +44,6 @@ Partial Public Class frmAnalog
 
         '-----------------------------------
         If tiedonsiirtoValinta > 0 Then Exit Sub
-        Dim palkki As Bitmap = New Bitmap(5, 40)
-        Dim g As Graphics = Graphics.FromImage(palkki)
-        g.Dispose()
-        palkki.Dispose()
         Dim pituus As Integer
 
         ' flashCS is set further down from the current frame, so these colours show the comparison
