@@ -353,7 +353,6 @@ Public Class frmTkeruu
 
         Dim yAxelDescription As Double
         Dim yAxelWidth As Integer
-        Dim linecount As Integer
         Dim recordStart, recordOffset As Long
         Dim arvotaulukko(), nimitaulukko() As Double
         Dim recordKoko As Integer
@@ -387,7 +386,9 @@ Public Class frmTkeruu
         recordKoko = 16
         recordKoko = 32
         recordOffset = 0
-        linecount = 0
+        ' X counts the detail chart's start units (8 records: 128 bytes, 256 in the 32-byte
+        ' layout), as the mouse handler reads it.
+        Dim alkuYksikko As Integer = If(KeruuModedefault, 128, 256)
         While Not EOF(1)
             ' Page offsets on the overview are 4000 bytes: page p starts at 1000 + 4000 p.
             FileGet(1, datavaluestring1, recordStart + recordOffset + keruuSivu * 4000)
@@ -396,7 +397,7 @@ Public Class frmTkeruu
             For valfix = 0 To 15
                 Value1 = Asc(Mid(datavaluestring1, (valfix + 1), 1))
                 maxValue = Asc(Mid(datavaluestring2, (valfix + 1), 1))
-                C1Chart1.ChartGroups(0).ChartData.SeriesList(valfix).X.Add(recordOffset / If(KeruuModedefault, 128, 256))
+                C1Chart1.ChartGroups(0).ChartData.SeriesList(valfix).X.Add(recordOffset / alkuYksikko)
                 C1Chart1.ChartGroups(0).ChartData.SeriesList(valfix).Y.Add(Value1)
                 If kanavaTaulukko(valfix) = False Then
                     C1Chart1.ChartGroups(0).ChartData.SeriesList(valfix).LineStyle.Color = System.Drawing.Color.Transparent
@@ -416,16 +417,14 @@ Public Class frmTkeruu
             Next
 
             C1Chart1.ChartArea.AxisY.Max = 256
-            linecount += 1
             ' recordKoko is 32 here, so each overview point advances 256 bytes.
             recordOffset += 8 * recordKoko
 
         End While
 
-        ' X counts the detail chart's start units (8 records: 128 bytes, 256 in the 32-byte
-        ' layout), as the mouse handler reads it. After N points recordOffset is 256 N, so the X
-        ' maximum is 2 N (N in the 32-byte layout). For example, 100 points give an axis up to 200.
-        C1Chart1.ChartArea.AxisX.Max = recordOffset / If(KeruuModedefault, 128, 256)
+        ' After N points recordOffset is 256 N, so the X maximum is 2 N (N in the 32-byte layout).
+        ' For example, 100 points give an axis up to 200.
+        C1Chart1.ChartArea.AxisX.Max = recordOffset / alkuYksikko
 
 
         C1Chart1.ChartGroups(0).ChartType = C1.Win.C1Chart.Chart2DTypeEnum.XYPlot
