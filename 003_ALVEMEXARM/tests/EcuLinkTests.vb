@@ -181,7 +181,7 @@ Public Class EcuLinkTests
             If paaikkuna.Comm1.InBufferCount = 4 Then Exit For
             Threading.Thread.Sleep(10)
         Next
-        paaikkuna.Comm1.CommEvent = 2
+        paaikkuna.Comm1.CommEvent = Comm64.COMMEVENTS.comEvReceive
         paaikkuna.Comm1_OnComm()
         Assert.Equal(0, cs.lahetysLukuOsoitin)
         cs.tiedonsiirto_online_lahetys = False

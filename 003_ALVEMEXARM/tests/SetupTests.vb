@@ -49,15 +49,16 @@ Public Class SetupTests
     Public Sub DatalogChannelNameIsKeptInItsRecord()
         ' Timer2 fills the channel boxes from the image first
         StartTests.Odota(Function() False, 2)
-        Dim nimi = ohjattu.TabPage1.Controls.OfType(Of Windows.Forms.TextBox)().First(Function(t) t.Name = "name" And t.TabIndex = 0)
+        Dim laatikko = Function(sarake As String, kanava As Integer) ohjattu.TabPage1.Controls.OfType(Of Windows.Forms.TextBox)().First(Function(t) t.Name = sarake And t.TabIndex = kanava)
+        Dim nimi = laatikko("name", 0)
         ' the box is left as the user leaves it: its Leave runs the handler
         ohjattu.TabControl1.SelectedTab = ohjattu.TabPage1
         nimi.Focus()
         nimi.Text = "BOOST"
-        ohjattu.TabPage1.Controls.OfType(Of Windows.Forms.TextBox)().First(Function(t) t.Name = "name" And t.TabIndex = 1).Focus()
+        laatikko("name", 1).Focus()
         Assert.Equal("BOOST   ", cs.readStringFromStream(13646, 13653))
         ' a decimals box left empty is stored as 0
-        ohjattu.TabPage1.Controls.OfType(Of Windows.Forms.TextBox)().First(Function(t) t.Name = "dec" And t.TabIndex = 0).Text = ""
+        laatikko("dec", 0).Text = ""
         StartTests.Kasittelija(ohjattu, "textboxNameTable_changed", nimi, EventArgs.Empty)
         Assert.Equal("0", cs.readStringFromStream(13658, 13658))
         ohjattu.Close()
